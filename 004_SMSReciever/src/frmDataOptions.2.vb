@@ -1,0 +1,7 @@
+Option Strict On
+Option Explicit On
+Partial Public Class frmDataOptions
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+#End Region
+End Class
