@@ -72,7 +72,12 @@ Public Class frmCompactRepair
     End Function
 
     Private Sub btnRepair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRepair.Click
-        Me.pboRepair.Image = ImageList1.Images.Item(1)
+        ' Compacting is what repairs a Jet database.
+        If CompactDB(strPath1, strPath2, "YOUR_DB_PASSWORD") Then
+            Me.pboRepair.Image = ImageList1.Images.Item(1)
+        Else
+            Me.pboRepair.Image = ImageList1.Images.Item(2)
+        End If
     End Sub
 
     Private Sub frmCompactRepair_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
