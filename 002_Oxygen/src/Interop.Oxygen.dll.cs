@@ -14,7 +14,7 @@ namespace Oxygen {
     [ComSourceInterfaces("Oxygen.IMobileEvents\0\0")]
     [TypeLibType(((short)(38)))]
     [Guid("44A998D8-2B97-450E-841E-F88E6900E167")]
-    public class MobileClass : IMobile, Mobile, IMobileEvents_Event {
+    public partial class MobileClass : IMobile, Mobile, IMobileEvents_Event {
 
         [DispId(49)]
         [MethodImpl(MethodImplOptions.InternalCall)]
