@@ -672,7 +672,7 @@ back:
             Dim strResponseText As String
 
             Select Case cboConnectionMode.SelectedIndex
-                Case clsConnection1.SMSConnectionMode.Modem
+                Case clsConnection1.SMSConnectionMode.ModemGSMAT
                     objATmodem.Inbox.Refresh()
                     If objATmodem.Inbox.HasMessages Then
                         For Each objMessage In objATmodem.Inbox

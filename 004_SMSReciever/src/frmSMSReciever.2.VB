@@ -26,7 +26,6 @@ Partial Public Class frmSMSReciever
     Dim SMS As New clsSMS
     Dim WithEvents DatabaseConnection As New DatabaseConnection
 
-	Dim objATmodem As New mCore.SMS
 	Dim objATmodem2 As New mCore.SMS
     Dim oSMSC As New SMS_COMAPILib.SMSClass
     Dim eMailSend As New System.Net.Mail.MailMessage

@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 
 Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
 
-    Private WithEvents objATmodem As mCore.SMS
+    Private WithEvents objATmodem As New mCore.SMS
 
 
 #Region " Reading All Registry Keys "

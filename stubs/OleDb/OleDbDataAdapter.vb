@@ -1,0 +1,48 @@
+' Stands in for System.Data.OleDb.OleDbDataAdapter (Jet 4.0 provider): DbDataAdapter's own Fill and
+' Update, over OleDbCommand.
+Imports System.Data.Common
+
+Namespace Global.System.Data.OleDb
+
+    Public Class OleDbDataAdapter
+        Inherits DbDataAdapter
+
+        Public Shadows Property SelectCommand As OleDbCommand
+            Get
+                Return CType(MyBase.SelectCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.SelectCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property InsertCommand As OleDbCommand
+            Get
+                Return CType(MyBase.InsertCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.InsertCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property UpdateCommand As OleDbCommand
+            Get
+                Return CType(MyBase.UpdateCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.UpdateCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property DeleteCommand As OleDbCommand
+            Get
+                Return CType(MyBase.DeleteCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.DeleteCommand = value
+            End Set
+        End Property
+
+    End Class
+
+End Namespace
