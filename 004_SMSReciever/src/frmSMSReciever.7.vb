@@ -349,6 +349,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                         Exit Select
                     End If
 
+                    Me.WritteConnection1MailValues()
                     Try
                         Me.eMailReceive = New Net.Mail.Pop3Client(Connection1.MailPop3Server, Connection1.MailPop3Port, _
                                                    Connection1.MailPop3UserName, Connection1.MailPop3Password)
@@ -371,7 +372,6 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                     With Me
                         .pboConn.Image = .ImageList1.Images.Item(0)
                         .panMail1.Enabled = False
-                        .WritteConnection1MailValues()
                         boolPhoneModeConnected = True
                     End With
 

@@ -329,26 +329,23 @@ Partial Public Class frmSMSReciever
                         ' CHECK THE TYPE OF SMS I.E UNICODE OR ENGLISH
                         If SMS.TypeUnicode Then
                             ' IF MESSAGE CONTAINS UNICODE BASED CHARACTERS
-                            objATmodem.Encoding = mCore.Encoding.Unicode_16Bit
+                            objATmodem2.Encoding = mCore.Encoding.Unicode_16Bit
                             If SMS.SmsText.Length > 70 Then
                                 ' IF LONG MESSAGE THEN SENT ACCORDINGLY
-                                objATmodem.LongMessage = mCore.LongMessage.Concatenate
+                                objATmodem2.LongMessage = mCore.LongMessage.Concatenate
                             End If
                         Else
                             ' IF MESSAGE CONTAINS ENGLISH CHARACTERS
-                            objATmodem.Encoding = mCore.Encoding.ANSI_8Bit
+                            objATmodem2.Encoding = mCore.Encoding.ANSI_8Bit
                             If SMS.SmsText.Length > 160 Then
                                 ' IF LONG MESSAGE THEN SENT ACCORDINGLY
-                                objATmodem.LongMessage = mCore.LongMessage.Concatenate
+                                objATmodem2.LongMessage = mCore.LongMessage.Concatenate
                             End If
                         End If
                         ' send gsm modem sms here
                         Select Case SMS.Action
                             Case clsSMS.SMSAction.SendTextMessage
                                 Try
-                                    ' Connection2's modem sends through objATmodem2. The encoding
-                                    ' and long-message settings just above are applied to
-                                    ' objATmodem.
                                     objATmodem2.SendSMSToQueue(SMS.SmsOtherEndAddress, SMS.SmsText, mCore.QueuePriority.High, False)
                                     objATmodem2.Queue.Enabled = True
                                     boolEmailSent = True
@@ -568,7 +565,7 @@ Partial Public Class frmSMSReciever
             oNewMessage.Time = Date.Now.ToOADate
             oNewMessage.Text = SMS.SmsText
             oNewMessage.PhoneNumber = SMS.SmsOtherEndAddress
-            oNewMessage.TextType = SMS.TextType
+            oNewMessage.TextType = SmsTextType.OriginalText
             ' NotSentSMS is a structure, so Add stores a boxed copy. Later changes to oNewMessage
             ' do not alter the queued entry.
             NotSentSmsArray.Add(oNewMessage)
@@ -633,7 +630,7 @@ Partial Public Class frmSMSReciever
             sbpSMSstatus.Text = "Msg Failed"
             sbpFailed.Text = sStatusSMS.Failed
 
-            ' This path does not set TextType, unlike the outer Catch.
+            ' TextType stays OriginalText, as in the outer Catch: the text is sent as it stands.
             oNewMessage.Time = Date.Now.ToOADate
             oNewMessage.Text = SMS.SmsText
             oNewMessage.PhoneNumber = SMS.SmsOtherEndAddress

@@ -1,0 +1,241 @@
+Imports System.Net
+Imports System.Net.Sockets
+
+' Issue 6: both connections connect from the window, and Send sends by every route that runs here.
+<Collection("Program")>
+Public Class Issue6Tests
+
+    Private Shared Function Opened() As frmSMSReciever
+        Dim main As New frmSMSReciever()
+        main.Show()
+        Return main
+    End Function
+
+    Private Shared Function LastAppMessage(ByVal main As frmSMSReciever) As String
+        Return main.lvwAppMessages.Items(0).SubItems(1).Text
+    End Function
+
+    <Fact>
+    Public Sub Connection1ModemShowsThePhonesInfoAndDisconnectClearsIt()
+        FreshStart()
+        Dim main As frmSMSReciever = Opened()
+        main.cboConnectionMode.SelectedIndex = 1
+        Assert.True(main.panATcomm.Visible)
+        Assert.False(main.panMail1.Visible)
+        main.cboPort1.Text = "COM65"
+        main.btnConnect.PerformClick()
+        Assert.Equal("Stand-in", main.lblAtName.Text)
+        Assert.Equal("100%", main.lblAtSignal.Text)
+        Assert.Equal("Opened connection1!", LastAppMessage(main))
+
+        main.btnDisconnect.PerformClick()
+        Assert.Equal("", main.lblAtName.Text)
+        Assert.Equal("0%", main.lblAtSignal.Text)
+        Assert.Equal("Closed connection1!", LastAppMessage(main))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Connection1MailStoresTheWindowsServerAndItsTimerChecksThatServer()
+        FreshStart()
+        Dim pop3 As New TcpListener(IPAddress.Loopback, 0)
+        pop3.Start()
+        Dim settings As New clsConnection1()
+        settings.MailPop3Port = CType(pop3.LocalEndpoint, IPEndPoint).Port
+        settings.MailTimerCheck = 100
+        Dim main As frmSMSReciever = Opened()
+        main.cboConnectionMode.SelectedIndex = 0
+        Assert.True(main.panMail1.Visible)
+        main.cboPop3ServerName.Text = "127.0.0.1"
+        main.txtPop3ServerUserName.Text = "shop"
+        main.txtPop3ServerPassword.Text = "secret"
+        main.btnConnect.PerformClick()
+        Assert.Equal("127.0.0.1", New clsConnection1().MailPop3Server)
+        Assert.Equal("Opened connection1!", LastAppMessage(main))
+
+        ' The first check goes to the server typed in the window; it turns the session down.
+        Dim turnedDown As Task = Task.Run(Sub()
+                                              Using client As TcpClient = pop3.AcceptTcpClient()
+                                                  Dim bye As Byte() = Text.Encoding.ASCII.GetBytes("-ERR busy" & vbCrLf)
+                                                  client.GetStream().Write(bye, 0, bye.Length)
+                                              End Using
+                                          End Sub)
+        Dim until As Date = Date.Now.AddSeconds(5)
+        Do Until turnedDown.IsCompleted OrElse Date.Now > until
+            Application.DoEvents()
+        Loop
+        pop3.Stop()
+        Assert.True(turnedDown.IsCompleted)
+
+        main.btnDisconnect.PerformClick()
+        Assert.False(CType(Field(main, "tMailCheck"), Timers.Timer).Enabled)
+        Assert.Equal("Closed connection1!", LastAppMessage(main))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Connection2ModemSendsAndItsModemGetsUnicodeAndLongMessage()
+        FreshStart()
+        Dim outbox As String = Path.Combine(Folder, "Modem", "COM68", "Outbox")
+        If Directory.Exists(outbox) Then Directory.Delete(outbox, True)
+        Dim main As frmSMSReciever = Opened()
+        CType(Field(main, "SMS"), clsSMS).TypeUnicode = True
+        main.cboConn2WorkAs.SelectedIndex = 4
+        Assert.True(main.panATcomm2.Visible)
+        main.cboPort2.Text = "COM68"
+        main.btnConnect2.PerformClick()
+        Assert.Equal("Opened connection2!", LastAppMessage(main))
+
+        Dim text As String = "Your order has been packed and leaves the store today."
+        SendFromWindow(main, "5551234", text)
+        Dim sent As String = LastFile(outbox)
+        Assert.Contains("To: 5551234", sent)
+        Assert.Contains("Encoding: Unicode_16Bit", sent)
+        Assert.Contains("LongMessage: Concatenate", sent)
+        Assert.EndsWith(vbLf & Prefix & text, sent)
+        AssertSent(main, text)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Connection2SmsCentreSends()
+        FreshStart()
+        Dim outbox As String = Path.Combine(Path.GetTempPath(), "Issue6Smsc")
+        If Directory.Exists(outbox) Then Directory.Delete(outbox, True)
+        Environment.SetEnvironmentVariable("MARKETSMS_SMSC_OUTBOX", outbox)
+        Dim main As frmSMSReciever = Opened()
+        main.cboConn2WorkAs.SelectedIndex = 1
+        Assert.True(main.panSMSC.Visible)
+        main.txtApiId.Text = "3301"
+        main.txtAccount.Text = "shop"
+        main.txtPassword.Text = "secret"
+        main.txtFrom.Text = "Shop"
+        main.btnConnect2.PerformClick()
+        Assert.Equal("Opened connection2!", LastAppMessage(main))
+
+        SendFromWindow(main, "5551234", "Order ready")
+        Dim sent As String = LastFile(outbox)
+        Assert.Contains("5551234", sent)
+        Assert.Contains("Unicode: True", sent)
+        Assert.EndsWith(vbLf & String.Concat((Prefix & "Order ready").Select(Function(c) AscW(c).ToString("X4"))), sent)
+        AssertSent(main, "Order ready")
+        main.Close()
+        Environment.SetEnvironmentVariable("MARKETSMS_SMSC_OUTBOX", Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub Connection2EmailSends()
+        FreshStart()
+        Dim port As Integer
+        Dim received As Func(Of String) = StartSmtp(port)
+        Dim settings As New clsConnection2()
+        settings.MailFrom = "shop@example.com"
+        settings.MailSmtpPort = port
+        Dim main As frmSMSReciever = Opened()
+        main.cboConn2WorkAs.SelectedIndex = 2
+        Assert.True(main.panMail2.Visible)
+        main.cboMailSmtpServer.Text = "127.0.0.1"
+        main.btnConnect2.PerformClick()
+        Assert.Equal("Opened connection2!", LastAppMessage(main))
+
+        SendFromWindow(main, "friend@example.com", "Order ready")
+        Dim mail As String = received()
+        Assert.Contains("friend@example.com", mail)
+        Assert.Contains(Prefix & "Order ready", mail)
+        AssertSent(main, "Order ready")
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Connection2HttpPostSends()
+        FreshStart()
+        Dim address As String = Nothing
+        Dim received As Func(Of String) = StartHttp(address)
+        Dim main As frmSMSReciever = Opened()
+        main.cboConn2WorkAs.SelectedIndex = 7
+        Assert.True(main.panHttpPost.Visible)
+        main.txtHttpPostAddress.Text = address & "send?to={from}&text={content}"
+        main.btnConnect2.PerformClick()
+        Assert.Equal("Opened connection2!", LastAppMessage(main))
+
+        SendFromWindow(main, "5551234", "Order ready")
+        Assert.Equal("?to=5551234&text=" & Prefix & "Order ready", received())
+        AssertSent(main, "Order ready")
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AFailedSendIsLoggedAsFailedAndQueuedAsTheTextItTriedToSend()
+        FreshStart()
+        Dim main As frmSMSReciever = Opened()
+        main.cboConn2WorkAs.SelectedIndex = 5
+        main.txtRouteUser.Text = "shop"
+        main.txtRoutePass.Text = "secret"
+        main.txtRouteFrom.Text = "Shop"
+        main.btnConnect2.PerformClick()
+
+        SendFromWindow(main, "5551234", "Order ready")
+        Assert.Equal(Color.Red, main.lvwServerMonitor.Items(0).SubItems(3).ForeColor)
+        Dim rows As DataTable = Query("SELECT MessageType, MessageText FROM tblSMSdata")
+        Assert.Equal("4", rows.Rows(0)(0).ToString())
+        Assert.Equal(Prefix & "Order ready", rows.Rows(0)(1))
+        Dim queued As Object = CType(Field(main, "NotSentSmsArray"), ArrayList).Cast(Of Object)().Single()
+        Assert.Equal(Prefix & "Order ready", queued.GetType().GetField("Text").GetValue(queued))
+        Assert.Equal(0, CInt(queued.GetType().GetField("TextType").GetValue(queued)))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AReplyThatCannotGoOutIsQueuedAsTheTextItTriedToSend()
+        FreshStart()
+        Dim inbox As String = Path.Combine(Folder, "Modem", "COM64", "Inbox")
+        If Directory.Exists(inbox) Then Directory.Delete(inbox, True)
+        Using data As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
+            data.SetValue("Path", Db)
+            data.SetValue("ConnectionString", "SELECT SMSRecieve AS Receive,SMSSend AS Send FROM tblSMSRS")
+            data.SetValue("ReceiveString", "SMSRecieve")
+        End Using
+        Query("INSERT INTO tblSMSRS (SMSRecieve, SMSSend) VALUES (@p0, @p1)", "price", "Ten euro")
+        Dim settings As New clsConnection2()
+        settings.MailFrom = "shop@example.com"
+        Dim main As frmSMSReciever = Opened()
+        main.chkWorkAsServer.Checked = True
+        main.cboConnectionMode.SelectedIndex = 1
+        main.cboPort1.Text = "COM64"
+        main.btnConnect.PerformClick()
+        main.cboConn2WorkAs.SelectedIndex = 2
+        main.cboMailSmtpServer.Text = "127.0.0.1"
+        main.btnConnect2.PerformClick()
+
+        ' The reply goes by e-mail to a number with no address: it fails before it is sent.
+        File.WriteAllText(Path.Combine(inbox, "1.txt"), "5551234" & vbLf & "price")
+        Dim queue As ArrayList = CType(Field(main, "NotSentSmsArray"), ArrayList)
+        Dim until As Date = Date.Now.AddSeconds(5)
+        Do Until queue.Count > 0 OrElse Date.Now > until
+            Application.DoEvents()
+        Loop
+        Dim queued As Object = queue.Cast(Of Object)().Single()
+        Assert.Equal(Prefix & "Ten euro", queued.GetType().GetField("Text").GetValue(queued))
+        Assert.Equal(0, CInt(queued.GetType().GetField("TextType").GetValue(queued)))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyNumberOrTextSendsNothing()
+        FreshStart()
+        Dim outbox As String = Path.Combine(Folder, "Modem", "COM66", "Outbox")
+        If Directory.Exists(outbox) Then Directory.Delete(outbox, True)
+        Dim main As frmSMSReciever = Opened()
+        main.cboConn2WorkAs.SelectedIndex = 4
+        main.cboPort2.Text = "COM66"
+        main.btnConnect2.PerformClick()
+
+        SendFromWindow(main, "", "Order ready")
+        SendFromWindow(main, "5551234", "")
+        Assert.Empty(Directory.GetFiles(outbox))
+        Assert.Equal(0, main.lvwServerMonitor.Items.Count)
+        Assert.Equal(0, Query("SELECT * FROM tblSMSdata").Rows.Count)
+        main.Close()
+    End Sub
+
+End Class
