@@ -405,7 +405,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey = Registry.LocalMachine
         Try
             ' Phone options live in the Options subkey, not in the main key.
-            mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
+            mkSMS = mkSMS.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim obj As Object = mkSMS.GetValue("ReadSmsPhoneMemory")
             If Not obj Is Nothing Then
                 Dim b As Boolean = obj
@@ -420,7 +420,7 @@ Public Class clsSMS
 
     Private Sub WritteReadSmsPhoneMemory(ByVal ReadSmsPhoneMemory As Boolean)
         Dim mkSMS As RegistryKey
-        mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
+        mkSMS = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
         mkSMS.SetValue("ReadSmsPhoneMemory", ReadSmsPhoneMemory)
     End Sub
 
@@ -431,7 +431,7 @@ Public Class clsSMS
     Private Function fReadInternationalPhoneCode() As String
         Dim mkSMS As RegistryKey = Registry.LocalMachine
         Try
-            mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
+            mkSMS = mkSMS.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim obj As Object = mkSMS.GetValue("InternationalPhoneCode")
             If Not obj Is Nothing Then
                 Dim s As String = obj
@@ -446,7 +446,7 @@ Public Class clsSMS
 
     Private Sub WritteInternationalPhoneCode(ByVal InternationalPhoneCode As String)
         Dim mkSMS As RegistryKey
-        mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
+        mkSMS = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
         mkSMS.SetValue("InternationalPhoneCode", InternationalPhoneCode)
     End Sub
 
@@ -480,7 +480,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey = Registry.LocalMachine
         Try
             ' Mail settings live in the MailInfo subkey.
-            mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\MailInfo")
+            mkSMS = mkSMS.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim obj As Object = mkSMS.GetValue("MailForwardAddress")
             If Not obj Is Nothing Then
                 Dim s As String = obj
@@ -495,7 +495,7 @@ Public Class clsSMS
 
     Private Sub WritteMailForwardAddress(ByVal MailForwardAddress As String)
         Dim mkSMS As RegistryKey
-        mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\MailInfo")
+        mkSMS = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         mkSMS.SetValue("MailForwardAddress", MailForwardAddress)
     End Sub
 

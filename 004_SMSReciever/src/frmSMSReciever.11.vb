@@ -216,7 +216,7 @@ Partial Public Class frmSMSReciever
                     'Check if sender is administrator.
                     If boolAdminEnabled Then 'If admin function
                         If alAdminPhones.Contains(SMSSendPhone(sender)) Then 'If phone is administrator phone
-                            If fboolAdminControl(sender) Then
+                            If fboolAdminControl(body) Then
                                 sStatusSMS.Admin = sStatusSMS.Admin + 1
                                 sbpSMSstatus.Text = "Msg Received"
                                 sbpAdmin.Text = sStatusSMS.Admin

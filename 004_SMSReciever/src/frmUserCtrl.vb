@@ -19,7 +19,7 @@ Public Class frmUserCtrl
 
         skey = Microsoft.Win32.Registry.LocalMachine
         Try
-            subkey = skey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\UsersCtrl")
+            subkey = skey.OpenSubKey("Software\LansaVik Co\MarketSMS\UsersCtrl")
             ' A missing key or value throws, and the switch then shows as off.
             chkEnabled.Checked = PrivateKey.Decrypt(subkey.GetValue("Enabled"))
         Catch
@@ -36,7 +36,7 @@ Public Class frmUserCtrl
         Dim skey As Microsoft.Win32.RegistryKey
 
         skey = Microsoft.Win32.Registry.LocalMachine
-        subkey = skey.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\UsersCtrl")
+        subkey = skey.CreateSubKey("Software\LansaVik Co\MarketSMS\UsersCtrl")
         subkey.SetValue("Enabled", PrivateKey.Encrypt(chkEnabled.Checked))
     End Sub
 

@@ -1,0 +1,151 @@
+' Issue 7: received SMS and e-mail answered by the rules, parking, commands, scheduled messages.
+<Collection("Program")>
+Public Class ReceiveRulesTests
+    Implements IDisposable
+
+    Private main As frmSMSReciever
+
+    Private Function Start(Optional ByVal port As String = "COM1") As frmSMSReciever
+        ClearModem(port)
+        main = StartServer(port)
+        Return main
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If main IsNot Nothing Then main.Close()
+        File.Delete(Path.Combine(Folder, "Admins_list.txt"))
+    End Sub
+
+    Private Shared Sub AddPrice()
+        Exec("INSERT INTO tblSMSRS (SMSRecieve, SMSSend) VALUES ('Price', 'Ten euro'), ('opening hours', '9 to 5')")
+    End Sub
+
+    <Theory>
+    <InlineData(clsSMS.SMSSendType.Allways, "111: " & Prefix & "Ten euro|111: " & Prefix & "Data Not found!")>
+    <InlineData(clsSMS.SMSSendType.Never, "")>
+    <InlineData(clsSMS.SMSSendType.WhenDataFound, "111: " & Prefix & "Ten euro")>
+    Public Sub KnownRequestGetsItsReplyUnknownIsLoggedAsInfoAndAnsweredBySendType(ByVal sendType As clsSMS.SMSSendType, ByVal replies As String)
+        FreshStart()
+        Dim settings As New clsSMS() With {.SendType = sendType}
+        AddPrice()
+        Start()
+        Receive("COM1", "111", "PRICE")
+        Receive("COM1", "111", "no such thing")
+        Assert.True(WaitFor(Function() main.lvwInfoMonitor.Items.Count = 1))
+        Settle()
+        Assert.Equal(replies, String.Join("|", Sent("COM1")))
+        Assert.Equal("no such thing", main.lvwInfoMonitor.Items(0).SubItems(2).Text)
+        Assert.Equal(2, Query("SELECT * FROM tblSMSdata WHERE MessageType = 1").Rows.Count)
+        Assert.Equal(1, Query("SELECT * FROM tblSMSdata WHERE MessageType = 3 AND MessageText = 'no such thing'").Rows.Count)
+        Assert.Equal("2", main.sbpReceived.Text)
+    End Sub
+
+    <Theory>
+    <InlineData(True, "222", "Ten euro", 1)>
+    <InlineData(True, "333", "No credits left!", 2)>
+    <InlineData(False, "999", "User not registered!", 2)>
+    <InlineData(False, "333", "Authorization failure!", 2)>
+    Public Sub CreditsAndAuthorisationDecideTheReply(ByVal credits As Boolean, ByVal phone As String, ByVal reply As String, ByVal creditsLeft As Integer)
+        FreshStart()
+        Dim settings As New clsSMS() With {.CreditsRequired = credits, .AuthorizationRequired = Not credits}
+        AddPrice()
+        Exec("INSERT INTO tblSMSTelNo (TelNo, Authorized, Credits) VALUES ('222', 1, 2), ('333', 0, 0)")
+        Start()
+        Receive("COM1", phone, "price")
+        Assert.True(WaitFor(Function() Sent("COM1").Count = 1))
+        Assert.Equal(phone & ": " & Prefix & reply, Sent("COM1")(0))
+        Assert.Equal(creditsLeft, CInt(Query("SELECT Credits FROM tblSMSTelNo WHERE TelNo = '222'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub AdminAndUserCommandsChangeTheTablesWithoutReplyOtherTextsGetDataReplies()
+        FreshStart()
+        File.WriteAllText(Path.Combine(Folder, "Admins_list.txt"), "444" & vbCrLf)
+        Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl").SetValue("Enabled", PrivateKey.Encrypt("True"))
+        Exec("INSERT INTO tblAdminControl (SmsStartText, Action) VALUES ('RSADD', 0), ('PNADD', 3)")
+        Exec("INSERT INTO tblUsersControl (SmsStartText, Action) VALUES ('JOIN', 0)")
+        AddPrice()
+        Start()
+        Using t As Timer = AnswerDialogs(Sub(f)
+                                             Dim users As frmUserCtrl = TryCast(f, frmUserCtrl)
+                                             If users Is Nothing Then Return
+                                             users.chkEnabled.Checked = True
+                                             users.btnSave.PerformClick()
+                                         End Sub)
+            main.btnUserControl.PerformClick()
+        End Using
+        Receive("COM1", "444", "RSADD <Menu><Soup of the day>")
+        Receive("COM1", "444", "PNADD <555><Ann>")
+        Receive("COM1", "666", "join <Bob>")
+        Receive("COM1", "444", "RSADD")
+        Receive("COM1", "444", "Opening hours")
+        Assert.True(WaitFor(Function() Sent("COM1").Count = 2))
+        Settle()
+        Assert.Equal("444: " & Prefix & "Data Not found!|444: " & Prefix & "9 to 5", String.Join("|", Sent("COM1")))
+        Assert.Equal("Soup of the day", Query("SELECT SMSSend FROM tblSMSRS WHERE SMSRecieve = 'Menu'").Rows(0)(0))
+        Assert.Equal("555 Ann|666 Bob", String.Join("|", Query("SELECT TelNo || ' ' || Name FROM tblSMSTelNo ORDER BY TelNo").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+        Assert.Equal("2", main.sbpAdmin.Text)
+        Assert.Equal("1", main.sbpUser.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ParkedMessagesWaitForTheTimerAndTheMenusEmptyQueueCountersAndMonitors()
+        FreshStart()
+        Dim settings As New clsSMS() With {.Parking = True}
+        AddPrice()
+        Start()
+        main.tNotSentSms.Interval = 60000
+        Receive("COM1", "110", "price")
+        Assert.True(WaitFor(Function() main.sbpParked.Text = "1"))
+        main.mnuParkedSMSDel.PerformClick()
+        Assert.Equal("0", main.sbpParked.Text)
+        Receive("COM1", "111", "price")
+        Receive("COM1", "112", "opening hours")
+        Assert.True(WaitFor(Function() main.sbpParked.Text = "2"))
+        Settle()
+        Assert.Empty(Sent("COM1"))
+        main.tNotSentSms.Interval = 100
+        Assert.True(WaitFor(Function() Sent("COM1").Count = 2))
+        Assert.Equal("111: " & Prefix & "Ten euro|112: " & Prefix & "9 to 5", String.Join("|", Sent("COM1")))
+        Assert.Equal("0", main.sbpParked.Text)
+
+        main.mnuResetCounterReceived.PerformClick()
+        Assert.Equal("0|2", main.sbpReceived.Text & "|" & main.sbpSent.Text)
+        main.mnuResetCounterAll.PerformClick()
+        Assert.Equal("0", main.sbpSent.Text)
+        Dim rows As Integer = main.lvwServerMonitor.Items.Count
+        main.lvwServerMonitor.Items(0).Selected = True
+        main.mnuServerRemoveSel.PerformClick()
+        Assert.Equal(rows - 1, main.lvwServerMonitor.Items.Count)
+        main.mnuAppRemoveAll.PerformClick()
+        Assert.Empty(main.lvwAppMessages.Items)
+    End Sub
+
+    <Fact>
+    Public Sub ReadFromPhoneAnswersTheMessagesInMemoryAndDeletesThem()
+        FreshStart()
+        AddPrice()
+        ClearModem("COM1")
+        Receive("COM1", "111", "price")
+        main = StartServer("COM1")
+        Settle()
+        Assert.Empty(Sent("COM1"))
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.LinklblReReadPhoneSms, {New LinkLabelLinkClickedEventArgs(Nothing)})
+        Assert.Equal("111: " & Prefix & "Ten euro", String.Join("|", Sent("COM1")))
+        Assert.Empty(Directory.GetFiles(ModemDir("COM1", "Inbox")))
+    End Sub
+
+    <Fact>
+    Public Sub DueScheduledMessagesAreSentAsTheyStandOrLookedUpAndRemoved()
+        FreshStart()
+        Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Timer").SetValue("Enabled", PrivateKey.Encrypt("True"))
+        AddPrice()
+        Exec("INSERT INTO tblSMSTimer (DateTime, PhoneNumber, SmsText, SendOriginalText) VALUES (@p0, '111', 'Hello', 0), (@p1, '112', 'price', 1), (@p2, '113', 'Later', 0)",
+             Date.Now.AddMinutes(-2), Date.Now.AddMinutes(-1), Date.Now.AddHours(1))
+        Start()
+        Assert.True(WaitFor(Function() Sent("COM1").Count = 2))
+        Assert.Equal("111: " & Prefix & "Hello|112: " & Prefix & "Ten euro", String.Join("|", Sent("COM1")))
+        Assert.Equal("Later", Query("SELECT SmsText FROM tblSMSTimer").Rows.Cast(Of DataRow)().Single()(0))
+    End Sub
+
+End Class
