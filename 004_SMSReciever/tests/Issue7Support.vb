@@ -103,11 +103,16 @@ Public Module Issue7Support
                                     Case "USER", "PASS", "NOOP", "RSET" : w.WriteLine("+OK")
                                     Case "STAT" : w.WriteLine("+OK " & Messages.Count & " " & Messages.Sum(Function(m) m.Length))
                                     Case "LIST", "UIDL"
-                                        w.WriteLine("+OK")
-                                        For i As Integer = 1 To Messages.Count
-                                            w.WriteLine(i & " " & If(cmd(0).ToUpperInvariant() = "LIST", Messages(i - 1).Length.ToString(), "m" & i))
-                                        Next
-                                        w.WriteLine(".")
+                                        Dim item As Func(Of Integer, String) = Function(i) i & " " & If(cmd(0).ToUpperInvariant() = "LIST", Messages(i - 1).Length.ToString(), "m" & i)
+                                        If cmd.Length > 1 Then
+                                            w.WriteLine("+OK " & item(CInt(cmd(1))))
+                                        Else
+                                            w.WriteLine("+OK")
+                                            For i As Integer = 1 To Messages.Count
+                                                w.WriteLine(item(i))
+                                            Next
+                                            w.WriteLine(".")
+                                        End If
                                     Case "RETR"
                                         w.WriteLine("+OK")
                                         For Each l As String In Messages(CInt(cmd(1)) - 1).Replace(vbCrLf, vbLf).Split(CChar(vbLf))

@@ -3,16 +3,20 @@
 Public Class ReceiveRulesTests
     Implements IDisposable
 
+    Private Const Port As String = "COM17"
     Private main As frmSMSReciever
 
-    Private Function Start(Optional ByVal port As String = "COM1") As frmSMSReciever
+    Private Function Start(Optional ByVal port As String = "COM17") As frmSMSReciever
         ClearModem(port)
         main = StartServer(port)
         Return main
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If main IsNot Nothing Then main.Close()
+        If main Is Nothing Then Return
+        CType(Field(main, "tMailCheck"), Timers.Timer).Interval = Integer.MaxValue ' let ticks already queued run out first
+        Settle(0.5)
+        main.Close()
         File.Delete(Path.Combine(Folder, "Admins_list.txt"))
     End Sub
 
@@ -29,11 +33,11 @@ Public Class ReceiveRulesTests
         Dim settings As New clsSMS() With {.SendType = sendType}
         AddPrice()
         Start()
-        Receive("COM1", "111", "PRICE")
-        Receive("COM1", "111", "no such thing")
+        Receive(Port, "111", "PRICE")
+        Receive(Port, "111", "no such thing")
         Assert.True(WaitFor(Function() main.lvwInfoMonitor.Items.Count = 1))
         Settle()
-        Assert.Equal(replies, String.Join("|", Sent("COM1")))
+        Assert.Equal(replies, String.Join("|", Sent(Port)))
         Assert.Equal("no such thing", main.lvwInfoMonitor.Items(0).SubItems(2).Text)
         Assert.Equal(2, Query("SELECT * FROM tblSMSdata WHERE MessageType = 1").Rows.Count)
         Assert.Equal(1, Query("SELECT * FROM tblSMSdata WHERE MessageType = 3 AND MessageText = 'no such thing'").Rows.Count)
@@ -51,9 +55,9 @@ Public Class ReceiveRulesTests
         AddPrice()
         Exec("INSERT INTO tblSMSTelNo (TelNo, Authorized, Credits) VALUES ('222', 1, 2), ('333', 0, 0)")
         Start()
-        Receive("COM1", phone, "price")
-        Assert.True(WaitFor(Function() Sent("COM1").Count = 1))
-        Assert.Equal(phone & ": " & Prefix & reply, Sent("COM1")(0))
+        Receive(Port, phone, "price")
+        Assert.True(WaitFor(Function() Sent(Port).Count = 1))
+        Assert.Equal(phone & ": " & Prefix & reply, Sent(Port)(0))
         Assert.Equal(creditsLeft, CInt(Query("SELECT Credits FROM tblSMSTelNo WHERE TelNo = '222'").Rows(0)(0)))
     End Sub
 
@@ -74,14 +78,14 @@ Public Class ReceiveRulesTests
                                          End Sub)
             main.btnUserControl.PerformClick()
         End Using
-        Receive("COM1", "444", "RSADD <Menu><Soup of the day>")
-        Receive("COM1", "444", "PNADD <555><Ann>")
-        Receive("COM1", "666", "join <Bob>")
-        Receive("COM1", "444", "RSADD")
-        Receive("COM1", "444", "Opening hours")
-        Assert.True(WaitFor(Function() Sent("COM1").Count = 2))
+        Receive(Port, "444", "RSADD <Menu><Soup of the day>")
+        Receive(Port, "444", "PNADD <555><Ann>")
+        Receive(Port, "666", "join <Bob>")
+        Receive(Port, "444", "RSADD")
+        Receive(Port, "444", "Opening hours")
+        Assert.True(WaitFor(Function() Sent(Port).Count = 2))
         Settle()
-        Assert.Equal("444: " & Prefix & "Data Not found!|444: " & Prefix & "9 to 5", String.Join("|", Sent("COM1")))
+        Assert.Equal("444: " & Prefix & "Data Not found!|444: " & Prefix & "9 to 5", String.Join("|", Sent(Port)))
         Assert.Equal("Soup of the day", Query("SELECT SMSSend FROM tblSMSRS WHERE SMSRecieve = 'Menu'").Rows(0)(0))
         Assert.Equal("555 Ann|666 Bob", String.Join("|", Query("SELECT TelNo || ' ' || Name FROM tblSMSTelNo ORDER BY TelNo").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
         Assert.Equal("2", main.sbpAdmin.Text)
@@ -95,18 +99,18 @@ Public Class ReceiveRulesTests
         AddPrice()
         Start()
         main.tNotSentSms.Interval = 60000
-        Receive("COM1", "110", "price")
+        Receive(Port, "110", "price")
         Assert.True(WaitFor(Function() main.sbpParked.Text = "1"))
         main.mnuParkedSMSDel.PerformClick()
         Assert.Equal("0", main.sbpParked.Text)
-        Receive("COM1", "111", "price")
-        Receive("COM1", "112", "opening hours")
+        Receive(Port, "111", "price")
+        Receive(Port, "112", "opening hours")
         Assert.True(WaitFor(Function() main.sbpParked.Text = "2"))
         Settle()
-        Assert.Empty(Sent("COM1"))
+        Assert.Empty(Sent(Port))
         main.tNotSentSms.Interval = 100
-        Assert.True(WaitFor(Function() Sent("COM1").Count = 2))
-        Assert.Equal("111: " & Prefix & "Ten euro|112: " & Prefix & "9 to 5", String.Join("|", Sent("COM1")))
+        Assert.True(WaitFor(Function() Sent(Port).Count = 2))
+        Assert.Equal("111: " & Prefix & "Ten euro|112: " & Prefix & "9 to 5", String.Join("|", Sent(Port)))
         Assert.Equal("0", main.sbpParked.Text)
 
         main.mnuResetCounterReceived.PerformClick()
@@ -125,14 +129,14 @@ Public Class ReceiveRulesTests
     Public Sub ReadFromPhoneAnswersTheMessagesInMemoryAndDeletesThem()
         FreshStart()
         AddPrice()
-        ClearModem("COM1")
-        Receive("COM1", "111", "price")
-        main = StartServer("COM1")
+        ClearModem(Port)
+        Receive(Port, "111", "price")
+        main = StartServer(Port)
         Settle()
-        Assert.Empty(Sent("COM1"))
+        Assert.Empty(Sent(Port))
         GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.LinklblReReadPhoneSms, {New LinkLabelLinkClickedEventArgs(Nothing)})
-        Assert.Equal("111: " & Prefix & "Ten euro", String.Join("|", Sent("COM1")))
-        Assert.Empty(Directory.GetFiles(ModemDir("COM1", "Inbox")))
+        Assert.Equal("111: " & Prefix & "Ten euro", String.Join("|", Sent(Port)))
+        Assert.Empty(Directory.GetFiles(ModemDir(Port, "Inbox")))
     End Sub
 
     <Fact>
@@ -143,9 +147,42 @@ Public Class ReceiveRulesTests
         Exec("INSERT INTO tblSMSTimer (DateTime, PhoneNumber, SmsText, SendOriginalText) VALUES (@p0, '111', 'Hello', 0), (@p1, '112', 'price', 1), (@p2, '113', 'Later', 0)",
              Date.Now.AddMinutes(-2), Date.Now.AddMinutes(-1), Date.Now.AddHours(1))
         Start()
-        Assert.True(WaitFor(Function() Sent("COM1").Count = 2))
-        Assert.Equal("111: " & Prefix & "Hello|112: " & Prefix & "Ten euro", String.Join("|", Sent("COM1")))
+        Assert.True(WaitFor(Function() Sent(Port).Count = 2))
+        Assert.Equal("111: " & Prefix & "Hello|112: " & Prefix & "Ten euro", String.Join("|", Sent(Port)))
         Assert.Equal("Later", Query("SELECT SmsText FROM tblSMSTimer").Rows.Cast(Of DataRow)().Single()(0))
+    End Sub
+
+    <Theory>
+    <InlineData(False, "To: ann@example.com", "Ten euro")>
+    <InlineData(True, "To: boss@example.com", "Question:price")>
+    Public Sub EMailIsAnsweredOrForwardedAndAdminMailChangesTheTables(ByVal forwarding As Boolean, ByVal recipient As String, ByVal text As String)
+        FreshStart()
+        File.WriteAllText(Path.Combine(Folder, "Admins_list.txt"), "444" & vbCrLf)
+        Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl").SetValue("Enabled", PrivateKey.Encrypt("True"))
+        Exec("INSERT INTO tblAdminControl (SmsStartText, Action) VALUES ('RSADD', 0)")
+        Exec("INSERT INTO tblSMSTelNo (TelNo, Email) VALUES ('444', 'adm@example.com')")
+        AddPrice()
+        Using pop As New Pop3Server(), smtp As New SmtpServer()
+            pop.Messages.Add("From: Ann <ann@example.com>" & vbCrLf & "Subject: Question" & vbCrLf & vbCrLf & "price" & vbCrLf)
+            pop.Messages.Add("From: adm@example.com" & vbCrLf & "Subject: x" & vbCrLf & vbCrLf & "RSADD <Menu><Soup>" & vbCrLf)
+            Dim c1 As New clsConnection1() With {.MailPop3Port = pop.Port, .MailTimerCheck = 300}
+            Dim c2 As New clsConnection2() With {.MailSmtpServer = "127.0.0.1", .MailSmtpPort = smtp.Port, .MailFrom = "server@example.com", .MailForwarding = forwarding, .MailForwardAddress = "boss@example.com"}
+            main = New frmSMSReciever()
+            main.Show()
+            main.cboConnectionMode.SelectedIndex = 0
+            main.cboConn1WorkAs.SelectedIndex = 1
+            main.cboPop3ServerName.Text = "127.0.0.1"
+            main.txtPop3ServerUserName.Text = "server"
+            main.txtPop3ServerPassword.Text = "pw"
+            main.btnConnect.PerformClick()
+            Assert.True(WaitFor(Function() smtp.Messages.Count = 1))
+            Settle()
+            Assert.Equal(1, smtp.Messages.Count)
+            Assert.Contains(recipient, smtp.Messages(0))
+            Assert.Contains(Prefix & text, smtp.Messages(0))
+            Assert.Empty(pop.Messages)
+            Assert.Equal(1, Query("SELECT * FROM tblSMSRS WHERE SMSRecieve = 'Menu'").Rows.Count)
+        End Using
     End Sub
 
 End Class
