@@ -65,7 +65,7 @@ Partial Public Class frmSMSReciever
             If chkCreditsRequired.Checked Then
 #Region "Checking and charging for credits"
                 If dsTelNo.Tables(0).Rows.Count = 0 Then
-                    SmsResponseText = sMsgInfoText.UserNotRegistered
+                    Return sMsgInfoText.UserNotRegistered
                 Else
                     ' Credits is column 2 of the SELECT above; only a balance of exactly zero
                     ' stops the reply, and each answered request takes one credit through the

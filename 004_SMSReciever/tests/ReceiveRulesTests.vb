@@ -47,6 +47,7 @@ Public Class ReceiveRulesTests
     <Theory>
     <InlineData(True, "222", "Ten euro", 1)>
     <InlineData(True, "333", "No credits left!", 2)>
+    <InlineData(True, "999", "User not registered!", 2)>
     <InlineData(False, "999", "User not registered!", 2)>
     <InlineData(False, "333", "Authorization failure!", 2)>
     Public Sub CreditsAndAuthorisationDecideTheReply(ByVal credits As Boolean, ByVal phone As String, ByVal reply As String, ByVal creditsLeft As Integer)
