@@ -126,16 +126,19 @@ Public Class ReceiveRulesTests
         Assert.Empty(main.lvwAppMessages.Items)
     End Sub
 
-    <Fact>
-    Public Sub ReadFromPhoneAnswersTheMessagesInMemoryAndDeletesThem()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub ReadFromPhoneAnswersTheMessagesInMemoryAndDeletesThem(ByVal onConnect As Boolean)
         FreshStart()
+        Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options").SetValue("ReadSmsPhoneMemory", onConnect) ' as Options writes it
         AddPrice()
         ClearModem(Port)
         Receive(Port, "111", "price")
         main = StartServer(Port)
         Settle()
-        Assert.Empty(Sent(Port))
-        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.LinklblReReadPhoneSms, {New LinkLabelLinkClickedEventArgs(Nothing)})
+        Assert.Equal(onConnect, Sent(Port).Count = 1)
+        If Not onConnect Then GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.LinklblReReadPhoneSms, {New LinkLabelLinkClickedEventArgs(Nothing)})
         Assert.Equal("111: " & Prefix & "Ten euro", String.Join("|", Sent(Port)))
         Assert.Empty(Directory.GetFiles(ModemDir(Port, "Inbox")))
     End Sub
