@@ -427,8 +427,8 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                         Me.LinklblAtReadInfo.Enabled = True
                         Me.ProgressBar1.Value = 75
                         boolPhoneModeConnected = True
-                        ' Runs once this connect is done: after the connection is counted as open and the other
-                        ' settings are applied.
+                        ' Runs once this connect is done: after the connection is counted as open and
+                        ' the other settings are applied.
                         If Me.SMS.ReadSmsPhoneMemory Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.ReadSmsPhoneMemory))
 
                     End If
