@@ -351,6 +351,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
 
                     Me.WritteConnection1MailValues()
                     Try
+                        Me.WritteConnection1MailValues()
                         Me.eMailReceive = New Net.Mail.Pop3Client(Connection1.MailPop3Server, Connection1.MailPop3Port, _
                                                    Connection1.MailPop3UserName, Connection1.MailPop3Password)
                         With Me.eMailReceive
@@ -426,9 +427,9 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                         Me.LinklblAtReadInfo.Enabled = True
                         Me.ProgressBar1.Value = 75
                         boolPhoneModeConnected = True
-                        ' Runs last, after the connection is counted as open and the other
-                        ' settings are applied.
-                        If Me.SMS.ReadSmsPhoneMemory Then Me.ReadSmsPhoneMemory()
+                        ' Runs once this connect is done: after the connection is counted as open and
+                        ' the other settings are applied.
+                        If Me.SMS.ReadSmsPhoneMemory Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.ReadSmsPhoneMemory))
 
                     End If
             End Select
