@@ -351,7 +351,6 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
 
                     Me.WritteConnection1MailValues()
                     Try
-                        Me.WritteConnection1MailValues()
                         Me.eMailReceive = New Net.Mail.Pop3Client(Connection1.MailPop3Server, Connection1.MailPop3Port, _
                                                    Connection1.MailPop3UserName, Connection1.MailPop3Password)
                         With Me.eMailReceive

@@ -6,8 +6,6 @@ Imports System.Threading
 ' mail servers on 127.0.0.1 (POP3 mailbox to read from, SMTP to catch what the program sends).
 Public Module Issue7Support
 
-    Public Const Prefix As String = "C2012 LansaVik Co -"
-
     ''' <summary>Starts the main window with connection 1 as a GSM modem on port, receiving and sending.</summary>
     Public Function StartServer(ByVal port As String) As frmSMSReciever
         Dim main As New frmSMSReciever()
