@@ -3,51 +3,12 @@ Imports System.Net.Sockets
 Imports System.Threading
 
 ''' <summary>
-''' Servers on 127.0.0.1 for connection 2's e-mail and HTTP POST routes, each taking one request
-''' on a background thread, and the checks every sent message shares.
+''' A server on 127.0.0.1 for connection 2's HTTP POST route, taking one request on a background
+''' thread, and the checks every sent message shares.
 ''' </summary>
 Public Module Issue6Support
 
     Public Const Prefix As String = "C2012 LansaVik Co -"
-
-    ''' <summary>A tiny SMTP responder: takes one mail and hands back its DATA part.</summary>
-    Public Function StartSmtp(ByRef port As Integer) As Func(Of String)
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        port = CType(listener.LocalEndpoint, IPEndPoint).Port
-        Dim mail As String = Nothing
-        Dim done As New ManualResetEvent(False)
-        Dim serve As New Thread(Sub()
-                                    Using client As TcpClient = listener.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
-                                        Dim reader As New StreamReader(stream)
-                                        Dim writer As New StreamWriter(stream) With {.AutoFlush = True, .NewLine = vbCrLf}
-                                        writer.WriteLine("220 localhost")
-                                        Dim data As New Text.StringBuilder()
-                                        Dim line As String = reader.ReadLine()
-                                        Do Until line Is Nothing OrElse line.StartsWith("QUIT")
-                                            If line.StartsWith("DATA") Then
-                                                writer.WriteLine("354 go on")
-                                                line = reader.ReadLine()
-                                                Do Until line = "."
-                                                    data.AppendLine(line)
-                                                    line = reader.ReadLine()
-                                                Loop
-                                                mail = data.ToString()
-                                            End If
-                                            writer.WriteLine("250 OK")
-                                            line = reader.ReadLine()
-                                        Loop
-                                        writer.WriteLine("221 bye")
-                                    End Using
-                                    listener.Stop()
-                                    done.Set()
-                                End Sub) With {.IsBackground = True}
-        serve.Start()
-        Return Function()
-                   done.WaitOne(5000)
-                   Return mail
-               End Function
-    End Function
 
     ''' <summary>An HTTP listener answering one request with "OK"; hands back the request's URL.</summary>
     Public Function StartHttp(ByRef address As String) As Func(Of String)

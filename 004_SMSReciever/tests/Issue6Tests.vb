@@ -126,24 +126,24 @@ Public Class Issue6Tests
     <Fact>
     Public Sub Connection2EmailSends()
         FreshStart()
-        Dim port As Integer
-        Dim received As Func(Of String) = StartSmtp(port)
-        Dim settings As New clsConnection2()
-        settings.MailFrom = "shop@example.com"
-        settings.MailSmtpPort = port
-        Dim main As frmSMSReciever = Opened()
-        main.cboConn2WorkAs.SelectedIndex = 2
-        Assert.True(main.panMail2.Visible)
-        main.cboMailSmtpServer.Text = "127.0.0.1"
-        main.btnConnect2.PerformClick()
-        Assert.Equal("Opened connection2!", LastAppMessage(main))
+        Using smtp As New SmtpServer()
+            Dim settings As New clsConnection2()
+            settings.MailFrom = "shop@example.com"
+            settings.MailSmtpPort = smtp.Port
+            Dim main As frmSMSReciever = Opened()
+            main.cboConn2WorkAs.SelectedIndex = 2
+            Assert.True(main.panMail2.Visible)
+            main.cboMailSmtpServer.Text = "127.0.0.1"
+            main.btnConnect2.PerformClick()
+            Assert.Equal("Opened connection2!", LastAppMessage(main))
 
-        SendFromWindow(main, "friend@example.com", "Order ready")
-        Dim mail As String = received()
-        Assert.Contains("friend@example.com", mail)
-        Assert.Contains(Prefix & "Order ready", mail)
-        AssertSent(main, "Order ready")
-        main.Close()
+            SendFromWindow(main, "friend@example.com", "Order ready")
+            Dim mail As String = smtp.Messages.Single()
+            Assert.Contains("friend@example.com", mail)
+            Assert.Contains(Prefix & "Order ready", mail)
+            AssertSent(main, "Order ready")
+            main.Close()
+        End Using
     End Sub
 
     <Fact>
