@@ -94,7 +94,7 @@ Public Class DatabaseConnection
         Catch
             ' This fallback is used only when the key cannot be opened or read. The stored value
             ' is returned as-is, even when it is absent.
-            Return "SELECT SMSRecieve AS Receive,SMSSend AS Send FROM tblSMSRS ORDER BY index"
+            Return "SELECT SMSRecieve AS Receive,SMSSend AS Send FROM tblSMSRS"
         End Try
     End Function
 

@@ -43,7 +43,7 @@ Public Class frmCredits
         Try
             ' OpenSubKey returns Nothing when the key is missing, so GetValue throws and the catch
             ' falls back to EUR.
-            objRegKey = objRegKey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
+            objRegKey = objRegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim objVal As Object = objRegKey.GetValue("Currency symbol")
             If objVal IsNot Nothing Then
                 lblCurrency1.Text = objVal
@@ -61,7 +61,7 @@ Public Class frmCredits
     Private Sub ReadCreditCost()
         Dim objRegKey As RegistryKey = Registry.LocalMachine
         Try
-            objRegKey = objRegKey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
+            objRegKey = objRegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim objVal As Object = objRegKey.GetValue("Credit cost")
             If objVal IsNot Nothing Then
                 ' This label text is the price used both for the total and for the stored purchase

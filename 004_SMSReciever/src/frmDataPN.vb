@@ -39,7 +39,7 @@ Public Class frmDataPN
 
         Try
             ' ## Main title ## '
-            strRootKey_name = strRootKey_name.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Reports")
+            strRootKey_name = strRootKey_name.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             strRegistry = "Main title"
             objRegVal = strRootKey_name.GetValue(strRegistry)
 
@@ -54,7 +54,7 @@ Public Class frmDataPN
 
         Try
             ' ## Phone book title ## '
-            strRootKey_company = strRootKey_company.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Reports")
+            strRootKey_company = strRootKey_company.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             strRegistry = "Phone book title"
             objRegVal = strRootKey_company.GetValue(strRegistry)
 

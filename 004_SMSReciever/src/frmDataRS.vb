@@ -35,7 +35,7 @@ Public Class frmDataRS
         ' missing key makes OpenSubKey return Nothing, and GetValue then throws into the Catch.
         Try
             'Reading registry "Main Title" - subkey of registry "Reports" - 
-            RegLocMacKey = RegLocMacKey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Reports")
+            RegLocMacKey = RegLocMacKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             Dim sMainTitle As Object = RegLocMacKey.GetValue("Main title")
             ' A missing value compares equal to "" in this late-bound comparison, so a missing or
             ' empty title falls back to the default.
@@ -51,7 +51,7 @@ Public Class frmDataRS
 
         Try
             'Reading registry "Receive Send Title" - subkey of registry "Reports" - 
-            RegLocMacKey2 = RegLocMacKey2.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Reports")
+            RegLocMacKey2 = RegLocMacKey2.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             Dim sReceiveSendTitle As Object = RegLocMacKey2.GetValue("Receive Send title")
             If sReceiveSendTitle <> "" Then
                 'Takes string

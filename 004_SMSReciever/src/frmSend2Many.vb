@@ -418,8 +418,8 @@ Public Class frmSend2Many
 
                 End If
 SkipLoop:
-                If chkAuthorized.Checked Then
-                    myDataSet.Tables(0).Rows(y)(3) = rbSelect.Checked
+                If chkAuthorized.Checked AndAlso CBool(myDataSet.Tables(0).Rows(y)(3)) Then
+                    lvwSMSPN.Items(y).Checked = rbSelect.Checked
                 End If
 
             Next
