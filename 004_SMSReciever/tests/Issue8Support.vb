@@ -1,4 +1,3 @@
-Imports Mono.Data.Sqlite
 
 Public Module Issue8Support
 
@@ -12,18 +11,6 @@ Public Module Issue8Support
         Dim choice = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes"), buttons.First(Function(b) b.Text.Replace("&", "") = "OK"))
         Answered.Add(f.Text)
         choice.PerformClick()
-    End Sub
-
-    Public Sub Exec(ByVal sql As String, ParamArray values As Object())
-        Using cn As New SqliteConnection("Data Source=" & Db & ";FailIfMissing=True")
-            cn.Open()
-            Using cmd As New SqliteCommand(sql, cn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
     End Sub
 
     ''' <summary>Raises a control's KeyUp (or ColumnClick) as a key press or a header click would.</summary>
