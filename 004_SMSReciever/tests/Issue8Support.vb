@@ -1,4 +1,3 @@
-
 Public Module Issue8Support
 
     ''' <summary>Captions of the message boxes answered, in order.</summary>
