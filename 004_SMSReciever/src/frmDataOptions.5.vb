@@ -261,9 +261,6 @@ Partial Public Class frmDataOptions
         ' form from closing.
         On Error Resume Next
 
-        Connection1 = Nothing
-        Connection2 = Nothing
-
         sqlConn.Close()
 
         dsLogo = Nothing
