@@ -26,9 +26,9 @@ Public Module Issue9Support
         GetType(Control).GetMethod("OnKeyUp", Hidden).Invoke(target, {New KeyEventArgs(key)})
     End Sub
 
-    ''' <summary>Raises Click on a control that has no PerformClick (a link label).</summary>
-    Public Sub Click(ByVal target As Control)
-        GetType(Control).GetMethod("OnClick", Hidden).Invoke(target, {EventArgs.Empty})
+    ''' <summary>Raises an event of a control the way Windows does (Click of a link label, SizeChanged of a minimised window).</summary>
+    Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(method, Hidden).Invoke(target, {e})
     End Sub
 
     ''' <summary>A control of a form by its name (the admin and user control windows share names).</summary>

@@ -144,4 +144,213 @@ Public Class Issue9Tests
         main.Close()
     End Sub
 
+    Private Shared ReadOnly Tables As String() = {
+        "tblSMSTelNo", "tblSMSTelNoGroup", "tblSMSRS", "tblSMSdata", "tblAdminControl", "tblUsersControl",
+        "tblSMSTimer", "tblPresetSMS", "tblCreditsTrans", "tblLogos"}
+
+    ''' <summary>A table's rows as text, in a fixed order, without the autonumbers.</summary>
+    Private Shared Function Dump(ByVal table As String) As String
+        Dim rows As DataTable = Query("SELECT * FROM " & table)
+        Dim lines = rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", rows.Columns.Cast(Of DataColumn)().
+            Where(Function(c) c.ColumnName <> "index" AndAlso c.ColumnName <> "ID").Select(Function(c) Convert.ToString(r(c), Globalization.CultureInfo.InvariantCulture))))
+        Return String.Join(vbLf, lines.OrderBy(Function(l) l, StringComparer.Ordinal))
+    End Function
+
+    Private Shared Sub Seed()
+        Query("INSERT INTO tblSMSTelNo VALUES ('+3851','Ana',2,1,0,'ana@x.hr',5,'01-111'), ('+3852','Bob',0,0,1,'',0,'')")
+        Query("INSERT INTO tblSMSTelNoGroup VALUES (2,'VIP')")
+        Query("INSERT INTO tblSMSRS (SMSRecieve,SMSSend) VALUES ('PRICE','10 EUR'), ('OPEN','9-17')")
+        Query("INSERT INTO tblSMSdata (MessageDateTime,MessageType,MessageFromTo,MessageText) VALUES ('01.02.2026 10:00:00',1,'+3851','PRICE')")
+        Query("INSERT INTO tblAdminControl VALUES ('NEWPN',3)")
+        Query("INSERT INTO tblUsersControl VALUES ('DELPN',3)")
+        Query("INSERT INTO tblSMSTimer VALUES (@p0,'+3852','Hi',0)", New Date(2030, 1, 2, 10, 0, 0))
+        Query("INSERT INTO tblPresetSMS (Message) VALUES ('Hello')")
+        Query("INSERT INTO tblCreditsTrans (PhoneNumber,DateTime,Credits,Price) VALUES ('+3851','01.02.2026 10:00:00','5','2')")
+    End Sub
+
+    <Fact>
+    Public Sub ExportDeleteImportAsTextAndXmlThenBackupDeleteRestore()
+        FreshStart()
+        If Directory.Exists(DataDir) Then Directory.Delete(DataDir, True)
+        Seed()
+        Dim before As String() = Tables.Select(AddressOf Dump).ToArray()
+        Dim messages As New List(Of String)
+        Dim f As New frmDataImportExport()
+        f.Show()
+        Using t As Timer = Answer(messages)
+            f.chkIPhoneNumbers.Checked = True
+            f.chkIReceiveSend.Checked = True
+            f.rbExportText.Checked = True
+            f.txtExportFileName.Text = "t9"
+            f.btnExport.PerformClick()
+            f.rbExportXml.Checked = True
+            f.txtExportFileName.Text = "x9"
+            f.btnExport.PerformClick()
+            For Each kind As String In {".txt", ".xml"}
+                f.chkDPhoneNumbers.Checked = True
+                f.chkDReceiveSend.Checked = True
+                f.btnDeleteData.PerformClick()
+                Assert.Equal("", Dump("tblSMSTelNo") & Dump("tblSMSTelNoGroup") & Dump("tblSMSRS"))
+                For i As Integer = 0 To f.ListBoxImport.Items.Count - 1
+                    f.ListBoxImport.SetSelected(i, CStr(f.ListBoxImport.Items(i)).EndsWith(kind))
+                Next
+                Assert.Equal(3, f.ListBoxImport.SelectedItems.Count)
+                f.btnImport.PerformClick()
+                Assert.Equal(before.Take(3), Tables.Take(3).Select(AddressOf Dump))
+            Next
+
+            f.btnBackup.PerformClick()
+            f.btnDSelAll.PerformClick()
+            f.btnDeleteData.PerformClick()
+            Assert.Equal("", String.Concat(Tables.Take(9).Select(AddressOf Dump)))
+            f.btnRestore.PerformClick()
+        End Using
+        Assert.Equal(before, Tables.Select(AddressOf Dump))
+        Assert.Empty(messages.Where(Function(m) Not m.StartsWith("Are You sure")))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PasswordProtectionGuardsTheRestoreFromTheTray()
+        FreshStart()
+        Dim main As New frmSMSReciever()
+        main.Show()
+        Dim messages As New List(Of String)
+        Dim password As String = ""
+        Dim handled As New HashSet(Of Form)
+        Using t As Timer = Answer(messages, Sub(f)
+                                                Dim o As frmDataOptions = TryCast(f, frmDataOptions)
+                                                If o Is Nothing OrElse Not handled.Add(o) Then Return
+                                                o.chkPassProtection.Checked = True
+                                                o.txtUserName.Text = "boss"
+                                                o.txtPassword.Text = password
+                                                o.BeginInvoke(New Action(AddressOf o.btnSave.PerformClick))
+                                            End Sub)
+            main.btnDataOptions.PerformClick()
+            Assert.False(CBool(Field(main, "boolPasswordProtected")))
+            password = "s3cret"
+            main.btnDataOptions.PerformClick()
+        End Using
+        Assert.Contains(messages, Function(m) m.StartsWith("Input all needed informations!"))
+        Assert.True(CBool(Field(main, "boolPasswordProtected")))
+
+        ' In the tray, as SizeChanged leaves it on minimising (without a window manager here a
+        ' window cannot be minimised).
+        main.ShowInTaskbar = False
+        Run(main, "NotifyIcon1_MouseDown", main.NotifyIcon1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+        Assert.Null(main.NotifyIcon1.ContextMenuStrip)
+        For Each typed As String In {"wrong", "s3cret"}
+            Using t As Timer = AnswerDialogs(Sub(f)
+                                                 Dim p As frmPassword = CType(f, frmPassword)
+                                                 p.txtUserName.Text = "boss"
+                                                 p.txtPassword.Text = typed
+                                                 p.btnOK.PerformClick()
+                                             End Sub)
+                Run(main, "NotifyIcon1_DoubleClick", main.NotifyIcon1, EventArgs.Empty)
+            End Using
+            If typed = "wrong" Then
+                Assert.False(main.ShowInTaskbar)
+                Assert.Equal("Invalid user name or password!", main.lvwAppMessages.Items(0).SubItems(1).Text)
+            End If
+        Next
+        Assert.True(main.ShowInTaskbar)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TrayMenuAndFunctionKeysOpenTheWindows()
+        FreshStart()
+        Dim main As New frmSMSReciever()
+        main.Show()
+        main.ShowInTaskbar = False
+        main.mnuNShowMain.PerformClick()
+        Assert.True(main.ShowInTaskbar)
+
+        Dim opened As New List(Of String)
+        Using t As Timer = AnswerDialogs(Sub(f)
+                                             opened.Add(f.Name & If(TypeOf f Is frmAbout, " " & CType(f, frmAbout).lblRegister.Text, ""))
+                                             f.Close()
+                                         End Sub)
+            main.AboutToolStripMenuItem.PerformClick()
+            main.ImportExportToolStripMenuItem.PerformClick()
+            KeyUp(main, Keys.F3)
+            KeyUp(main, Keys.F6)
+        End Using
+        Assert.Equal({"frmAbout UNREGISTERED!", "frmDataImportExport", "frmDataPN", "frmDataOptions"}, opened)
+        main.mnuNExit.PerformClick()
+        Assert.True(main.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsStartTheCompactToolFromTheProgramFolder()
+        FreshStart()
+        Dim tool As String = Path.Combine(Folder, "Database Compact And Repair.exe")
+        Dim built As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "bin"))
+        File.Copy(Path.Combine(built, "Database Compact And Repair.exe"), tool, True)
+        Environment.SetEnvironmentVariable("MONO_PATH", built)
+        Dim started As Func(Of Process) = Function() Process.GetProcesses().FirstOrDefault(
+            Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(tool))
+        Dim messages As New List(Of String)
+        Dim options As New frmDataOptions()
+        options.Show()
+        options.TabControl1.SelectedTab = options.TabPage2
+        Dim compact As Process = Nothing
+        Try
+            Using t As Timer = Answer(messages)
+                Raise(options.LinklblCompactRepair, "OnClick", EventArgs.Empty)
+                options.btnStartImportWiz.PerformClick()
+            End Using
+            compact = started()
+            Assert.NotNull(compact)
+            Threading.Thread.Sleep(3000)
+            Assert.False(compact.HasExited)
+            Assert.Equal({"Start Compact/Repair Database?", "Start Data Import Wizzard?", "Database Importing Wizard can not start because of an error!"}, messages)
+        Finally
+            If compact IsNot Nothing AndAlso Not compact.HasExited Then compact.Kill()
+            options.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub KeysSaveAndDeleteAndRestoreWithoutBackupKeepsTheData()
+        FreshStart()
+        If Directory.Exists(DataDir) Then Directory.Delete(DataDir, True)
+        Query("INSERT INTO tblPresetSMS (Message) VALUES ('Hello')")
+        Dim messages As New List(Of String)
+        Using t As Timer = Answer(messages)
+            Dim options As New frmDataOptions()
+            options.Show()
+            options.txtDataNotFound.Text = "Saved by F7"
+            KeyUp(options, Keys.F7)
+            options.Close()
+            Assert.Equal("Saved by F7", Registry.LocalMachine.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS").GetValue("Data Not found"))
+
+            Dim admin As New frmAdminCtrl()
+            admin.Show()
+            admin.txtSmsStartText.Text = "K1"
+            admin.cboAction.SelectedIndex = 2
+            KeyUp(admin, Keys.F2)
+            Assert.Equal("K1|2", Dump("tblAdminControl"))
+            admin.lvwAdminCtrl.Items(0).Selected = True
+            KeyUp(admin, Keys.F3)
+            Assert.Equal("", Dump("tblAdminControl"))
+            admin.Close()
+
+            Dim data As New frmDataImportExport()
+            data.Show()
+            data.chkIPresetMsg.Checked = True
+            data.txtExportFileName.Text = "k9"
+            KeyUp(data.txtExportFileName, Keys.Enter)
+            Dim file As String = Path.Combine(DataDir, "k9_PSET.xml")
+            Assert.True(IO.File.Exists(file))
+            data.ListBoxImport.SelectedItem = "k9_PSET.xml"
+            KeyUp(data.ListBoxImport, Keys.Delete)
+            Assert.False(IO.File.Exists(file))
+            KeyUp(data, Keys.F6)
+            data.Close()
+        End Using
+        Assert.Equal("No backup files!", messages.Last())
+        Assert.Equal("Hello", Dump("tblPresetSMS"))
+    End Sub
+
 End Class
