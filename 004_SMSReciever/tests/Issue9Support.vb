@@ -21,9 +21,13 @@ Public Module Issue9Support
                              End Sub)
     End Function
 
-    ''' <summary>Raises KeyUp on a control (or a form) as a key press there does.</summary>
+    ''' <summary>
+    ''' A key released on a control, as Windows delivers it: the form sees it first when its
+    ''' KeyPreview is on, then the control.
+    ''' </summary>
     Public Sub KeyUp(ByVal target As Control, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyUp", Hidden).Invoke(target, {New KeyEventArgs(key)})
+        Dim m As Message = Message.Create(target.Handle, &H101, New IntPtr(CInt(key)), IntPtr.Zero)
+        GetType(Control).GetMethod("ProcessKeyMessage", Hidden).Invoke(target, {m})
     End Sub
 
     ''' <summary>Raises an event of a control the way Windows does (Click of a link label, SizeChanged of a minimised window).</summary>

@@ -273,8 +273,8 @@ Public Class Issue9Tests
                                          End Sub)
             main.AboutToolStripMenuItem.PerformClick()
             main.ImportExportToolStripMenuItem.PerformClick()
-            KeyUp(main, Keys.F3)
-            KeyUp(main, Keys.F6)
+            KeyUp(main.txtTekst, Keys.F3)
+            KeyUp(main.txtTekst, Keys.F6)
         End Using
         Assert.Equal({"frmAbout UNREGISTERED!", "frmDataImportExport", "frmDataPN", "frmDataOptions"}, opened)
         main.mnuNExit.PerformClick()
@@ -321,7 +321,7 @@ Public Class Issue9Tests
             Dim options As New frmDataOptions()
             options.Show()
             options.txtDataNotFound.Text = "Saved by F7"
-            KeyUp(options, Keys.F7)
+            KeyUp(options.txtDataNotFound, Keys.F7)
             options.Close()
             Assert.Equal("Saved by F7", Registry.LocalMachine.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS").GetValue("Data Not found"))
 
@@ -329,10 +329,10 @@ Public Class Issue9Tests
             admin.Show()
             admin.txtSmsStartText.Text = "K1"
             admin.cboAction.SelectedIndex = 2
-            KeyUp(admin, Keys.F2)
+            KeyUp(admin.txtSmsStartText, Keys.F2)
             Assert.Equal("K1|2", Dump("tblAdminControl"))
             admin.lvwAdminCtrl.Items(0).Selected = True
-            KeyUp(admin, Keys.F3)
+            KeyUp(admin.txtSmsStartText, Keys.F3)
             Assert.Equal("", Dump("tblAdminControl"))
             admin.Close()
 
@@ -346,7 +346,7 @@ Public Class Issue9Tests
             data.ListBoxImport.SelectedItem = "k9_PSET.xml"
             KeyUp(data.ListBoxImport, Keys.Delete)
             Assert.False(IO.File.Exists(file))
-            KeyUp(data, Keys.F6)
+            KeyUp(data.ListBoxImport, Keys.F6)
             data.Close()
         End Using
         Assert.Equal("No backup files!", messages.Last())
