@@ -120,7 +120,7 @@ Public Class Issue9Tests
         Dim timer As New frmTimer()
         timer.Show()
         Using t As Timer = Answer(messages)
-            For Each sms As String() In {New String() {"+3851", "first", "2030-01-02 10:00:00"}, New String() {"+3852", "second", "2030-01-03 11:30:00"}}
+            For Each sms As String() In {New String() {"+3851", "first", "2030-01-02 10:00:00.25"}, New String() {"+3852", "second", "2030-01-03 11:30:00"}}
                 timer.txtPhoneNumber.Text = sms(0)
                 timer.txtSmsText.Text = sms(1)
                 timer.dtpDateTime.Value = Date.Parse(sms(2))

@@ -45,7 +45,10 @@ Namespace Global.System.Data.OleDb
             Dim count As Integer
             Dim cmd As New SqliteCommand(JetSql.ToSqlite(CommandText, count), Connection.Sqlite)
             For i As Integer = 0 To count - 1
-                cmd.Parameters.AddWithValue("@p" & i, Parameters.Item(i).Value)
+                Dim value As Object = Parameters.Item(i).Value
+                ' A Jet Date/Time keeps whole seconds.
+                If TypeOf value Is Date Then value = CDate(value).AddTicks(-(CDate(value).Ticks Mod TimeSpan.TicksPerSecond))
+                cmd.Parameters.AddWithValue("@p" & i, value)
             Next
             Return cmd
         End Function
