@@ -30,11 +30,6 @@ Public Module Issue9Support
         GetType(Control).GetMethod("ProcessKeyMessage", Hidden).Invoke(target, {m})
     End Sub
 
-    ''' <summary>Raises an event of a control the way Windows does (Click of a link label, SizeChanged of a minimised window).</summary>
-    Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(method, Hidden).Invoke(target, {e})
-    End Sub
-
     ''' <summary>A control of a form by its name (the admin and user control windows share names).</summary>
     Public Function Ctl(Of T As Control)(ByVal f As Form, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True)(0), T)
