@@ -22,6 +22,7 @@ Public Class Issue9Tests
                                              o.nudMailPop3Port.Value = 995
                                              o.nudMailSmtpPort.Value = 587
                                              o.txtTitlePN.Text = "Customers"
+                                             o.cboKnownModemsSet.SelectedItem = "Nokia 6600"
                                              o.btnSave.PerformClick()
                                          End Sub)
             main.btnDataOptions.PerformClick()
@@ -37,6 +38,8 @@ Public Class Issue9Tests
         Assert.Equal(995D, again.nudMailPop3Port.Value)
         Assert.Equal(587D, again.nudMailSmtpPort.Value)
         Assert.Equal("Customers", again.txtTitlePN.Text)
+        Assert.Equal("Nokia 6600", again.cboKnownModemsSet.Text)
+        Assert.Equal("19200", again.cboBaudRate.Text)
         Using t As Timer = AnswerDialogs(Sub(f)
                                              Dim names As ComboBox = All(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
                                              If names Is Nothing Then Return
@@ -282,7 +285,7 @@ Public Class Issue9Tests
     End Sub
 
     <Fact>
-    Public Sub OptionsStartTheCompactToolFromTheProgramFolder()
+    Public Sub OptionsDatabaseTabStartsTheToolsFromTheProgramFolderAndSetsTheDefaultDatabase()
         FreshStart()
         Dim tool As String = Path.Combine(Folder, "Database Compact And Repair.exe")
         Dim built As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "bin"))
@@ -299,15 +302,19 @@ Public Class Issue9Tests
             Using t As Timer = Answer(messages)
                 Raise(options.LinklblCompactRepair, "OnClick", EventArgs.Empty)
                 options.btnStartImportWiz.PerformClick()
+                options.btnDefaultDatabase.PerformClick()
             End Using
             compact = started()
             Assert.NotNull(compact)
             Threading.Thread.Sleep(3000)
             Assert.False(compact.HasExited)
-            Assert.Equal({"Start Compact/Repair Database?", "Start Data Import Wizzard?", "Database Importing Wizard can not start because of an error!"}, messages)
+            Assert.Equal({"Start Compact/Repair Database?", "Start Data Import Wizzard?", "Database Importing Wizard can not start because of an error!", "Set internal database as active?"}, messages)
+            Assert.Equal(Folder & "\Database.mdb", New DatabaseConnection().Path)
         Finally
             If compact IsNot Nothing AndAlso Not compact.HasExited Then compact.Kill()
             options.Close()
+            Environment.SetEnvironmentVariable("MONO_PATH", Nothing)
+            File.Delete(tool)
         End Try
     End Sub
 
