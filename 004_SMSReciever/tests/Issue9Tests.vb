@@ -287,34 +287,38 @@ Public Class Issue9Tests
     <Fact>
     Public Sub OptionsDatabaseTabStartsTheToolsFromTheProgramFolderAndSetsTheDefaultDatabase()
         FreshStart()
-        Dim tool As String = Path.Combine(Folder, "Database Compact And Repair.exe")
+        Dim tools As String() = {Path.Combine(Folder, "Database Compact And Repair.exe"), Path.Combine(Folder, "Database Import Wizard.exe")}
         Dim built As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "bin"))
-        File.Copy(Path.Combine(built, "Database Compact And Repair.exe"), tool, True)
+        For Each tool As String In tools
+            File.Copy(Path.Combine(built, Path.GetFileName(tool)), tool, True)
+        Next
         Environment.SetEnvironmentVariable("MONO_PATH", built)
-        Dim started As Func(Of Process) = Function() Process.GetProcesses().FirstOrDefault(
+        Dim started As Func(Of String, Process) = Function(tool) Process.GetProcesses().FirstOrDefault(
             Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(tool))
         Dim messages As New List(Of String)
         Dim options As New frmDataOptions()
         options.Show()
         options.TabControl1.SelectedTab = options.TabPage2
-        Dim compact As Process = Nothing
+        Dim processes As Process() = {}
         Try
             Using t As Timer = Answer(messages)
                 Raise(options.LinklblCompactRepair, "OnClick", EventArgs.Empty)
                 options.btnStartImportWiz.PerformClick()
                 options.btnDefaultDatabase.PerformClick()
             End Using
-            compact = started()
-            Assert.NotNull(compact)
+            processes = tools.Select(started).ToArray()
+            Assert.DoesNotContain(Nothing, processes)
             Threading.Thread.Sleep(3000)
-            Assert.False(compact.HasExited)
-            Assert.Equal({"Start Compact/Repair Database?", "Start Data Import Wizzard?", "Database Importing Wizard can not start because of an error!", "Set internal database as active?"}, messages)
+            Assert.All(processes, Sub(p) Assert.False(p.HasExited))
+            Assert.Equal({"Start Compact/Repair Database?", "Start Data Import Wizzard?", "Set internal database as active?"}, messages)
             Assert.Equal(Folder & "\Database.mdb", New DatabaseConnection().Path)
         Finally
-            If compact IsNot Nothing AndAlso Not compact.HasExited Then compact.Kill()
+            For Each p As Process In processes.Where(Function(x) x IsNot Nothing AndAlso Not x.HasExited)
+                p.Kill()
+            Next
             options.Close()
             Environment.SetEnvironmentVariable("MONO_PATH", Nothing)
-            File.Delete(tool)
+            Array.ForEach(tools, AddressOf File.Delete)
         End Try
     End Sub
 
