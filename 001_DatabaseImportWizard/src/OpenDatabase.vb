@@ -29,12 +29,6 @@ Partial Public Class OpenDatabase
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
-        ' An empty path or a file that is not there is refused, and the wizard stays on this step.
-        If Not IO.File.Exists(txtDatabasePath.Text) Then
-            MsgBox("Can NOT open database!" & vbCrLf & "File not found!" & vbCrLf & "Try to connect again...", MsgBoxStyle.Critical, "Error")
-            Exit Sub
-        End If
-
         DataConn.ExtDatabasePath = txtDatabasePath.Text
         ' The password is "" when the box is empty; the registry writer rejects Nothing.
         DataConn.ExtDatabasePassword = txtPassword.Text

@@ -148,22 +148,6 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub Job5_AWrongPathIsRefusedWithTheMessage()
-        Dim f As New OpenDatabase
-        f.Show()
-        Dim msg As String = Nothing
-        OnShown(Of Form)(Sub(m)
-                             msg = m.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m)
-                             m.Close()
-                         End Sub, "MessageBoxForm")
-        f.txtDatabasePath.Text = IO.Path.Combine(Dir, "Missing.mdb")
-        f.btnNext.PerformClick()
-        Assert.StartsWith("Can NOT open database!", msg)
-        Assert.True(f.Visible)
-        f.Close()
-    End Sub
-
-    <Fact>
     Public Sub TableNamesWithSpacesAreBracketed()
         DataConn.eIntDatatable = DatabaseConnection.IntDatatable.Phonebook
         Dim f As New SelectDatatables

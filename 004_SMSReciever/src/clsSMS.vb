@@ -547,12 +547,13 @@ Public Class clsSMS
     End Sub
 
     ''' <summary>
-    ''' Refreshes only the two phone options. Other fields keep the values from construction even if
-    ''' the registry changed since.
+    ''' Refreshes only the two phone options and the mail forward address. Other fields keep the
+    ''' values from construction even if the registry changed since.
     ''' </summary>
     Public Sub ReReadValues()
         m_ReadSmsPhoneMemory = fReadReadSmsPhoneMemory()
         m_InternationalPhoneCode = fReadInternationalPhoneCode()
+        m_MailForwardAddress = fReadMailForwardAddress()
     End Sub
 
     ''' <summary>

@@ -261,6 +261,7 @@ Partial Public Class frmDataOptions
         ' form from closing.
         On Error Resume Next
 
+        ' Connection1 and Connection2 are kept: Mono raises the closing events as soon as Save sets DialogResult, before Save's Click saves them.
         sqlConn.Close()
 
         dsLogo = Nothing

@@ -270,7 +270,7 @@ Public Class frmDataPN
         txtName.Text = lvwSMSPN.Items.Item(i).SubItems.Item(3).Text
         txtEmail.Text = lvwSMSPN.Items.Item(i).SubItems.Item(4).Text
         txtFax.Text = lvwSMSPN.Items.Item(i).SubItems.Item(5).Text
-        cboGroup.Text = lvwSMSPN.Items.Item(i).SubItems.Item(6).Text
+        cboGroup.SelectedIndex = cboGroup.FindStringExact(lvwSMSPN.Items.Item(i).SubItems.Item(6).Text)
         chkAuthorized.Checked = CBool(lvwSMSPN.Items.Item(i).SubItems.Item(7).Text)
         chkSend2Meny.Checked = CBool(lvwSMSPN.Items.Item(i).SubItems.Item(8).Text)
         txtCredits.Text = lvwSMSPN.Items.Item(i).SubItems.Item(9).Text

@@ -14,7 +14,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
     ''' <summary>
     ''' The account and profile readers fall back to Connection1 and Connection2 values, so both
     ''' must exist before this runs. ReadRegSmtpServer runs after ReadRegPop3Server, so if both fall
-    ''' back, txtPop3ServerUserName ends up holding Connection2.MailFrom.
+    ''' back, txtPop3ServerUserName holds Connection2.MailFrom until Load refills it from Connection1.
     ''' </summary>
     Private Sub ReadAllReg()
         ReadRegStandardInfoSMS()
@@ -426,9 +426,6 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                         Me.LinklblAtReadInfo.Enabled = True
                         Me.ProgressBar1.Value = 75
                         boolPhoneModeConnected = True
-                        ' Runs once this connect is done: after the connection is counted as open and
-                        ' the other settings are applied.
-                        If Me.SMS.ReadSmsPhoneMemory Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.ReadSmsPhoneMemory))
 
                     End If
             End Select
@@ -441,6 +438,9 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                     ' started.
                     .tNotSentSms.Interval = 5000
                     .Connection1.Connected = True
+                    ' Runs last, after the connection is counted as open and the other
+                    ' settings are applied.
+                    If Me.SMS.ReadSmsPhoneMemory Then Me.ReadSmsPhoneMemory()
                     ' These stay locked while connected so the mode and port that PhoneDisconnect
                     ' relies on cannot change.
                     .cboConn1WorkAs.Enabled = False
