@@ -6,7 +6,8 @@ Public Class WizardTests
     Implements IDisposable
     Shared ReadOnly Dir As String = AppDomain.CurrentDomain.BaseDirectory
     Shared ReadOnly Ext As String = IO.Path.Combine(Dir, "Ext.mdb")
-    Shared ReadOnly Local As String = IO.Path.Combine(Dir, "Database.mdb")
+    ' Finish opens <StartupPath>\Database.mdb; under the test host StartupPath is the SDK's folder.
+    Shared ReadOnly Local As String = IO.Path.Combine(Application.StartupPath, "Database.mdb")
 
     Shared Sub New()
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", IO.Path.Combine(IO.Path.GetTempPath(), "reg001-" & Guid.NewGuid().ToString("N")))
@@ -129,9 +130,6 @@ Public Class WizardTests
         DataConn.PNConnectionString = "SELECT [Phone Numbers].Number,Contacts.First,'','',0,True,False,3 FROM (Contacts INNER JOIN [Phone Numbers] ON Contacts.ID = [Phone Numbers].CID)"
         DataConn.RSConnectionString = "SELECT Keyword,Answer FROM Replies"
         Dim f As New Finish
-        ' Finish writes into <StartupPath>\Database.mdb; under the test host StartupPath is the SDK's folder, so the same file name here.
-        Dim fld = GetType(Finish).GetField("sqlConn", BindingFlags.NonPublic Or BindingFlags.Instance)
-        fld.SetValue(f, Activator.CreateInstance(fld.FieldType, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Local))
         f.Show()
         f.btnAcceptPN.PerformClick()
         f.btnAcceptRS.PerformClick()
