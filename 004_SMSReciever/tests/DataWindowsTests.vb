@@ -1,5 +1,6 @@
+' Data windows: phone book, credits, receive/send pairs, message log, reports, preset messages, send to many.
 <Collection("Program")>
-Public Class Issue8Tests
+Public Class DataWindowsTests
 
     Private Shared Sub AddContact(ByVal pn As frmDataPN, ByVal phone As String, ByVal name As String, ByVal group As String)
         pn.txtPhoneNo.Text = phone
@@ -15,14 +16,13 @@ Public Class Issue8Tests
     <Fact>
     Public Sub PhoneBookAddsChangesFiltersAndDeletesContactsAndGroups()
         FreshStart()
-        Answered.Clear()
         Dim pn As New frmDataPN()
         pn.Show()
         For Each g In {"Friends", "Work"}
             pn.txtGroup.Text = g
             pn.btnAddGroup.PerformClick()
         Next
-        Using t As Timer = AnswerDialogs(AddressOf AnswerYes)
+        Using t As Timer = AnswerMessages()
             AddContact(pn, "111", "Ann", "Friends")
             AddContact(pn, "222", "Bob", "Work")
             AddContact(pn, "333", "Cid", "Work")
@@ -42,7 +42,7 @@ Public Class Issue8Tests
             pn.lvwSMSPN.Items(0).Selected = True
             Raise(pn, "OnKeyUp", New KeyEventArgs(Keys.F3))
         End Using
-        Assert.Equal(5, Answered.Count)   ' three adds, the change and the delete: none for the empty number
+        Assert.Equal(5, Captions.Count)   ' three adds, the change and the delete: none for the empty number
         Dim rows = Query("SELECT TelNo, Name, [Group], Authorized FROM tblSMSTelNo ORDER BY TelNo")
         Assert.Equal({"222|Bobby|2|True", "333|Cid|2|False"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
 
@@ -61,7 +61,7 @@ Public Class Issue8Tests
     Public Sub PhoneBookCreditsFilterTakesEachSign()
         FreshStart()
         For Each c In {0, 5, 10}
-            Exec("INSERT INTO tblSMSTelNo (TelNo, Name, [Group], Authorized, SMS2Meny, Credits) VALUES (@p0, 'x', 0, 0, 0, @p0)", c)
+            Query("INSERT INTO tblSMSTelNo (TelNo, Name, [Group], Authorized, SMS2Meny, Credits) VALUES (@p0, 'x', 0, 0, 0, @p0)", c)
         Next
         Dim pn As New frmDataPN()
         pn.Show()
@@ -81,7 +81,7 @@ Public Class Issue8Tests
                         o.nudCreditCost.Value = 0.25D
                         o.txtCurrency.Text = "NOK"
                     End Sub)
-        Exec("INSERT INTO tblSMSTelNo (TelNo, Name, [Group], Authorized, SMS2Meny, Credits) VALUES ('111', 'Ann', 0, 0, 0, 2)")
+        Query("INSERT INTO tblSMSTelNo (TelNo, Name, [Group], Authorized, SMS2Meny, Credits) VALUES ('111', 'Ann', 0, 0, 0, 2)")
         Dim pn As New frmDataPN()
         pn.Show()
         Dim shown As New List(Of String)
@@ -109,10 +109,9 @@ Public Class Issue8Tests
     <Fact>
     Public Sub ReceiverSenderAddsChangesFiltersAndDeletesPairs()
         FreshStart()
-        Answered.Clear()
         Dim rs As New frmDataRS()
         rs.Show()
-        Using t As Timer = AnswerDialogs(AddressOf AnswerYes)
+        Using t As Timer = AnswerMessages()
             For Each pair In {"PRICE|Price is 10", "OPEN|Open 8-16"}
                 rs.txtRecieve.Text = pair.Split("|"c)(0)
                 rs.txtSend.Text = pair.Split("|"c)(1)
@@ -129,7 +128,7 @@ Public Class Issue8Tests
             rs.lvwSMSRS.Items(0).Selected = True
             rs.btnDelete.PerformClick()
         End Using
-        Assert.Equal({"Msg Add", "Msg Add", "Error", "Msg Change", "Msg Delete"}, Answered)
+        Assert.Equal({"Msg Add", "Msg Add", "Error", "Msg Change", "Msg Delete"}, Captions)
         Assert.Equal({"PRICE", "Price is 12"}, Query("SELECT SMSRecieve, SMSSend FROM tblSMSRS").Rows(0).ItemArray)
         Assert.Equal(1, rs.lvwSMSRS.Items.Count)
         rs.Close()
@@ -157,13 +156,12 @@ Public Class Issue8Tests
     <Fact>
     Public Sub MessageLogFiltersByTypeDateAndPhoneAndDeletesWithTheDeleteKey()
         FreshStart()
-        Answered.Clear()
         Dim today As Date = Date.Now
         Dim thisYear As New Date(today.Year, If(today.Month = 1, 2, 1), 10, 9, 0, 0)
         Dim lastYear As Date = today.AddYears(-1)
         For Each entry In {Tuple.Create(today, 2, "111", "alpha"), Tuple.Create(thisYear, 1, "222", "beta"), Tuple.Create(lastYear, 1, "333", "gamma")}
-            Exec("INSERT INTO tblSMSdata (MessageDateTime, MessageType, MessageFromTo, MessageText) VALUES (@p0, @p1, @p2, @p3)",
-                 entry.Item1.ToString("dd.MM.yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture), entry.Item2, entry.Item3, entry.Item4)
+            Query("INSERT INTO tblSMSdata (MessageDateTime, MessageType, MessageFromTo, MessageText) VALUES (@p0, @p1, @p2, @p3)",
+                  entry.Item1.ToString("dd.MM.yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture), entry.Item2, entry.Item3, entry.Item4)
         Next
         Dim log As New frmDataSMS()
         log.Show()
@@ -186,10 +184,10 @@ Public Class Issue8Tests
         log.txtSMSphone.Text = ""
         shown(0, 0)
         log.lvwSMSdata.Items(2).Selected = True
-        Using t As Timer = AnswerDialogs(AddressOf AnswerYes)
+        Using t As Timer = AnswerMessages()
             Raise(log.lvwSMSdata, "OnKeyUp", New KeyEventArgs(Keys.Delete))
         End Using
-        Assert.Equal({"Delete log"}, Answered)
+        Assert.Equal({"Delete log"}, Captions)
         Assert.Equal("alpha,beta", String.Join(",", Column(log.lvwSMSdata, 4)))
         Assert.Equal(2L, Query("SELECT COUNT(*) FROM tblSMSdata").Rows(0)(0))
         log.Close()
@@ -237,10 +235,9 @@ Public Class Issue8Tests
     <Fact>
     Public Sub PresetMessagesAddTwoDeleteOneAndReturnTheChosenOne()
         FreshStart()
-        Answered.Clear()
         Dim preset As New frmPresetSMS()
         preset.Show()
-        Using t As Timer = AnswerDialogs(AddressOf AnswerYes)
+        Using t As Timer = AnswerMessages()
             For Each message In {"", "Hello", "Bye"}
                 preset.txtMsg.Text = message
                 preset.btnAdd.PerformClick()
@@ -248,7 +245,7 @@ Public Class Issue8Tests
             preset.lvwPresetSMS.Items(0).Selected = True
             preset.btnDelete.PerformClick()
         End Using
-        Assert.Equal({"Msg Add", "Msg Add", "Msg Delete"}, Answered)
+        Assert.Equal({"Msg Add", "Msg Add", "Msg Delete"}, Captions)
         Assert.Equal("Bye", Query("SELECT Message FROM tblPresetSMS").Rows.Cast(Of DataRow).Single()(0))
         preset.lvwPresetSMS.Items(0).Selected = True
         Raise(preset.lvwPresetSMS, "OnDoubleClick", EventArgs.Empty)
@@ -257,8 +254,8 @@ Public Class Issue8Tests
     End Sub
 
     Private Shared Sub AddGroupOfThree()
-        Exec("INSERT INTO tblSMSTelNoGroup ([index], [Group]) VALUES (1, 'Friends'), (2, 'Work')")
-        Exec("INSERT INTO tblSMSTelNo (TelNo, Name, [Group], Authorized, SMS2Meny, Credits) VALUES ('111', 'Ann', 1, 1, 1, 0), ('222', 'Bob', 2, 0, 0, 0), ('333', 'Cid', 2, 1, 0, 0)")
+        Query("INSERT INTO tblSMSTelNoGroup ([index], [Group]) VALUES (1, 'Friends'), (2, 'Work')")
+        Query("INSERT INTO tblSMSTelNo (TelNo, Name, [Group], Authorized, SMS2Meny, Credits) VALUES ('111', 'Ann', 1, 1, 1, 0), ('222', 'Bob', 2, 0, 0, 0), ('333', 'Cid', 2, 1, 0, 0)")
     End Sub
 
     <Fact>
@@ -274,16 +271,15 @@ Public Class Issue8Tests
         main.cboPort1.Text = "COM1"
         main.btnConnect.PerformClick()
         main.txtTekst.Text = "Sale today"
-        Using t As Timer = AnswerDialogs(Sub(f)
-                                             AnswerYes(f)
-                                             Dim choose As frmSend2Many = TryCast(f, frmSend2Many)
-                                             If choose Is Nothing Then Return
-                                             choose.btnSMSPNSelNone.PerformClick()
-                                             choose.cboGroup.SelectedIndex = 2
-                                             choose.btnMultiSelect.PerformClick()
-                                             choose.btnAdd.PerformClick()
-                                             choose.btnOK.PerformClick()
-                                         End Sub)
+        Using t As Timer = AnswerMessages(Sub(f)
+                                              Dim choose As frmSend2Many = TryCast(f, frmSend2Many)
+                                              If choose Is Nothing Then Return
+                                              choose.btnSMSPNSelNone.PerformClick()
+                                              choose.cboGroup.SelectedIndex = 2
+                                              choose.btnMultiSelect.PerformClick()
+                                              choose.btnAdd.PerformClick()
+                                              choose.btnOK.PerformClick()
+                                          End Sub)
             main.btnSendSMS2Meny.PerformClick()
         End Using
         main.Close()

@@ -1,6 +1,6 @@
-' Issue 7: received SMS and e-mail answered by the rules, parking, commands, scheduled messages.
+' Receiving: SMS and e-mail answered by the rules, parking, commands, scheduled messages.
 <Collection("Program")>
-Public Class ReceiveRulesTests
+Public Class ReceivingTests
     Implements IDisposable
 
     Private Const Port As String = "COM17"
@@ -21,7 +21,7 @@ Public Class ReceiveRulesTests
     End Sub
 
     Private Shared Sub AddPrice()
-        Exec("INSERT INTO tblSMSRS (SMSRecieve, SMSSend) VALUES ('Price', 'Ten euro'), ('opening hours', '9 to 5')")
+        Query("INSERT INTO tblSMSRS (SMSRecieve, SMSSend) VALUES ('Price', 'Ten euro'), ('opening hours', '9 to 5')")
     End Sub
 
     <Theory>
@@ -54,7 +54,7 @@ Public Class ReceiveRulesTests
         FreshStart()
         Dim settings As New clsSMS() With {.CreditsRequired = credits, .AuthorizationRequired = Not credits}
         AddPrice()
-        Exec("INSERT INTO tblSMSTelNo (TelNo, Authorized, Credits) VALUES ('222', 1, 2), ('333', 0, 0)")
+        Query("INSERT INTO tblSMSTelNo (TelNo, Authorized, Credits) VALUES ('222', 1, 2), ('333', 0, 0)")
         Start()
         Receive(Port, phone, "price")
         Assert.True(WaitFor(Function() Sent(Port).Count = 1))
@@ -67,8 +67,8 @@ Public Class ReceiveRulesTests
         FreshStart()
         File.WriteAllText(Path.Combine(Folder, "Admins_list.txt"), "444" & vbCrLf)
         Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl").SetValue("Enabled", PrivateKey.Encrypt("True"))
-        Exec("INSERT INTO tblAdminControl (SmsStartText, Action) VALUES ('RSADD', 0), ('PNADD', 3)")
-        Exec("INSERT INTO tblUsersControl (SmsStartText, Action) VALUES ('JOIN', 0)")
+        Query("INSERT INTO tblAdminControl (SmsStartText, Action) VALUES ('RSADD', 0), ('PNADD', 3)")
+        Query("INSERT INTO tblUsersControl (SmsStartText, Action) VALUES ('JOIN', 0)")
         AddPrice()
         Start()
         Using t As Timer = AnswerDialogs(Sub(f)
@@ -138,7 +138,7 @@ Public Class ReceiveRulesTests
         main = StartServer(Port)
         Settle()
         Assert.Equal(onConnect, Sent(Port).Count = 1)
-        If Not onConnect Then GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.LinklblReReadPhoneSms, {New LinkLabelLinkClickedEventArgs(Nothing)})
+        If Not onConnect Then Raise(main.LinklblReReadPhoneSms, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
         Assert.Equal("111: " & Prefix & "Ten euro", String.Join("|", Sent(Port)))
         Assert.Empty(Directory.GetFiles(ModemDir(Port, "Inbox")))
     End Sub
@@ -148,8 +148,8 @@ Public Class ReceiveRulesTests
         FreshStart()
         Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Timer").SetValue("Enabled", PrivateKey.Encrypt("True"))
         AddPrice()
-        Exec("INSERT INTO tblSMSTimer (DateTime, PhoneNumber, SmsText, SendOriginalText) VALUES (@p0, '111', 'Hello', 0), (@p1, '112', 'price', 1), (@p2, '113', 'Later', 0)",
-             Date.Now.AddMinutes(-2), Date.Now.AddMinutes(-1), Date.Now.AddHours(1))
+        Query("INSERT INTO tblSMSTimer (DateTime, PhoneNumber, SmsText, SendOriginalText) VALUES (@p0, '111', 'Hello', 0), (@p1, '112', 'price', 1), (@p2, '113', 'Later', 0)",
+              Date.Now.AddMinutes(-2), Date.Now.AddMinutes(-1), Date.Now.AddHours(1))
         Start()
         Assert.True(WaitFor(Function() Sent(Port).Count = 2))
         Assert.Equal("111: " & Prefix & "Hello|112: " & Prefix & "Ten euro", String.Join("|", Sent(Port)))
@@ -163,8 +163,8 @@ Public Class ReceiveRulesTests
         FreshStart()
         File.WriteAllText(Path.Combine(Folder, "Admins_list.txt"), "444" & vbCrLf)
         Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl").SetValue("Enabled", PrivateKey.Encrypt("True"))
-        Exec("INSERT INTO tblAdminControl (SmsStartText, Action) VALUES ('RSADD', 0)")
-        Exec("INSERT INTO tblSMSTelNo (TelNo, Email) VALUES ('444', 'adm@example.com')")
+        Query("INSERT INTO tblAdminControl (SmsStartText, Action) VALUES ('RSADD', 0)")
+        Query("INSERT INTO tblSMSTelNo (TelNo, Email) VALUES ('444', 'adm@example.com')")
         AddPrice()
         Using pop As New Pop3Server(), smtp As New SmtpServer()
             pop.Messages.Add("From: Ann <ann@example.com>" & vbCrLf & "Subject: Question" & vbCrLf & vbCrLf & "price" & vbCrLf)

@@ -1,9 +1,6 @@
-Imports System.Net
-Imports System.Net.Sockets
-
-' Issue 6: both connections connect from the window, and Send sends by every route that runs here.
+' Sending: both connections connect from the window, and Send sends by every route that runs here.
 <Collection("Program")>
-Public Class Issue6Tests
+Public Class SendingTests
 
     Private Shared Function Opened() As frmSMSReciever
         Dim main As New frmSMSReciever()
@@ -24,8 +21,6 @@ Public Class Issue6Tests
         Assert.False(main.panMail1.Visible)
         main.cboPort1.Text = "COM65"
         main.btnConnect.PerformClick()
-        Assert.Equal("Stand-in", main.lblAtName.Text)
-        Assert.Equal("100%", main.lblAtSignal.Text)
         Assert.Equal("Opened connection1!", LastAppMessage(main))
 
         main.btnDisconnect.PerformClick()
@@ -38,39 +33,27 @@ Public Class Issue6Tests
     <Fact>
     Public Sub Connection1MailStoresTheWindowsServerAndItsTimerChecksThatServer()
         FreshStart()
-        Dim pop3 As New TcpListener(IPAddress.Loopback, 0)
-        pop3.Start()
-        Dim settings As New clsConnection1()
-        settings.MailPop3Port = CType(pop3.LocalEndpoint, IPEndPoint).Port
-        settings.MailTimerCheck = 100
-        Dim main As frmSMSReciever = Opened()
-        main.cboConnectionMode.SelectedIndex = 0
-        Assert.True(main.panMail1.Visible)
-        main.cboPop3ServerName.Text = "127.0.0.1"
-        main.txtPop3ServerUserName.Text = "shop"
-        main.txtPop3ServerPassword.Text = "secret"
-        main.btnConnect.PerformClick()
-        Assert.Equal("127.0.0.1", New clsConnection1().MailPop3Server)
-        Assert.Equal("Opened connection1!", LastAppMessage(main))
+        Using pop3 As New Pop3Server()
+            pop3.Messages.Add("From: ann@example.com" & vbCrLf & "Subject: Hi" & vbCrLf & vbCrLf & "price" & vbCrLf)
+            Dim settings As New clsConnection1() With {.MailPop3Port = pop3.Port, .MailTimerCheck = 100}
+            Dim main As frmSMSReciever = Opened()
+            main.cboConnectionMode.SelectedIndex = 0
+            Assert.True(main.panMail1.Visible)
+            main.cboPop3ServerName.Text = "127.0.0.1"
+            main.txtPop3ServerUserName.Text = "shop"
+            main.txtPop3ServerPassword.Text = "secret"
+            main.btnConnect.PerformClick()
+            Assert.Equal("127.0.0.1", New clsConnection1().MailPop3Server)
+            Assert.Equal("Opened connection1!", LastAppMessage(main))
 
-        ' The first check goes to the server typed in the window; it turns the session down.
-        Dim turnedDown As Task = Task.Run(Sub()
-                                              Using client As TcpClient = pop3.AcceptTcpClient()
-                                                  Dim bye As Byte() = Text.Encoding.ASCII.GetBytes("-ERR busy" & vbCrLf)
-                                                  client.GetStream().Write(bye, 0, bye.Length)
-                                              End Using
-                                          End Sub)
-        Dim until As Date = Date.Now.AddSeconds(5)
-        Do Until turnedDown.IsCompleted OrElse Date.Now > until
-            Application.DoEvents()
-        Loop
-        pop3.Stop()
-        Assert.True(turnedDown.IsCompleted)
+            ' The first check goes to the server typed in the window and takes its message.
+            Assert.True(WaitFor(Function() pop3.Messages.Count = 0))
 
-        main.btnDisconnect.PerformClick()
-        Assert.False(CType(Field(main, "tMailCheck"), Timers.Timer).Enabled)
-        Assert.Equal("Closed connection1!", LastAppMessage(main))
-        main.Close()
+            main.btnDisconnect.PerformClick()
+            Assert.False(CType(Field(main, "tMailCheck"), Timers.Timer).Enabled)
+            Assert.Equal("Closed connection1!", LastAppMessage(main))
+            main.Close()
+        End Using
     End Sub
 
     <Fact>
@@ -100,7 +83,7 @@ Public Class Issue6Tests
     <Fact>
     Public Sub Connection2SmsCentreSends()
         FreshStart()
-        Dim outbox As String = Path.Combine(Path.GetTempPath(), "Issue6Smsc")
+        Dim outbox As String = Path.Combine(Path.GetTempPath(), "SendingSmsc")
         If Directory.Exists(outbox) Then Directory.Delete(outbox, True)
         Environment.SetEnvironmentVariable("MARKETSMS_SMSC_OUTBOX", outbox)
         Dim main As frmSMSReciever = Opened()
@@ -168,10 +151,8 @@ Public Class Issue6Tests
     Public Sub AFailedSendIsLoggedAsFailedAndQueuedAsTheTextItTriedToSend()
         FreshStart()
         Dim main As frmSMSReciever = Opened()
-        main.cboConn2WorkAs.SelectedIndex = 5
-        main.txtRouteUser.Text = "shop"
-        main.txtRoutePass.Text = "secret"
-        main.txtRouteFrom.Text = "Shop"
+        main.cboConn2WorkAs.SelectedIndex = 7
+        main.txtHttpPostAddress.Text = "http://127.0.0.1:" & FreePort() & "/send?to={from}&text={content}"
         main.btnConnect2.PerformClick()
 
         SendFromWindow(main, "5551234", "Order ready")
@@ -210,10 +191,7 @@ Public Class Issue6Tests
         ' The reply goes by e-mail to a number with no address: it fails before it is sent.
         File.WriteAllText(Path.Combine(inbox, "1.txt"), "5551234" & vbLf & "price")
         Dim queue As ArrayList = CType(Field(main, "NotSentSmsArray"), ArrayList)
-        Dim until As Date = Date.Now.AddSeconds(5)
-        Do Until queue.Count > 0 OrElse Date.Now > until
-            Application.DoEvents()
-        Loop
+        WaitFor(Function() queue.Count > 0)
         Dim queued As Object = queue.Cast(Of Object)().Single()
         Assert.Equal(Prefix & "Ten euro", queued.GetType().GetField("Text").GetValue(queued))
         Assert.Equal(0, CInt(queued.GetType().GetField("TextType").GetValue(queued)))

@@ -1,7 +1,7 @@
-' Settings and maintenance windows (issue 9): options, admin and user control, message timer,
+' Settings and maintenance windows: options, admin and user control, message timer,
 ' import/export and backup, tray, password, about.
 <Collection("Program")>
-Public Class Issue9Tests
+Public Class SettingsWindowsTests
 
     Private ReadOnly DataDir As String = Path.Combine(Folder, "Data")
 
@@ -55,6 +55,7 @@ Public Class Issue9Tests
         Assert.Equal(New Byte() {1, 2, 3}, row(1))
         again.Close()
         main.Close()
+        File.Delete(logo)
     End Sub
 
     ''' <summary>Picks the word's row in the list as a user does (change and delete need it), then the action.</summary>
@@ -71,8 +72,7 @@ Public Class Issue9Tests
         FreshStart()
         Dim list As String = Path.Combine(Folder, "Admins_list.txt")
         File.Delete(list)
-        Dim messages As New List(Of String)
-        Using t As Timer = Answer(messages)
+        Using t As Timer = AnswerMessages()
             For Each f As Form In {CType(New frmAdminCtrl(), Form), New frmUserCtrl()}
                 f.Show()
                 Command(f, "NEWPN", 0, "btnAdd")
@@ -98,7 +98,7 @@ Public Class Issue9Tests
             Assert.Equal(1L, rows.Rows(0)(1))
         Next
         Assert.Equal({"+38591111"}, File.ReadAllLines(list))
-        Assert.Contains("Admin phone number already in list!", messages)
+        Assert.Contains("Admin phone number already in list!", Texts)
 
         Dim main As New frmSMSReciever()
         main.Show()
@@ -114,15 +114,15 @@ Public Class Issue9Tests
         Assert.True(CBool(Field(main, "boolAdminEnabled")))
         Assert.Equal({"+38591111"}, CType(Field(main, "alAdminPhones"), ArrayList).Cast(Of String)())
         main.Close()
+        File.Delete(list)
     End Sub
 
     <Fact>
     Public Sub MessageTimerAddsAndDeletesScheduledMessagesAndTheMainWindowStartsIt()
         FreshStart()
-        Dim messages As New List(Of String)
         Dim timer As New frmTimer()
         timer.Show()
-        Using t As Timer = Answer(messages)
+        Using t As Timer = AnswerMessages()
             For Each sms As String() In {New String() {"+3851", "first", "2030-01-02 10:00:00.25"}, New String() {"+3852", "second", "2030-01-03 11:30:00"}}
                 timer.txtPhoneNumber.Text = sms(0)
                 timer.txtSmsText.Text = sms(1)
@@ -177,10 +177,9 @@ Public Class Issue9Tests
         If Directory.Exists(DataDir) Then Directory.Delete(DataDir, True)
         Seed()
         Dim before As String() = Tables.Select(AddressOf Dump).ToArray()
-        Dim messages As New List(Of String)
         Dim f As New frmDataImportExport()
         f.Show()
-        Using t As Timer = Answer(messages)
+        Using t As Timer = AnswerMessages()
             f.chkIPhoneNumbers.Checked = True
             f.chkIReceiveSend.Checked = True
             f.rbExportText.Checked = True
@@ -209,7 +208,7 @@ Public Class Issue9Tests
             f.btnRestore.PerformClick()
         End Using
         Assert.Equal(before, Tables.Select(AddressOf Dump))
-        Assert.Empty(messages.Where(Function(m) Not m.StartsWith("Are You sure")))
+        Assert.Empty(Texts.Where(Function(m) Not m.StartsWith("Are You sure")))
         f.Close()
     End Sub
 
@@ -218,29 +217,28 @@ Public Class Issue9Tests
         FreshStart()
         Dim main As New frmSMSReciever()
         main.Show()
-        Dim messages As New List(Of String)
         Dim password As String = ""
         Dim handled As New HashSet(Of Form)
-        Using t As Timer = Answer(messages, Sub(f)
-                                                Dim o As frmDataOptions = TryCast(f, frmDataOptions)
-                                                If o Is Nothing OrElse Not handled.Add(o) Then Return
-                                                o.chkPassProtection.Checked = True
-                                                o.txtUserName.Text = "boss"
-                                                o.txtPassword.Text = password
-                                                o.BeginInvoke(New Action(AddressOf o.btnSave.PerformClick))
-                                            End Sub)
+        Using t As Timer = AnswerMessages(Sub(f)
+                                              Dim o As frmDataOptions = TryCast(f, frmDataOptions)
+                                              If o Is Nothing OrElse Not handled.Add(o) Then Return
+                                              o.chkPassProtection.Checked = True
+                                              o.txtUserName.Text = "boss"
+                                              o.txtPassword.Text = password
+                                              o.BeginInvoke(New Action(AddressOf o.btnSave.PerformClick))
+                                          End Sub)
             main.btnDataOptions.PerformClick()
             Assert.False(CBool(Field(main, "boolPasswordProtected")))
             password = "s3cret"
             main.btnDataOptions.PerformClick()
         End Using
-        Assert.Contains(messages, Function(m) m.StartsWith("Input all needed informations!"))
+        Assert.Contains(Texts, Function(m) m.StartsWith("Input all needed informations!"))
         Assert.True(CBool(Field(main, "boolPasswordProtected")))
 
         ' In the tray, as SizeChanged leaves it on minimising (without a window manager here a
         ' window cannot be minimised).
         main.ShowInTaskbar = False
-        Run(main, "NotifyIcon1_MouseDown", main.NotifyIcon1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+        Raise(main, "NotifyIcon1_MouseDown", main.NotifyIcon1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
         Assert.Null(main.NotifyIcon1.ContextMenuStrip)
         For Each typed As String In {"wrong", "s3cret"}
             Using t As Timer = AnswerDialogs(Sub(f)
@@ -249,7 +247,7 @@ Public Class Issue9Tests
                                                  p.txtPassword.Text = typed
                                                  p.btnOK.PerformClick()
                                              End Sub)
-                Run(main, "NotifyIcon1_DoubleClick", main.NotifyIcon1, EventArgs.Empty)
+                Raise(main, "NotifyIcon1_DoubleClick", main.NotifyIcon1, EventArgs.Empty)
             End Using
             If typed = "wrong" Then
                 Assert.False(main.ShowInTaskbar)
@@ -295,13 +293,12 @@ Public Class Issue9Tests
         Environment.SetEnvironmentVariable("MONO_PATH", built)
         Dim started As Func(Of String, Process) = Function(tool) Process.GetProcesses().FirstOrDefault(
             Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(tool))
-        Dim messages As New List(Of String)
         Dim options As New frmDataOptions()
         options.Show()
         options.TabControl1.SelectedTab = options.TabPage2
         Dim processes As Process() = {}
         Try
-            Using t As Timer = Answer(messages)
+            Using t As Timer = AnswerMessages()
                 Raise(options.LinklblCompactRepair, "OnClick", EventArgs.Empty)
                 options.btnStartImportWiz.PerformClick()
                 options.btnDefaultDatabase.PerformClick()
@@ -310,7 +307,7 @@ Public Class Issue9Tests
             Assert.DoesNotContain(Nothing, processes)
             Threading.Thread.Sleep(3000)
             Assert.All(processes, Sub(p) Assert.False(p.HasExited))
-            Assert.Equal({"Start Compact/Repair Database?", "Start Data Import Wizzard?", "Set internal database as active?"}, messages)
+            Assert.Equal({"Start Compact/Repair Database?", "Start Data Import Wizzard?", "Set internal database as active?"}, Texts)
             Assert.Equal(Folder & "\Database.mdb", New DatabaseConnection().Path)
         Finally
             For Each p As Process In processes.Where(Function(x) x IsNot Nothing AndAlso Not x.HasExited)
@@ -327,8 +324,7 @@ Public Class Issue9Tests
         FreshStart()
         If Directory.Exists(DataDir) Then Directory.Delete(DataDir, True)
         Query("INSERT INTO tblPresetSMS (Message) VALUES ('Hello')")
-        Dim messages As New List(Of String)
-        Using t As Timer = Answer(messages)
+        Using t As Timer = AnswerMessages()
             Dim options As New frmDataOptions()
             options.Show()
             options.txtDataNotFound.Text = "Saved by F7"
@@ -360,7 +356,7 @@ Public Class Issue9Tests
             KeyUp(data.ListBoxImport, Keys.F6)
             data.Close()
         End Using
-        Assert.Equal("No backup files!", messages.Last())
+        Assert.Equal("No backup files!", Texts.Last())
         Assert.Equal("Hello", Dump("tblPresetSMS"))
     End Sub
 
