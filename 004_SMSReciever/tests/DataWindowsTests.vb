@@ -41,10 +41,18 @@ Public Class DataWindowsTests
             pn.btnRefresh.PerformClick()
             pn.lvwSMSPN.Items(0).Selected = True
             Raise(pn, "OnKeyUp", New KeyEventArgs(Keys.F3))
+
+            ' A contact with no group, chosen after one in a group, keeps no group when changed.
+            Query("INSERT INTO tblSMSTelNo (TelNo, Name, [Group]) VALUES ('444', 'Dee', 0)")
+            pn.btnRefresh.PerformClick()
+            pn.lvwSMSPN.Items(0).Selected = True
+            pn.lvwSMSPN.Items(2).Selected = True
+            pn.txtEmail.Text = "dee@example.com"
+            pn.btnChange.PerformClick()
         End Using
-        Assert.Equal(5, Captions.Count)   ' three adds, the change and the delete: none for the empty number
+        Assert.Equal(6, Captions.Count)   ' three adds, two changes and the delete: none for the empty number
         Dim rows = Query("SELECT TelNo, Name, [Group], Authorized FROM tblSMSTelNo ORDER BY TelNo")
-        Assert.Equal({"222|Bobby|2|True", "333|Cid|2|False"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+        Assert.Equal({"222|Bobby|2|True", "333|Cid|2|False", "444|Dee|0|False"}, rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
 
         pn.lstGroups.SelectedIndex = 1
         pn.btnDeleteGroup.PerformClick()

@@ -53,6 +53,10 @@ Public Class SendingTests
             Assert.False(CType(Field(main, "tMailCheck"), Timers.Timer).Enabled)
             Assert.Equal("Closed connection1!", LastAppMessage(main))
             main.Close()
+            ' Started again, the window shows the user name the connection was made with.
+            main = Opened()
+            Assert.Equal("shop", main.txtPop3ServerUserName.Text)
+            main.Close()
         End Using
     End Sub
 

@@ -23,12 +23,15 @@ Public Class SettingsWindowsTests
                                              o.nudMailSmtpPort.Value = 587
                                              o.txtTitlePN.Text = "Customers"
                                              o.cboKnownModemsSet.SelectedItem = "Nokia 6600"
+                                             o.chkMailForwarding.Checked = True
+                                             o.txtMailForwardAddress.Text = "boss@example.com"
                                              o.btnSave.PerformClick()
                                          End Sub)
             main.btnDataOptions.PerformClick()
         End Using
         Assert.Equal("No such code", InfoText(main, "DataNotFound"))
         Assert.Equal("Authorization failure!", InfoText(main, "AuthorizationFailure"))
+        Assert.Equal("boss@example.com", CType(Field(main, "SMS"), clsSMS).MailForwardAddress)
 
         Dim logo As String = Path.Combine(Folder, "logo9.png")
         File.WriteAllBytes(logo, {1, 2, 3})
@@ -223,6 +226,7 @@ Public Class SettingsWindowsTests
                                               Dim o As frmDataOptions = TryCast(f, frmDataOptions)
                                               If o Is Nothing OrElse Not handled.Add(o) Then Return
                                               o.chkPassProtection.Checked = True
+                                              o.chkMoveToTray.Checked = True
                                               o.txtUserName.Text = "boss"
                                               o.txtPassword.Text = password
                                               o.BeginInvoke(New Action(AddressOf o.btnSave.PerformClick))
@@ -235,9 +239,10 @@ Public Class SettingsWindowsTests
         Assert.Contains(Texts, Function(m) m.StartsWith("Input all needed informations!"))
         Assert.True(CBool(Field(main, "boolPasswordProtected")))
 
-        ' In the tray, as SizeChanged leaves it on minimising (without a window manager here a
-        ' window cannot be minimised).
-        main.ShowInTaskbar = False
+        ' Minimised (under the window manager), SizeChanged moves it to the tray.
+        main.cboPort1.Text = "COM9"
+        main.WindowState = FormWindowState.Minimized
+        Assert.True(WaitFor(Function() Not main.ShowInTaskbar))
         Raise(main, "NotifyIcon1_MouseDown", main.NotifyIcon1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
         Assert.Null(main.NotifyIcon1.ContextMenuStrip)
         For Each typed As String In {"wrong", "s3cret"}
@@ -254,7 +259,16 @@ Public Class SettingsWindowsTests
                 Assert.Equal("Invalid user name or password!", main.lvwAppMessages.Items(0).SubItems(1).Text)
             End If
         Next
+        ' Restored with the move-to-tray option saved, it stays restored and keeps what was typed.
+        Settle()
         Assert.True(main.ShowInTaskbar)
+        Assert.Equal("COM9", main.cboPort1.Text)
+        main.Close()
+
+        ' Started again with the option saved, it goes to the tray once shown.
+        main = New frmSMSReciever()
+        main.Show()
+        Assert.True(WaitFor(Function() Not main.ShowInTaskbar))
         main.Close()
     End Sub
 

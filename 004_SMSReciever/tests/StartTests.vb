@@ -6,9 +6,14 @@ Public Class StartTests
         FreshStart()
         Dim settings As New clsConnection2()
         settings.HttpPostAddress = "http://127.0.0.1:9/send?to=%to%"
+        Dim sms As New clsSMS() With {.Validity = 120}
         Dim main As New frmSMSReciever()
         main.Show()
         Assert.Equal("http://127.0.0.1:9/send?to=%to%", main.txtHttpPostAddress.Text)
+        Assert.Equal(120D, main.numValidity.Value)
+        ' An arrow click changes the value without a Click under Mono.
+        main.numValidity.Value = 100
+        Assert.Equal(100S, New clsSMS().Validity)
 
         Dim licence As String = Nothing
         Dim registerShown As Boolean
