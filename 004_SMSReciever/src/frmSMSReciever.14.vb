@@ -61,6 +61,7 @@ Partial Public Class frmSMSReciever
         cboAction.SelectedIndex = SMS.Action
         cboSendType.SelectedIndex = SMS.SendType
         numValidity.Value = SMS.Validity
+        ' Mono raises ValueChanged, not Click, for an arrow click; taken once the stored value shows.
         AddHandler numValidity.ValueChanged, AddressOf numValidity_Click
         chkAuthorizationRequired.Checked = SMS.AuthorizationRequired
         chkCreditsRequired.Checked = SMS.CreditsRequired
@@ -76,7 +77,8 @@ Partial Public Class frmSMSReciever
     End Sub
 
     ''' <summary>
-    ''' Moves to the tray once the window has been shown: the first time it is activated.
+    ''' Moves to the tray once the window has been shown: the first time it is activated (under Mono,
+    ''' Shown comes before the window manager has taken the window, and a minimise there is lost).
     ''' </summary>
     Private Sub frmSMSReciever_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         RemoveHandler Me.Activated, AddressOf frmSMSReciever_Activated
