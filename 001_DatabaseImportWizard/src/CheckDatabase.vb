@@ -8,9 +8,9 @@ Public Class CheckDatabase
     Dim dsPNtest As New DataSet
 
     Private Sub CheckDatabase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Any error skips only the failing statement, so a failed load can leave the list empty or
+        ' Any error stops the load and is reported, so a failed load can leave the list empty or
         ' partly filled.
-        On Error Resume Next
+        On Error GoTo LoadFailed
 
 
         'Maak verbinding met Database
@@ -40,17 +40,27 @@ Public Class CheckDatabase
                 .SubItems.Add(dsPNtest.Tables(0).Rows(i).Item(1).ToString)
                 .SubItems.Add(dsPNtest.Tables(0).Rows(i).Item(2).ToString)
                 .SubItems.Add(dsPNtest.Tables(0).Rows(i).Item(3).ToString)
-                ' A null here makes the conversion fail, so this sub-item is skipped and later
-                ' values shift one column left.
-                .SubItems.Add(CStr(CInt(dsPNtest.Tables(0).Rows(i).Item(4))))
+                ' A null here is shown as an empty sub-item, so later values keep their columns.
+                .SubItems.Add(IntText(dsPNtest.Tables(0).Rows(i).Item(4)))
                 .SubItems.Add(CStr(CBool(dsPNtest.Tables(0).Rows(i).Item(5))))
                 .SubItems.Add(CStr(CBool(dsPNtest.Tables(0).Rows(i).Item(6))))
-                .SubItems.Add(CStr(CInt(dsPNtest.Tables(0).Rows(i).Item(7))))
+                .SubItems.Add(IntText(dsPNtest.Tables(0).Rows(i).Item(7)))
             End With
         Next
         sqlConn.Close()
+        Exit Sub
 
+LoadFailed:
+        MsgBox("The list could not be loaded: " & Err.Description, MsgBoxStyle.Exclamation)
+        If Not sqlConn Is Nothing Then sqlConn.Close()
     End Sub
+
+    Private Function IntText(ByVal value As Object) As String
+        If IsDBNull(value) Then
+            Return ""
+        End If
+        Return CStr(CInt(value))
+    End Function
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
         Me.Close()
     End Sub
