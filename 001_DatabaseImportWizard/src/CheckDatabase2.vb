@@ -14,11 +14,11 @@ Public Class CheckDatabase2
     End Sub
 
     ''' <summary>
-    ''' Errors anywhere in the load skip to the next statement, so the list may be partly filled or
-    ''' empty.
+    ''' An error anywhere in the load stops it and is reported to the user, so the list may be partly
+    ''' filled or empty.
     ''' </summary>
     Private Sub CheckDatabase2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        On Error Resume Next
+        On Error GoTo LoadError
         'Connect to database
         If DataConn.ExtDatabasePassword = "" Then
             strConn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataConn.ExtDatabasePath & ";Mode=ReadWrite"
@@ -52,6 +52,10 @@ Public Class CheckDatabase2
         Next
 
         sqlConn.Close()
+        Exit Sub
+LoadError:
+        MsgBox("The list could not be loaded: " & Err.Description, MsgBoxStyle.Exclamation)
+        If sqlConn IsNot Nothing Then sqlConn.Close()
     End Sub
 
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
