@@ -69,6 +69,7 @@ Public Class DatabaseConnection
         oWriteReg = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\Import")
         ' SetValue rejects Nothing, so the path must be set before it is written.
         oWriteReg.SetValue("Path", Path)
+        oWriteReg.Close()
     End Sub
     Private Sub WritteRegExtDatabasePassword(ByVal Password As String)
         Dim oWriteReg As RegistryKey
@@ -81,16 +82,19 @@ Public Class DatabaseConnection
         Else
             oWriteReg.SetValue("Password", PrivateKey.Encrypt(Password))
         End If
+        oWriteReg.Close()
     End Sub
     Private Sub WritteRegExtDatabasePNConnectionString(ByVal ConnectionString As String)
         Dim oWriteReg As RegistryKey
         oWriteReg = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\Import")
         oWriteReg.SetValue("ExtPNConnectionString", ConnectionString)
+        oWriteReg.Close()
     End Sub
     Private Sub WritteRegExtDatabaseRSConnectionString(ByVal ConnectionString As String)
         Dim oWriteReg As RegistryKey
         oWriteReg = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\Import")
         oWriteReg.SetValue("ExtRSConnectionString", ConnectionString)
+        oWriteReg.Close()
     End Sub
     ''' <summary>
     ''' Path and password are saved together; the two queries are saved separately by
