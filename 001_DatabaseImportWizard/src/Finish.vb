@@ -75,12 +75,14 @@ Public Class Finish
         Dim sqlSelect As OleDbCommand
         Dim sqlUpdate As OleDbCommand
 
+        Try
         ' This runs the saved query, not the text box, so edits take effect only after "Writte
         ' string".
         sqlSelect = New OleDbCommand(DataConn.PNConnectionString, sqlConn2)
         sqlSelect.CommandType = CommandType.Text
 
         aPNtest.SelectCommand = sqlSelect
+        dsPNtest.Clear()
         aPNtest.Fill(dsPNtest)
 
         With pbPN
@@ -121,8 +123,10 @@ Public Class Finish
         Next
         pbPN.Visible = False
 
+        Finally
         sqlConn2.Close()
         sqlConn.Close()
+        End Try
     End Sub
 
     Private Sub chkRSConnString_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRSConnString.CheckedChanged
@@ -144,10 +148,12 @@ Public Class Finish
         Dim sqlSelect As OleDbCommand
         Dim sqlUpdate As OleDbCommand
 
+        Try
         sqlSelect = New OleDbCommand(DataConn.RSConnectionString, sqlConn2)
         sqlSelect.CommandType = CommandType.Text
 
         aRStest.SelectCommand = sqlSelect
+        dsRStest.Clear()
         aRStest.Fill(dsRStest)
 
         With pbRS
@@ -180,8 +186,10 @@ Public Class Finish
         DataConn.WritteRegConnRS()
         DataConn.WritteRegistryDatabaseConn()
 
+        Finally
         sqlConn2.Close()
         sqlConn.Close()
+        End Try
     End Sub
 
     Private Sub btnWrittePN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWrittePN.Click
