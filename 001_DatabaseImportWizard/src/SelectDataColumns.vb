@@ -19,6 +19,7 @@ Public Class SelectDataColumns
 
         sqlConn = New OleDbConnection(strConn)
         sqlConn.Open()
+        Try
 
 
         'get access database
@@ -49,8 +50,10 @@ Public Class SelectDataColumns
             Next
         Next
 
-        ' The connection here is used only to list the columns.
-        sqlConn.Close()
+        Finally
+            ' The connection here is used only to list the columns.
+            sqlConn.Close()
+        End Try
 
     End Sub
 
