@@ -16,6 +16,7 @@ Public Class SelectDataColumns2
         sqlConn = New OleDbConnection(strConn)
 
         sqlConn.Open()
+        Try
         For n As Integer = 0 To DataConn.ExtDatatableList.Count - 1
             Dim da As New OleDbDataAdapter
             Dim ds As New DataSet
@@ -41,7 +42,9 @@ Public Class SelectDataColumns2
                 cboCombo8.Items.Add(DataConn.ExtDatatableList.Item(n) & "." & ds.Tables.Item(0).Columns.Item(i).ColumnName)
             Next
         Next
-        sqlConn.Close()
+        Finally
+            sqlConn.Close()
+        End Try
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -143,6 +146,7 @@ Public Class SelectDataColumns2
         ' Anything shorter than 3 characters, such as the "''" placeholder, is replaced by the
         ' dropped column. Longer text gets the column appended with the delimiter between. For
         ' example, "''" then T.A then T.B gives "T.A + ',' + T.B".
+        If Not e.Data.GetDataPresent(DataFormats.Text) Then Exit Sub
         If txtReceive.Text.Length < 3 Then txtReceive.Text = e.Data.GetData(DataFormats.Text).ToString Else _
         txtReceive.Text = txtReceive.Text & " + '" & txtDelimiter.Text & "' + " & e.Data.GetData(DataFormats.Text).ToString
     End Sub
@@ -152,6 +156,7 @@ Public Class SelectDataColumns2
     End Sub
 
     Private Sub txtSend_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtSend.DragDrop
+        If Not e.Data.GetDataPresent(DataFormats.Text) Then Exit Sub
         If txtSend.Text.Length < 3 Then txtSend.Text = e.Data.GetData(DataFormats.Text).ToString Else _
         txtSend.Text = txtSend.Text & " + '" & txtDelimiter.Text & "' + " & e.Data.GetData(DataFormats.Text).ToString
     End Sub
