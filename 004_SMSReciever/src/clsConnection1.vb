@@ -399,6 +399,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("COM port")
+            RegKey.Close()
             ' With late binding, a missing value (Nothing) compares equal to "", so both an absent
             ' and an empty value fall back to COM1.
             If value <> "" Then
@@ -417,6 +418,7 @@ Public Class clsConnection1
         ' failure goes to the property setter's caller.
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("COM port", ComPort)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -428,6 +430,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Connection")
+            RegKey.Close()
             ' Nothing compares as zero here. So when the key exists but the value does not, this
             ' returns 0 (Internet), and only a missing key or a negative number gives ModemGSMAT.
             ' A positive number outside the enum, such as 5, is returned unchanged.
@@ -448,6 +451,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Connection", ConnectionMode)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -459,6 +463,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Connection1WorkAs")
+            RegKey.Close()
             ' Same rule as the connection mode: a missing value inside an existing key reads as 0
             ' (Receiver), and only a missing key or a negative value yields ReceiverSender.
             If value >= SMSConnWorkAs.Receiver Then
@@ -475,6 +480,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Connection1WorkAs", ConnectionWorkAs)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -489,6 +495,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim value
             value = RegKey.GetValue("Auto connect Conn1")
+            RegKey.Close()
             Return value
         Catch
             Return False
@@ -501,6 +508,7 @@ Public Class clsConnection1
         ' SetValue stores a Boolean as its text "True" or "False". The reader converts that text
         ' back.
         RegKey.SetValue("Auto connect Conn1", connect)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -511,6 +519,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         RegKey.SetValue("Pop3Server", Pop3Server)
+        RegKey.Close()
     End Sub
     Private Function fReadMailPop3Server() As String
         Dim RegKey As Microsoft.Win32.RegistryKey
@@ -519,6 +528,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim value
             value = RegKey.GetValue("Pop3Server")
+            RegKey.Close()
             If value <> "" Then
                 Return value
             Else
@@ -533,6 +543,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         RegKey.SetValue("Pop3Port", Pop3Port)
+        RegKey.Close()
     End Sub
     Private Function fReadMailPop3Port() As Integer
         Dim RegKey As Microsoft.Win32.RegistryKey
@@ -541,10 +552,10 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim value
             value = RegKey.GetValue("Pop3Port")
-            ' Nothing compares as zero, so a missing value inside an existing MailInfo key gives
-            ' port 0. 110 comes back only when the key is missing or the stored number is
-            ' negative.
-            If value >= 0 Then
+            RegKey.Close()
+            ' A missing value, a missing MailInfo key or a negative stored number gives port
+            ' 110.
+            If Not value Is Nothing AndAlso value >= 0 Then
                 Return value
             Else
                 Return 110
@@ -558,6 +569,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         RegKey.SetValue("Pop3UserName", Pop3UserName)
+        RegKey.Close()
     End Sub
     Private Function fReadMailPop3UserName() As String
         Dim RegKey As Microsoft.Win32.RegistryKey
@@ -566,6 +578,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim value
             value = RegKey.GetValue("Pop3UserName")
+            RegKey.Close()
             If value <> "" Then
                 Return value
             Else
@@ -582,6 +595,7 @@ Public Class clsConnection1
         ' Only the encrypted form is stored. The reader must decrypt it with the matching
         ' PrivateKey.Decrypt.
         RegKey.SetValue("Pop3Password", PrivateKey.Encrypt(Pop3Password))
+        RegKey.Close()
     End Sub
     Private Function fReadMailPop3Password() As String
         Dim RegKey As Microsoft.Win32.RegistryKey
@@ -590,6 +604,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim value
             value = RegKey.GetValue("Pop3Password")
+            RegKey.Close()
             ' A missing or empty value skips decryption and yields "". Anything Decrypt throws
             ' also ends in the Catch and yields "".
             If value <> "" Then
@@ -606,6 +621,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         RegKey.SetValue("ConnName", ConnName)
+        RegKey.Close()
     End Sub
     Private Function fReadMailConnName() As String
         Dim RegKey As Microsoft.Win32.RegistryKey
@@ -614,6 +630,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim value
             value = RegKey.GetValue("ConnName")
+            RegKey.Close()
             ' Only Nothing falls back. A stored empty string is returned as is.
             If Not value Is Nothing Then
                 Return value
@@ -629,6 +646,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         RegKey.SetValue("useSSL", useSSL)
+        RegKey.Close()
     End Sub
     Private Function fReadMailUseSSL() As Boolean
         Dim RegKey As Microsoft.Win32.RegistryKey
@@ -637,6 +655,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim value
             value = RegKey.GetValue("useSSL")
+            RegKey.Close()
             If Not value Is Nothing Then
                 Return value
             Else
@@ -656,6 +675,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("PhoneAutoDelete")
+            RegKey.Close()
             ' CType turns a missing value into False, yet a missing key gives True through the
             ' Catch. So the default depends on whether Connection1 exists.
             Return CType(value, Boolean)
@@ -668,6 +688,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("PhoneAutoDelete", [delete])
+        RegKey.Close()
     End Sub
 
     Private Function fReadConn1PhoneWaitTime() As Short
@@ -677,6 +698,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Phone connection wait time")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 10
             Else
@@ -694,6 +716,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Phone connection wait time", time)
+        RegKey.Close()
     End Sub
 
     Private Function fReadConn1PhoneTimerCheck() As Integer
@@ -703,6 +726,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Phone connection timer check")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 5000
             Else
@@ -717,6 +741,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Phone connection timer check", timer)
+        RegKey.Close()
     End Sub
 
     Private Function fReadConn1PhoneParkingTimer() As Integer
@@ -726,6 +751,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("SMS Parking timer")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 5000
             Else
@@ -740,6 +766,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("SMS Parking timer", timer)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -753,6 +780,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Mail timer check")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 60000
             Else
@@ -767,6 +795,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Mail timer check", timer)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -782,6 +811,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Baud Rate")
+            RegKey.Close()
             If value Is Nothing Then
                 Return "9600"
             Else
@@ -796,6 +826,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Baud Rate", rate)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -807,6 +838,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Data Bits")
+            RegKey.Close()
             If value Is Nothing Then
                 Return "8"
             Else
@@ -821,6 +853,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Data Bits", bits)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -836,6 +869,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Parity")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 0
             Else
@@ -850,6 +884,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Parity", parity)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -861,6 +896,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Stop Bits")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 0
             Else
@@ -875,6 +911,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Stop Bits", bits)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -886,6 +923,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Flow Control")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 1
             Else
@@ -900,6 +938,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Flow Control", flow)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -911,6 +950,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem PIN")
+            RegKey.Close()
             If value Is Nothing Then
                 Return ""
             Else
@@ -925,6 +965,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem PIN", pin)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -936,6 +977,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Send Delay")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 1000
             Else
@@ -950,6 +992,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Send Delay", delay)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -961,6 +1004,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Timeout")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 15000
             Else
@@ -975,6 +1019,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Timeout", timeout)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -986,6 +1031,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Preseted")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 0
             Else
@@ -1000,6 +1046,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Preseted", preseted)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -1011,6 +1058,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem connection timer check")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 5000
             Else
@@ -1025,6 +1073,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem connection timer check", check)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -1036,6 +1085,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Read Interval Timeout")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 100
             Else
@@ -1050,6 +1100,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Read Interval Timeout", timeout)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -1061,6 +1112,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem Init String")
+            RegKey.Close()
             ' Nothing compares equal to "", so a missing value and an empty one both return "".
             If value <> "" Then
                 Return value
@@ -1076,6 +1128,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem Init String", init)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -1087,6 +1140,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem message memory")
+            RegKey.Close()
             If value Is Nothing Then
                 Return 0
             Else
@@ -1102,6 +1156,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem message memory", mem)
+        RegKey.Close()
     End Sub
 #End Region
 
@@ -1113,6 +1168,7 @@ Public Class clsConnection1
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection1")
             Dim value
             value = RegKey.GetValue("Modem auto delete new message")
+            RegKey.Close()
             ' A missing value converts from Nothing to False, the same as the Catch default.
             Return value
         Catch
@@ -1124,6 +1180,7 @@ Public Class clsConnection1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection1")
         RegKey.SetValue("Modem auto delete new message", delete)
+        RegKey.Close()
     End Sub
 #End Region
 
