@@ -229,6 +229,7 @@ Public Class clsSMS
             ' against the enum members.
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS")
             Dim obj As Object = mkSMS.GetValue("Action")
+            mkSMS.Close()
             Dim SMSServer As SMSAction = obj
             Return SMSServer
         Catch
@@ -256,6 +257,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS")
         mkSMS.SetValue("Action", Action)
+        mkSMS.Close()
     End Sub
 
     Private Sub WritteSendType(ByVal SendType As Integer)
