@@ -35,6 +35,8 @@ Public Class frmAdminCtrl
         Catch
             'if we get error, it means that value doen't exist or access is denied
             cboAdminName.Text = ""
+        Finally
+            If Keys IsNot Nothing AndAlso Keys IsNot Registry.LocalMachine Then Keys.Close()
         End Try
     End Sub
     Private Sub WritteRegAdminPhoneNo()
@@ -42,7 +44,11 @@ Public Class frmAdminCtrl
         ' can be written.
         Dim Keys As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl")
 
-        Keys.SetValue("PhoneNo", PrivateKey.Encrypt(cboAdminName.Text))
+        Try
+            Keys.SetValue("PhoneNo", PrivateKey.Encrypt(cboAdminName.Text))
+        Finally
+            Keys.Close()
+        End Try
     End Sub
     Private Sub ReadRegEnableAdmin()
         Dim Keys As RegistryKey = Registry.LocalMachine
@@ -55,13 +61,19 @@ Public Class frmAdminCtrl
         Catch
             'if we get error, it means that value doen't exist or access is denied
             chkEnabled.Checked = False
+        Finally
+            If Keys IsNot Nothing AndAlso Keys IsNot Registry.LocalMachine Then Keys.Close()
         End Try
     End Sub
     Private Sub WritteRegEnableAdmin()
         Dim Keys As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl")
 
         'chkEnabled.Checked is boolean, so we need to convert it to String for SetValue function
-        Keys.SetValue("Enabled", PrivateKey.Encrypt(CStr(chkEnabled.Checked)))
+        Try
+            Keys.SetValue("Enabled", PrivateKey.Encrypt(CStr(chkEnabled.Checked)))
+        Finally
+            Keys.Close()
+        End Try
     End Sub
     Private Sub txtSmsStartText_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSmsStartText.KeyUp
         ' Enter moves focus from the start text to the action, then to Add, and then back to the
@@ -150,7 +162,7 @@ Public Class frmAdminCtrl
         Catch
             ErrorLogger("frmAdminControl_ReadServerList", Err)
         Finally
-            sr.Close()
+            If sr IsNot Nothing Then sr.Close()
         End Try
     End Sub
     Private Sub AddAdminToList(ByVal strAdminName As String)
@@ -211,8 +223,8 @@ Public Class frmAdminCtrl
         On Error Resume Next
         Dim intSelectedItem As Integer
 
-        ' The event also fires when a row is deselected. Then SelectedItems(0) raises an error
-        ' and, under Resume Next, intSelectedItem stays 0.
+        ' The event also fires when a row is deselected, and then there is no row to show.
+        If lvwAdminCtrl.SelectedItems.Count = 0 Then Exit Sub
         intSelectedItem = lvwAdminCtrl.SelectedItems(0).Index
         txtSmsStartText.Text = lvwAdminCtrl.Items(intSelectedItem).SubItems(0).Text
 
