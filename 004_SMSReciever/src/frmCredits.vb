@@ -55,6 +55,8 @@ Public Class frmCredits
         Catch
             lblCurrency1.Text = "EUR"
             lblCurrency2.Text = "EUR"
+        Finally
+            If objRegKey IsNot Nothing Then objRegKey.Close()
         End Try
     End Sub
 
@@ -72,6 +74,8 @@ Public Class frmCredits
             End If
         Catch
             lblCreditCost.Text = 0
+        Finally
+            If objRegKey IsNot Nothing Then objRegKey.Close()
         End Try
     End Sub
 
@@ -197,11 +201,13 @@ Public Class frmCredits
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim updateCreditsCommand, insertIntoTransCommand As OleDbCommand
+        Dim trans As OleDbTransaction = Nothing
         ' Does nothing when no number is chosen or the amount is zero.
         If cboUser.Text.Length = 0 Or nudCreditsAdd.Value = 0 Then Exit Sub
 
         Try
             sqlConn.Open()
+            trans = sqlConn.BeginTransaction()
         Catch
             ErrorLogger("frmCredits_cboUser_btnAdd_Click", Err)
         End Try
@@ -209,8 +215,13 @@ Public Class frmCredits
         updateCreditsCommand = New OleDbCommand("UPDATE tblSMSTelNo SET Credits = Credits + " & nudCreditsAdd.Value & " WHERE TelNo = ?", sqlConn)
         updateCreditsCommand.Parameters.AddWithValue("@TelNo", cboUser.Text)
         updateCreditsCommand.CommandType = Data.CommandType.Text
+        updateCreditsCommand.Transaction = trans
         Try
-            updateCreditsCommand.ExecuteNonQuery()
+            If updateCreditsCommand.ExecuteNonQuery() = 0 Then
+                trans.Rollback()
+                sqlConn.Close()
+                Return
+            End If
         Catch ex As Exception
             ' Returning here means no purchase row is written unless the balance update succeeded.
             updateCreditsCommand.Cancel()
@@ -227,10 +238,13 @@ Public Class frmCredits
         insertIntoTransCommand.Parameters.AddWithValue("@Credits", nudCreditsAdd.Value.ToString)
         insertIntoTransCommand.Parameters.AddWithValue("@Price", lblCreditCost.Text)
         insertIntoTransCommand.CommandType = Data.CommandType.Text
+        insertIntoTransCommand.Transaction = trans
         Try
             insertIntoTransCommand.ExecuteNonQuery()
+            trans.Commit()
         Catch ex As Exception
             insertIntoTransCommand.Cancel()
+            If trans IsNot Nothing Then trans.Rollback()
             sqlConn.Close()
             ErrorLogger("frmCredits_btnAdd_Click", Err)
             Return

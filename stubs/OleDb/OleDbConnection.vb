@@ -80,7 +80,7 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
-            Return Sqlite.BeginTransaction(isolationLevel)
+            Return New OleDbTransaction(Me, Sqlite.BeginTransaction(isolationLevel))
         End Function
 
         Protected Overrides Function CreateDbCommand() As DbCommand
@@ -122,6 +122,43 @@ Namespace Global.System.Data.OleDb
     ''' <summary>Stands in for System.Data.OleDb.OleDbSchemaGuid: the rowset GUIDs the code asks for.</summary>
     Public NotInheritable Class OleDbSchemaGuid
         Public Shared ReadOnly Tables As New Guid("c8b52229-5cf3-11ce-ade5-00aa0044773d")
+    End Class
+
+    ''' <summary>
+    ''' Stands in for System.Data.OleDb.OleDbTransaction: the SQLite transaction of the connection,
+    ''' which every command on that connection runs in until Commit or Rollback.
+    ''' </summary>
+    Public Class OleDbTransaction
+        Inherits DbTransaction
+
+        Private ReadOnly m_Connection As OleDbConnection
+        Private ReadOnly m_Sqlite As DbTransaction
+
+        Friend Sub New(connection As OleDbConnection, sqlite As DbTransaction)
+            m_Connection = connection
+            m_Sqlite = sqlite
+        End Sub
+
+        Public Overrides ReadOnly Property IsolationLevel As IsolationLevel
+            Get
+                Return m_Sqlite.IsolationLevel
+            End Get
+        End Property
+
+        Protected Overrides ReadOnly Property DbConnection As DbConnection
+            Get
+                Return m_Connection
+            End Get
+        End Property
+
+        Public Overrides Sub Commit()
+            m_Sqlite.Commit()
+        End Sub
+
+        Public Overrides Sub Rollback()
+            m_Sqlite.Rollback()
+        End Sub
+
     End Class
 
 End Namespace
