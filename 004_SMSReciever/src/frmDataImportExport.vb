@@ -584,6 +584,8 @@ Public Class frmDataImportExport
             ProgressBar1.Visible = False
         End If
 
+        SR.Close()
+
     End Sub
 
     Private Sub UpdatePhoneNumbersTXT(ByVal strTelNo As String, _
@@ -1768,7 +1770,7 @@ Public Class frmDataImportExport
                             chkDSmsTimer.Checked, _
                             chkDPresetMsg.Checked, _
                             chkDCreditsTrans.Checked, _
-                            False)
+                            chkDMisc.Checked)
                     ' The boxes are cleared after deleting, so a second click does not repeat the
                     ' deletion without a new choice.
                     chkDPhoneNumbers.Checked = False
@@ -1866,7 +1868,7 @@ Public Class frmDataImportExport
             While reader.Read
                 ' Every row writes to the same ReportsLogo.bmp path.
                 Dim writeStream As New FileStream(strAppDataDir & "\Backup\ReportsLogo.bmp", _
-                    FileMode.OpenOrCreate, FileAccess.Write)
+                    FileMode.Create, FileAccess.Write)
                 Dim outbw As New BinaryWriter(writeStream)
 
                 startIndex = 0
