@@ -91,6 +91,7 @@ Partial Public Class frmDataOptions
 		regInfoSms.SetValue("Authorization failure", txtAuthorizationFailure.Text)
 		regInfoSms.SetValue("No credits left", txtNoCreditsLeft.Text)
 		regInfoSms.SetValue("User not registered", txtUserNotRegistered.Text)
+		regInfoSms.Close()
 	End Sub
 	
 	Private Sub ReadRegStandardInfoSMS()
@@ -103,6 +104,7 @@ Partial Public Class frmDataOptions
 		Try
 			regInfoSms = regInfoSms.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 			valInfoSms = regInfoSms.GetValue("Data Not found")
+			regInfoSms.Close()
 			If valInfoSms <> "" Then
 				txtDataNotFound.Text = CStr(valInfoSms)
 			Else
@@ -115,6 +117,7 @@ Partial Public Class frmDataOptions
 		Try
 			regAuthFailure = regAuthFailure.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 			valAuthFailure = regAuthFailure.GetValue("Authorization failure")
+			regAuthFailure.Close()
 			If valAuthFailure <> "" Then
 				txtAuthorizationFailure.Text = CStr(valAuthFailure)
 			Else
@@ -127,6 +130,7 @@ Partial Public Class frmDataOptions
 		Try
 			regNoCreditsLeft = regNoCreditsLeft.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 			valNoCreditsLeft = regNoCreditsLeft.GetValue("No credits left")
+			regNoCreditsLeft.Close()
 			If valNoCreditsLeft <> "" Then
 				txtNoCreditsLeft.Text = CStr(valNoCreditsLeft)
 			Else
@@ -139,6 +143,7 @@ Partial Public Class frmDataOptions
 		Try
 			regUserNotRegistered = regUserNotRegistered.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 			valUserNotRegistered = regUserNotRegistered.GetValue("User not registered")
+			regUserNotRegistered.Close()
 			If valUserNotRegistered <> "" Then
 				txtUserNotRegistered.Text = CStr(valUserNotRegistered)
 			Else
@@ -601,6 +606,10 @@ Partial Public Class frmDataOptions
 		On Error Resume Next
 
 		WritteAllRegValues()
+		If Err.Number <> 0 Then
+			MsgBox("Options could not be saved to the registry!" & vbNewLine & Err.Description, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Save options failure")
+			Err.Clear()
+		End If
 
 		Connection1.AutoConnect = chkConnectConn1.Checked
 		Connection2.AutoConnect = chkConnectConn2.Checked
