@@ -280,7 +280,7 @@ Partial Public Class frmDataOptions
         With ofdSetLogo
             .AddExtension = True
             .CheckFileExists = True
-            .Filter = "Image Files (*.BMP;*.JPG;*.GIF;*.PNG;*.TIFF)|*.BMP;*.JPG;*.GIF;*.PNG;*.TIF"
+            .Filter = "Image Files (*.BMP;*.JPG;*.GIF;*.PNG;*.TIFF)|*.BMP;*.JPG;*.GIF;*.PNG;*.TIF;*.TIFF"
             .InitialDirectory = strAppPath
             .Multiselect = False
             .Title = "Select report header logo:"
