@@ -42,6 +42,7 @@ Public Class frmDataPN
             strRootKey_name = strRootKey_name.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             strRegistry = "Main title"
             objRegVal = strRootKey_name.GetValue(strRegistry)
+            strRootKey_name.Close()
 
             If objRegVal <> "" Then
                 strTitleMain = CStr(objRegVal)
@@ -57,6 +58,7 @@ Public Class frmDataPN
             strRootKey_company = strRootKey_company.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             strRegistry = "Phone book title"
             objRegVal = strRootKey_company.GetValue(strRegistry)
+            strRootKey_company.Close()
 
             If objRegVal <> "" Then
                 strTitlePhoneNumbers = CStr(objRegVal)
@@ -129,7 +131,7 @@ Public Class frmDataPN
             Case Keys.F3 : DeleteData()         'Delete
             Case Keys.F4 : ChangeData()         'Change
             Case Keys.F5 : RefreshData()        'Refresh
-            Case Keys.F7 : ReportData()         'Report
+            Case Keys.F7 : btnReport_Click(Me, EventArgs.Empty)         'Report
             Case Keys.F8 : Close()              'Close
             Case Else
         End Select
@@ -158,7 +160,7 @@ Public Class frmDataPN
         End Try
 
         'Select group data and fill the dataset
-        strQuerry = "SELECT index,Group FROM tblSMSTelNoGroup"
+        strQuerry = "SELECT [index],[Group] FROM tblSMSTelNoGroup"
         Dim sqlcmdSMSPNgroup As New OleDb.OleDbCommand(strQuerry, sqlConn)
         sqlcmdSMSPNgroup.CommandType = CommandType.Text
         adapterSMSPNgroup.SelectCommand = sqlcmdSMSPNgroup
@@ -578,7 +580,12 @@ Public Class frmDataPN
                 cmd.Parameters.AddWithValue("Fax", txtFax.Text)
                 cmd.Parameters.AddWithValue("TelNo", txtPhoneNo.Text)
                 adapterSMSPN.UpdateCommand = cmd
+                Err.Clear()
                 adapterSMSPN.Update(myDataSet)
+                If Err.Number <> 0 Then
+                    ErrorLogger("frmDataPN_ChangeData", Err)
+                    MsgBox("Phone number " & txtPhoneNo.Text & " was not changed.", MsgBoxStyle.Exclamation, "Phone number change")
+                End If
                 sqlConn.Close()
                 RefreshData()
         End Select
@@ -683,9 +690,9 @@ Public Class frmDataPN
         Dim idx As Integer = dsSMSPNgroup.Tables(0).Rows(index).Item(0)        'Index of the group
         dsSMSPNgroup.Tables(0).Rows(index).Delete()
 
-        cmd = New OleDb.OleDbCommand("DELETE FROM tblSMSTelNoGroup  WHERE [Group] = ?", sqlConn)
+        cmd = New OleDb.OleDbCommand("DELETE FROM tblSMSTelNoGroup  WHERE [index] = ?", sqlConn)
         cmd.CommandType = CommandType.Text
-        cmd.Parameters.AddWithValue("Group", txtGroup.Text)
+        cmd.Parameters.AddWithValue("index", idx)
         adapterSMSPNgroup.DeleteCommand = cmd
         adapterSMSPNgroup.Update(dsSMSPNgroup)
 
@@ -722,7 +729,7 @@ Public Class frmDataPN
 
     ''' <summary>
     ''' Errors thrown before ReportData's own Try, such as when the report class cannot be created,
-    ''' reach this handler and show the missing-runtime message. F7 calls ReportData without this
+    ''' reach this handler and show the missing-runtime message. F7 also goes through this
     ''' handler.
     ''' </summary>
     Private Sub btnReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReport.Click
@@ -764,7 +771,7 @@ Public Class frmDataPN
         ' An empty formula selects every record.
         If txtFilterPhone.Text <> "" Then
 
-            strFilter = "{tblSMSTelNo.TelNo} LIKE '*" & txtFilterPhone.Text & "*'"
+            strFilter = "{tblSMSTelNo.TelNo} LIKE '*" & txtFilterPhone.Text.Replace("'", "''") & "*'"
 
         End If
 
@@ -772,11 +779,11 @@ Public Class frmDataPN
 
             If txtFilterPhone.Text <> "" Then
 
-                strFilter = strFilter & " AND {tblSMSTelNo.Name} LIKE '*" & txtFilterName.Text & "*'"
+                strFilter = strFilter & " AND {tblSMSTelNo.Name} LIKE '*" & txtFilterName.Text.Replace("'", "''") & "*'"
 
             Else
 
-                strFilter = strFilter & "{tblSMSTelNo.Name} LIKE '*" & txtFilterName.Text & "*'"
+                strFilter = strFilter & "{tblSMSTelNo.Name} LIKE '*" & txtFilterName.Text.Replace("'", "''") & "*'"
 
             End If
 
