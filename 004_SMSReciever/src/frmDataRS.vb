@@ -106,17 +106,17 @@ Public Class frmDataRS
         Select Case e.KeyValue
             ' KeyPreview is on, so these keys reach the form even while a text box has focus.
             Case Keys.F2
-                AddData()
+                If DatabaseConnection.Type <> 1 Then AddData()
             Case Keys.F3
-                DeleteData()
+                If DatabaseConnection.Type <> 1 Then DeleteData()
             Case Keys.F4
-                ChangeData()
+                If DatabaseConnection.Type <> 1 Then ChangeData()
             Case Keys.F5
                 RefreshData()
             Case Keys.F6
                 FormatSendText()
             Case Keys.F7
-                ReportData()
+                btnReport_Click(Me, EventArgs.Empty)
             Case Keys.F8
                 Close()
         End Select
@@ -249,6 +249,7 @@ Public Class frmDataRS
     Private Sub WritteRegSendTextCorrection()
         Dim RegLocMacKey As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
         RegLocMacKey.SetValue("SendTextCorrection", numCorrection.Value)
+        RegLocMacKey.Close()
     End Sub
 
     Private Sub lvwSMSRS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwSMSRS.SelectedIndexChanged
@@ -617,6 +618,7 @@ Public Class frmDataRS
 
         ' Tests strTemp, which already holds the first padding, so the second boundary is measured
         ' after the first shift.
+        strTemp = txtSend.Text
         If strTemp.Length > iMsgLength2 + intCorrection Then
             If strTemp.Substring(iMsgLength2 + intCorrection, 1) <> " " Then
                 Dim iPosition1 As Integer = InStrRev(strTemp, " ", iMsgLength2 + intCorrection, CompareMethod.Text)
