@@ -40,6 +40,7 @@ Public Class frmDataSMS
         Try
             regKeyMarket = regKeyMarket.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             regValue = regKeyMarket.GetValue("Main title")
+            regKeyMarket.Close()
             ' A missing value comes back as Nothing, which VB treats as equal to "", so it falls
             ' through to the default; a missing key makes GetValue throw, and the Catch sets the
             ' same default.
@@ -55,6 +56,7 @@ Public Class frmDataSMS
         Try
             regKeyMarket_Sms = regKeyMarket_Sms.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             regValue = regKeyMarket_Sms.GetValue("SMS log title")
+            regKeyMarket_Sms.Close()
             If regValue <> "" Then
                 strTitleSmsLog = regValue
             Else
@@ -67,6 +69,7 @@ Public Class frmDataSMS
         Try
             regKeyMarket_Sms_chart = regKeyMarket_Sms_chart.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             regValue = regKeyMarket_Sms_chart.GetValue("SMS log chart title")
+            regKeyMarket_Sms_chart.Close()
             If regValue <> "" Then
                 strTitleSmsCharts = regValue
             Else
@@ -93,9 +96,9 @@ Public Class frmDataSMS
             Case Keys.F5
                 DisplayData()
             Case Keys.F6
-                ShowCharts()
+                btnCharts_Click(sender, EventArgs.Empty)
             Case Keys.F7
-                ReportData()
+                btnReport_Click(sender, EventArgs.Empty)
             Case Keys.F8
                 Me.Close()
         End Select
@@ -213,9 +216,9 @@ Public Class frmDataSMS
                         SQLstring = SQLstring & " MessageDateTime LIKE '" & Format(Date.Today, "dd.MM.yyyy") & "%'"
                         '   This month SMS
                     Case 2
-                        ' Month() has no leading zero, so March gives a pattern like '%3.<year>%',
-                        ' which depends on the substring match.
-                        SQLstring = SQLstring & " MessageDateTime LIKE '%" & Month(Date.Today) & "." & Year(Date.Today) & "%'"
+                        ' The month is written with two digits after a dot, so March gives a
+                        ' pattern like '%.03.<year>%'.
+                        SQLstring = SQLstring & " MessageDateTime LIKE '%." & Format(Date.Today, "MM.yyyy") & "%'"
                         '   This year SMS
                     Case 3
                         SQLstring = SQLstring & " MessageDateTime LIKE '%." & Year(Date.Today) & "%'"
@@ -360,13 +363,13 @@ Public Class frmDataSMS
                     QuerryString = QuerryString & " {tblSMSdata.MessageDateTime} LIKE '" & Format(Date.Today, "dd.MM.yyyy") & "*'"
                     '   This month SMS
                 Case 2
-                    QuerryString = QuerryString & " {tblSMSdata.MessageDateTime} LIKE '*" & Month(Date.Today) & "." & Year(Date.Today) & "*'"
+                    QuerryString = QuerryString & " {tblSMSdata.MessageDateTime} LIKE '*." & Format(Date.Today, "MM.yyyy") & "*'"
                     '   This year SMS
                 Case 3
                     QuerryString = QuerryString & " {tblSMSdata.MessageDateTime} LIKE '*." & Year(Date.Today) & "*'"
                     '   Specified by user date span
                 Case 4
-                    QuerryString = QuerryString & " (CDATE({tblSMSdata.MessageDateTime}) >= CDATE('" & dtpFrom.Value.Date & "')) AND (CDATE({tblSMSdata.MessageDateTime}) <= CDATE('" & dtpTo.Value.Date & "'))"
+                    QuerryString = QuerryString & " (CDATE({tblSMSdata.MessageDateTime}) >= CDATE('" & dtpFrom.Value.Date & "')) AND (CDATE({tblSMSdata.MessageDateTime}) < CDATE('" & dtpTo.Value.Date.AddDays(1) & "'))"
             End Select
         End If
         '   phone No.
@@ -375,7 +378,7 @@ Public Class frmDataSMS
             Else
                 QuerryString = QuerryString & " AND"
             End If
-            QuerryString = QuerryString & " {tblSMSdata.MessageFromTo} LIKE '*" & txtSMSphone.Text & "*'"
+            QuerryString = QuerryString & " {tblSMSdata.MessageFromTo} LIKE '*" & txtSMSphone.Text.Replace("'", "''") & "*'"
         End If
         '   message text
         If txtSMStext.Text <> "" Then
@@ -383,7 +386,7 @@ Public Class frmDataSMS
             Else
                 QuerryString = QuerryString & " AND"
             End If
-            QuerryString = QuerryString & " {tblSMSdata.MessageText} LIKE '*" & txtSMStext.Text & "*'"
+            QuerryString = QuerryString & " {tblSMSdata.MessageText} LIKE '*" & txtSMStext.Text.Replace("'", "''") & "*'"
         End If
 
         Try
@@ -494,13 +497,13 @@ Public Class frmDataSMS
                     QuerryString = QuerryString & " {tblSMSdata.MessageDateTime} LIKE '" & Format(Date.Today, "dd.MM.yyyy") & "*'"
                     '   This month SMS
                 Case 2
-                    QuerryString = QuerryString & " {tblSMSdata.MessageDateTime} LIKE '*" & Month(Date.Today) & "." & Year(Date.Today) & "*'"
+                    QuerryString = QuerryString & " {tblSMSdata.MessageDateTime} LIKE '*." & Format(Date.Today, "MM.yyyy") & "*'"
                     '   This year SMS
                 Case 3
                     QuerryString = QuerryString & " {tblSMSdata.MessageDateTime} LIKE '*." & Year(Date.Today) & "*'"
                     '   Specified by user date span
                 Case 4
-                    QuerryString = QuerryString & " (CDATE({tblSMSdata.MessageDateTime}) >= CDATE('" & dtpFrom.Value.Date & "')) AND (CDATE({tblSMSdata.MessageDateTime}) <= CDATE('" & dtpTo.Value.Date & "'))"
+                    QuerryString = QuerryString & " (CDATE({tblSMSdata.MessageDateTime}) >= CDATE('" & dtpFrom.Value.Date & "')) AND (CDATE({tblSMSdata.MessageDateTime}) < CDATE('" & dtpTo.Value.Date.AddDays(1) & "'))"
             End Select
         End If
         '   phone No.
@@ -509,7 +512,7 @@ Public Class frmDataSMS
             Else
                 QuerryString = QuerryString & " AND"
             End If
-            QuerryString = QuerryString & " {tblSMSdata.MessageFromTo} LIKE '*" & txtSMSphone.Text & "*'"
+            QuerryString = QuerryString & " {tblSMSdata.MessageFromTo} LIKE '*" & txtSMSphone.Text.Replace("'", "''") & "*'"
         End If
         '   message text
         If txtSMStext.Text <> "" Then
@@ -517,7 +520,7 @@ Public Class frmDataSMS
             Else
                 QuerryString = QuerryString & " AND"
             End If
-            QuerryString = QuerryString & " {tblSMSdata.MessageText} LIKE '*" & txtSMStext.Text & "*'"
+            QuerryString = QuerryString & " {tblSMSdata.MessageText} LIKE '*" & txtSMStext.Text.Replace("'", "''") & "*'"
         End If
 
         Try
