@@ -124,6 +124,7 @@ Partial Public Class frmSMSReciever
 
         Catch
             modErrorCatcher.ErrorLogger("frmSMSReceiver_SMSSendData", Err)
+            SmsResponseText = sMsgInfoText.DataNotFound
         Finally
             sqlConn.Close()
             sqlConn2.Close()
@@ -296,6 +297,7 @@ Partial Public Class frmSMSReciever
 
                 Catch ex As Exception
                     modErrorCatcher.ErrorLogger("frmSMSReceiver_SendSMS2Meny", Err)
+                    GoTo back
                 Finally
                     sqlConn.Close()
                 End Try
