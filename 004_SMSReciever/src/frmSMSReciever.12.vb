@@ -300,7 +300,7 @@ Partial Public Class frmSMSReciever
 
         'All messages sent from mobile have to start with UC
         Try
-            strAdminControl = Mid(strSmsText, 1, InStr(strSmsText, " ") - 1)
+            strAdminControl = Mid(strSmsText, 1, InStr(strSmsText & " ", " ") - 1)
         Catch ex As Exception
             Return False
         End Try
