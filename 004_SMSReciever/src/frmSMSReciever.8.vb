@@ -145,7 +145,7 @@ Partial Public Class frmSMSReciever
                         Try
                             Dim url As New Uri(sRequest)
                             Dim wreq As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
-                            Dim wresp As HttpWebResponse = CType(wreq.GetResponse(), HttpWebResponse)
+                            Using wresp As HttpWebResponse = CType(wreq.GetResponse(), HttpWebResponse)
                             Dim data As Stream = wresp.GetResponseStream()
                             Dim iostr As New StreamReader(data, System.Text.Encoding.ASCII)
                             Dim rData As String = iostr.ReadToEnd()
@@ -162,6 +162,7 @@ Partial Public Class frmSMSReciever
                                 Exit Select
                             End If
                             wresp.Close()
+                            End Using
                         Catch
                             blnConn = False
                             Exit Select
