@@ -23,17 +23,25 @@ Public Class frmTimer
             chkEnabled.Checked = CBool(PrivateKey.Decrypt(CStr(objRegistryKey.GetValue("Enabled"))))
         Catch
             chkEnabled.Checked = False
+        Finally
+            If objRegistryKey IsNot Nothing Then objRegistryKey.Close()
         End Try
     End Sub
 
     Private Sub WritteRegEnableTimer()
-        Dim objRegistryKey As Microsoft.Win32.RegistryKey
-        ' CreateSubKey opens the key if it already exists. Writing under LocalMachine normally
-        ' needs administrative rights.
-        objRegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Timer")
+        Dim objRegistryKey As Microsoft.Win32.RegistryKey = Nothing
+        Try
+            ' CreateSubKey opens the key if it already exists. Writing under LocalMachine normally
+            ' needs administrative rights.
+            objRegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Timer")
 
-        ' CStr of a Boolean gives "True" or "False", which CBool reads back on load.
-        objRegistryKey.SetValue("Enabled", PrivateKey.Encrypt(CStr(chkEnabled.Checked)))
+            ' CStr of a Boolean gives "True" or "False", which CBool reads back on load.
+            objRegistryKey.SetValue("Enabled", PrivateKey.Encrypt(CStr(chkEnabled.Checked)))
+        Catch
+            modErrorCatcher.ErrorLogger("frmTimer_WritteRegEnableTimer", Err)
+        Finally
+            If objRegistryKey IsNot Nothing Then objRegistryKey.Close()
+        End Try
     End Sub
 
     Private Sub dtpDateTime_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpDateTime.KeyUp
@@ -121,6 +129,7 @@ Public Class frmTimer
 
         Dim itm As Integer
 
+        If lvwSMStimer.SelectedItems.Count = 0 Then Exit Sub
         itm = lvwSMStimer.SelectedItems(0).Index
 
         ' The text was made by the DateTime's ToString, so CDate parses it back under the same
@@ -222,6 +231,9 @@ Public Class frmTimer
 
                     ' The list row index equals the table row index only because the list is
                     ' filled from the table in the same order.
+                    Dim dblDate As Double = CDate(dsSmsTimer.Tables(0).Rows(itm).Item(0)).ToOADate
+                    Dim strPhone As String = dsSmsTimer.Tables(0).Rows(itm).Item(1).ToString
+                    Dim strText As String = dsSmsTimer.Tables(0).Rows(itm).Item(2).ToString
                     dsSmsTimer.Tables(0).Rows(itm).Delete()
 
                     ' Rows are matched on the stored date as a Double against ToOADate, so both
@@ -233,9 +245,9 @@ Public Class frmTimer
                                                     " AND (SmsText = ?)", sqlConn)
                     ' OLE DB binds "?" by position, so these Adds must stay in the order of the
                     ' placeholders. The names are ignored.
-                    cmd.Parameters.AddWithValue("@DateTime", dtpDateTime.Value.ToOADate)
-                    cmd.Parameters.AddWithValue("@PhoneNumber", txtPhoneNumber.Text)
-                    cmd.Parameters.AddWithValue("@SmsText", txtSmsText.Text)
+                    cmd.Parameters.AddWithValue("@DateTime", dblDate)
+                    cmd.Parameters.AddWithValue("@PhoneNumber", strPhone)
+                    cmd.Parameters.AddWithValue("@SmsText", strText)
                     cmd.CommandType = CommandType.Text
 
                     aSmsTimer.DeleteCommand = cmd
