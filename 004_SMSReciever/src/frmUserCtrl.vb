@@ -24,6 +24,8 @@ Public Class frmUserCtrl
             chkEnabled.Checked = PrivateKey.Decrypt(subkey.GetValue("Enabled"))
         Catch
             chkEnabled.Checked = False
+        Finally
+            If subkey IsNot Nothing Then subkey.Close()
         End Try
     End Sub
 
@@ -37,7 +39,11 @@ Public Class frmUserCtrl
 
         skey = Microsoft.Win32.Registry.LocalMachine
         subkey = skey.CreateSubKey("Software\LansaVik Co\MarketSMS\UsersCtrl")
-        subkey.SetValue("Enabled", PrivateKey.Encrypt(chkEnabled.Checked))
+        Try
+            subkey.SetValue("Enabled", PrivateKey.Encrypt(chkEnabled.Checked))
+        Finally
+            subkey.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -245,10 +251,11 @@ Public Class frmUserCtrl
                     ' DeleteCommand for it.
                     dsUsersCtrl.Tables(0).Rows(index).Delete()
 
-                    ' The row is matched by the text box value, so every row with that start text
-                    ' is removed.
-                    cmdDelete = New OleDbCommand("DELETE FROM tblUsersControl  WHERE SmsStartText = ?", sqlConn)
-                    cmdDelete.Parameters.AddWithValue("@SmsStartText", txtSmsStartText.Text)
+                    ' The row is matched by its stored start text and action, so identical rules
+                    ' are removed together.
+                    cmdDelete = New OleDbCommand("DELETE FROM tblUsersControl  WHERE SmsStartText = ? AND [Action] = ?", sqlConn)
+                    cmdDelete.Parameters.AddWithValue("@SmsStartText", dsUsersCtrl.Tables(0).Rows(index).Item(0, DataRowVersion.Original))
+                    cmdDelete.Parameters.AddWithValue("@Action", dsUsersCtrl.Tables(0).Rows(index).Item(1, DataRowVersion.Original))
                     cmdDelete.CommandType = CommandType.Text
                     aUsersCtrl.DeleteCommand = cmdDelete
                     aUsersCtrl.Update(dsUsersCtrl)
@@ -281,17 +288,18 @@ Public Class frmUserCtrl
                 Try
                     sqlConn.Open()
                     index = lvwUserCtrl.SelectedItems(0).Index
-                    ' The database row is matched by the text box value, and only its Action is
-                    ' written there. A changed start text stays in the DataSet until RefreshData
-                    ' reloads it.
+                    ' The database row is matched by the row's stored values, and both columns are
+                    ' written there.
                     dsUsersCtrl.Tables(0).Rows(index).Item(0) = txtSmsStartText.Text
                     dsUsersCtrl.Tables(0).Rows(index).Item(1) = Me.cboAction.SelectedIndex
 
                     ' OLE DB parameters bind by position, so they are added in the order of the ?
-                    ' marks: Action first, then SmsStartText.
-                    cmdUpdate = New OleDbCommand("UPDATE tblUsersControl  SET [Action] = ? WHERE SmsStartText = ?", sqlConn)
+                    ' marks: new values first, then the stored ones.
+                    cmdUpdate = New OleDbCommand("UPDATE tblUsersControl  SET SmsStartText = ?, [Action] = ? WHERE SmsStartText = ? AND [Action] = ?", sqlConn)
+                    cmdUpdate.Parameters.AddWithValue("@NewSmsStartText", txtSmsStartText.Text)
                     cmdUpdate.Parameters.AddWithValue("@Action", Me.cboAction.SelectedIndex)
-                    cmdUpdate.Parameters.AddWithValue("@SmsStartText", txtSmsStartText.Text)
+                    cmdUpdate.Parameters.AddWithValue("@SmsStartText", dsUsersCtrl.Tables(0).Rows(index).Item(0, DataRowVersion.Original))
+                    cmdUpdate.Parameters.AddWithValue("@OldAction", dsUsersCtrl.Tables(0).Rows(index).Item(1, DataRowVersion.Original))
                     cmdUpdate.CommandType = CommandType.Text
                     aUsersCtrl.UpdateCommand = cmdUpdate
                     aUsersCtrl.Update(dsUsersCtrl)
