@@ -146,6 +146,31 @@ Public Class WizardTests
     End Sub
 
     <Fact>
+    Public Sub AnImportInsertsItsRowsOnceAndAFailedOneLeavesTheNextWorking()
+        DataConn.RSConnectionString = "SELECT Keyword,Answer FROM Replies"
+        Dim f As New Finish
+        f.Show()
+        f.btnAcceptRS.PerformClick()
+        f.btnAcceptRS.PerformClick()
+        Assert.Equal("PRICE|Ten;OPEN|9-17;PRICE|Ten;OPEN|9-17", Sql(Local, "SELECT SMSRecieve,SMSSend FROM tblSMSRS;"))
+        DataConn.RSConnectionString = "SELECT Keyword,Answer FROM Missing"
+        Assert.ThrowsAny(Of Exception)(Sub() f.btnAcceptRS.PerformClick())
+        DataConn.RSConnectionString = "SELECT Keyword,Answer FROM Replies WHERE Keyword = 'OPEN'"
+        f.btnAcceptRS.PerformClick()
+        f.Close()
+        Assert.Equal("PRICE|Ten;OPEN|9-17;PRICE|Ten;OPEN|9-17;OPEN|9-17", Sql(Local, "SELECT SMSRecieve,SMSSend FROM tblSMSRS;"))
+    End Sub
+
+    <Fact>
+    Public Sub CheckShowsAnEmptyCellForANullNumberAndKeepsTheColumns()
+        DataConn.PNConnectionString = "SELECT Number,'Ann','','',NULL,True,False,NULL FROM [Phone Numbers] WHERE CID = 1"
+        Dim c As New CheckDatabase
+        c.Show()
+        Assert.Equal({"111|Ann||||True|False|"}, Rows(c.lvwSMSPN))
+        c.Close()
+    End Sub
+
+    <Fact>
     Public Sub TableNamesWithSpacesAreBracketed()
         DataConn.eIntDatatable = DatabaseConnection.IntDatatable.Phonebook
         Dim f As New SelectDatatables

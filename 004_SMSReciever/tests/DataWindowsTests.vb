@@ -158,6 +158,11 @@ Public Class DataWindowsTests
             rs.btnFormat.PerformClick()
             Assert.Equal(3 * size, rs.txtSend.TextLength)
         Next
+        ' Formatting as the text changes pads each boundary once.
+        rs.chkUnicode.Checked = True
+        rs.chkAutoFormat.Checked = True
+        rs.txtSend.Text = New String("a"c, 66) & " " & New String("b"c, 60) & " " & New String("c"c, 20)
+        Assert.Equal({70, 140}, {rs.txtSend.Text.IndexOf("b"c), rs.txtSend.Text.IndexOf("c"c)})
         rs.Close()
     End Sub
 

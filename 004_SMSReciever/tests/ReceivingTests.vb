@@ -68,7 +68,7 @@ Public Class ReceivingTests
         File.WriteAllText(Path.Combine(Folder, "Admins_list.txt"), "444" & vbCrLf)
         Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl").SetValue("Enabled", PrivateKey.Encrypt("True"))
         Query("INSERT INTO tblAdminControl (SmsStartText, Action) VALUES ('RSADD', 0), ('PNADD', 3)")
-        Query("INSERT INTO tblUsersControl (SmsStartText, Action) VALUES ('JOIN', 0)")
+        Query("INSERT INTO tblUsersControl (SmsStartText, Action) VALUES ('JOIN', 0), ('QUIT', 3)")
         AddPrice()
         Start()
         Using t As Timer = AnswerDialogs(Sub(f)
@@ -82,15 +82,16 @@ Public Class ReceivingTests
         Receive(Port, "444", "RSADD <Menu><Soup of the day>")
         Receive(Port, "444", "PNADD <555><Ann>")
         Receive(Port, "666", "join <Bob>")
+        Receive(Port, "666", "QUIT")
         Receive(Port, "444", "RSADD")
         Receive(Port, "444", "Opening hours")
         Assert.True(WaitFor(Function() Sent(Port).Count = 2))
         Settle()
         Assert.Equal("444: " & Prefix & "Data Not found!|444: " & Prefix & "9 to 5", String.Join("|", Sent(Port)))
         Assert.Equal("Soup of the day", Query("SELECT SMSSend FROM tblSMSRS WHERE SMSRecieve = 'Menu'").Rows(0)(0))
-        Assert.Equal("555 Ann|666 Bob", String.Join("|", Query("SELECT TelNo || ' ' || Name FROM tblSMSTelNo ORDER BY TelNo").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+        Assert.Equal("555 Ann", String.Join("|", Query("SELECT TelNo || ' ' || Name FROM tblSMSTelNo ORDER BY TelNo").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
         Assert.Equal("2", main.sbpAdmin.Text)
-        Assert.Equal("1", main.sbpUser.Text)
+        Assert.Equal("2", main.sbpUser.Text)
     End Sub
 
     <Fact>

@@ -48,6 +48,14 @@ Public Class SendingTests
 
             ' The first check goes to the server typed in the window and takes its message.
             Assert.True(WaitFor(Function() pop3.Messages.Count = 0))
+            ' A check that cannot log in is logged, and the next one takes the new message.
+            pop3.Refuse = True
+            SyncLock pop3.Messages
+                pop3.Messages.Add("From: ann@example.com" & vbCrLf & vbCrLf & "price" & vbCrLf)
+            End SyncLock
+            Assert.True(WaitFor(Function() LastAppMessage(main) = "Connection not configured properly to receive emails!"))
+            pop3.Refuse = False
+            Assert.True(WaitFor(Function() pop3.Messages.Count = 0))
 
             main.btnDisconnect.PerformClick()
             Assert.False(CType(Field(main, "tMailCheck"), Timers.Timer).Enabled)

@@ -102,6 +102,16 @@ Public Class SettingsWindowsTests
         Next
         Assert.Equal({"+38591111"}, File.ReadAllLines(list))
         Assert.Contains("Admin phone number already in list!", Texts)
+        ' A changed start text is written to the chosen user rule.
+        Dim rename As New frmUserCtrl()
+        rename.Show()
+        rename.lvwUserCtrl.Items(0).Selected = True
+        rename.txtSmsStartText.Text = "RENAMED"
+        Using t As Timer = AnswerMessages()
+            rename.btnChange.PerformClick()
+        End Using
+        rename.Close()
+        Assert.Equal("RENAMED", Query("SELECT SmsStartText FROM tblUsersControl").Rows(0)(0))
 
         Dim main As New frmSMSReciever()
         main.Show()
@@ -134,6 +144,8 @@ Public Class SettingsWindowsTests
             Next
             Assert.Equal(2, timer.lvwSMStimer.Items.Count)
             timer.lvwSMStimer.Items(0).Selected = True
+            ' The chosen row is deleted even after its fields are edited.
+            timer.txtSmsText.Text = "edited"
             timer.btnDelete.PerformClick()
         End Using
         Assert.Equal({"+3852"}, Query("SELECT PhoneNumber FROM tblSMSTimer").Rows.Cast(Of DataRow)().Select(Function(r) r(0)))
@@ -207,11 +219,17 @@ Public Class SettingsWindowsTests
             f.btnBackup.PerformClick()
             f.btnDSelAll.PerformClick()
             f.btnDeleteData.PerformClick()
-            Assert.Equal("", String.Concat(Tables.Take(9).Select(AddressOf Dump)))
+            Assert.Equal("", String.Concat(Tables.Select(AddressOf Dump)))
             f.btnRestore.PerformClick()
         End Using
         Assert.Equal(before, Tables.Select(AddressOf Dump))
         Assert.Empty(Texts.Where(Function(m) Not m.StartsWith("Are You sure")))
+        ' A smaller logo replaces the backed-up image whole.
+        For Each size As Integer In {250, 30}
+            Query("UPDATE tblLogos SET oPicture = @p0", New Byte(size - 1) {})
+            f.btnBackup.PerformClick()
+        Next
+        Assert.Equal(30L, New FileInfo(Path.Combine(DataDir, "Backup", "ReportsLogo.bmp")).Length)
         f.Close()
     End Sub
 

@@ -255,6 +255,8 @@ Public Module TestSupport
     Public Class Pop3Server
         Implements IDisposable
         Public ReadOnly Messages As New List(Of String)
+        ''' <summary>While set, every password is refused.</summary>
+        Public Refuse As Boolean
         Private ReadOnly m_Listener As New TcpListener(IPAddress.Loopback, 0)
 
         Public Sub New()
@@ -282,7 +284,8 @@ Public Module TestSupport
                             Dim cmd As String() = line.Split(" "c)
                             SyncLock Messages
                                 Select Case cmd(0).ToUpperInvariant()
-                                    Case "USER", "PASS", "NOOP", "RSET" : w.WriteLine("+OK")
+                                    Case "USER", "NOOP", "RSET" : w.WriteLine("+OK")
+                                    Case "PASS" : w.WriteLine(If(Refuse, "-ERR", "+OK"))
                                     Case "STAT" : w.WriteLine("+OK " & Messages.Count & " " & Messages.Sum(Function(m) m.Length))
                                     Case "LIST", "UIDL"
                                         Dim item As Func(Of Integer, String) = Function(i) i & " " & If(cmd(0).ToUpperInvariant() = "LIST", Messages(i - 1).Length.ToString(), "m" & i)
