@@ -75,6 +75,7 @@ Public Class DatabaseConnection
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
             Dim obj As Object = mkSMS.GetValue("Path")
+            mkSMS.Close()
             Dim str As String = obj
             Return str
 
@@ -88,6 +89,7 @@ Public Class DatabaseConnection
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\" & "Database\DataReceiveSend")
             Dim obj As Object = mkSMS.GetValue("ConnectionString")
+            mkSMS.Close()
             Dim str As String = obj
             Return (str)
 
@@ -103,6 +105,7 @@ Public Class DatabaseConnection
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\" & "Database\DataReceiveSend")
             Dim obj As Object = mkSMS.GetValue("ReceiveString")
+            mkSMS.Close()
             Dim str As String = obj
             Return (str)
 
@@ -119,6 +122,7 @@ Public Class DatabaseConnection
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
             Dim obj As Object = mkSMS.GetValue("Type")
+            mkSMS.Close()
             Dim n As Integer = obj
             Return n
 
@@ -136,6 +140,7 @@ Public Class DatabaseConnection
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
             Dim obj As String = mkSMS.GetValue("Password")
+            mkSMS.Close()
             Return (PrivateKey.Decrypt(obj))
 
         Catch
@@ -151,12 +156,14 @@ Public Class DatabaseConnection
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
         mkSMS.SetValue("Type", Type)
+        mkSMS.Close()
     End Sub
 
     Private Sub WritteRegPath(ByVal Path As String)
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
         mkSMS.SetValue("Path", Path)
+        mkSMS.Close()
     End Sub
 
     Private Sub WritteRegPassword(ByVal Password As String)
@@ -164,18 +171,21 @@ Public Class DatabaseConnection
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
         ' The value must go through PrivateKey.Encrypt so that fReadPassword can decrypt it.
         mkSMS.SetValue("Password", PrivateKey.Encrypt(Password))
+        mkSMS.Close()
     End Sub
 
     Private Sub WritteRegConnectionString(ByVal ConnectionString As String)
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
         mkSMS.SetValue("ConnectionString", ConnectionString)
+        mkSMS.Close()
     End Sub
 
     Private Sub WritteRegReceiveString(ByVal ReceiveString As String)
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Database\DataReceiveSend")
         mkSMS.SetValue("ReceiveString", ReceiveString)
+        mkSMS.Close()
     End Sub
 
     Private Sub WritteRegistryDataDefault()
