@@ -242,6 +242,7 @@ Public Class clsSMS
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS")
             Dim obj As Object = mkSMS.GetValue("SendType")
+            mkSMS.Close()
             ' A missing value converts to 0, which is Allways, the same as the fallback.
             Dim SMSServer As SMSSendType = obj
             Return SMSServer
@@ -264,6 +265,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS")
         mkSMS.SetValue("SendType", SendType)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -275,6 +277,7 @@ Public Class clsSMS
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS")
             Dim obj As Object = mkSMS.GetValue("Authorization")
+            mkSMS.Close()
             ' A missing value converts Nothing to False, the same as the catch branch.
             Dim b As Boolean = obj
             Return b
@@ -289,6 +292,7 @@ Public Class clsSMS
         ' SetValue stores a Boolean as the text True or False. The implicit conversion in the
         ' reader parses that text back.
         mkSMS.SetValue("Authorization", AuthorizationRequired)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -302,6 +306,7 @@ Public Class clsSMS
             ' The value name is "Credits", not the property name. The writer must use the same
             ' name.
             Dim obj As Object = mkSMS.GetValue("Credits")
+            mkSMS.Close()
             Dim b As Boolean = obj
             Return b
         Catch
@@ -313,6 +318,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS")
         mkSMS.SetValue("Credits", CreditsRequired)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -324,6 +330,7 @@ Public Class clsSMS
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS")
             Dim obj As Object = mkSMS.GetValue("Validity")
+            mkSMS.Close()
             ' An absent value means 255. A stored number outside the Short range fails conversion
             ' and also gives 255 through the catch.
             If Not obj Is Nothing Then
@@ -343,6 +350,7 @@ Public Class clsSMS
         ' A Short is not an Int32, so SetValue stores it as text, which the Short conversion in
         ' fReadValidity parses back.
         mkSMS.SetValue("Validity", Validity)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -354,6 +362,7 @@ Public Class clsSMS
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS")
             Dim obj As Object = mkSMS.GetValue("WorkAsServer")
+            mkSMS.Close()
             If Not obj Is Nothing Then
                 Dim b As Boolean = obj
                 Return b
@@ -370,6 +379,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS")
         mkSMS.SetValue("WorkAsServer", WorkAsServer)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -382,6 +392,7 @@ Public Class clsSMS
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS")
             ' The value name is "SmsParking", which the writer must match.
             Dim obj As Object = mkSMS.GetValue("SmsParking")
+            mkSMS.Close()
             If Not obj Is Nothing Then
                 Dim b As Boolean = obj
                 Return b
@@ -397,6 +408,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS")
         mkSMS.SetValue("SmsParking", Parking)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -409,6 +421,7 @@ Public Class clsSMS
             ' Phone options live in the Options subkey, not in the main key.
             mkSMS = mkSMS.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim obj As Object = mkSMS.GetValue("ReadSmsPhoneMemory")
+            mkSMS.Close()
             If Not obj Is Nothing Then
                 Dim b As Boolean = obj
                 Return b
@@ -424,6 +437,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
         mkSMS.SetValue("ReadSmsPhoneMemory", ReadSmsPhoneMemory)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -435,6 +449,7 @@ Public Class clsSMS
         Try
             mkSMS = mkSMS.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim obj As Object = mkSMS.GetValue("InternationalPhoneCode")
+            mkSMS.Close()
             If Not obj Is Nothing Then
                 Dim s As String = obj
                 Return s
@@ -450,6 +465,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
         mkSMS.SetValue("InternationalPhoneCode", InternationalPhoneCode)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -463,6 +479,7 @@ Public Class clsSMS
             ' The value name contains spaces and must be matched exactly. An absent value or a
             ' failed read gives 10000.
             Dim obj As Object = mkSMS.GetValue("Internet connection timer check")
+            mkSMS.Close()
             If Not obj Is Nothing Then
                 Dim i As Integer = obj
                 Return i
@@ -484,6 +501,7 @@ Public Class clsSMS
             ' Mail settings live in the MailInfo subkey.
             mkSMS = mkSMS.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim obj As Object = mkSMS.GetValue("MailForwardAddress")
+            mkSMS.Close()
             If Not obj Is Nothing Then
                 Dim s As String = obj
                 Return s
@@ -499,6 +517,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         mkSMS.SetValue("MailForwardAddress", MailForwardAddress)
+        mkSMS.Close()
     End Sub
 
 #End Region
@@ -510,6 +529,7 @@ Public Class clsSMS
         Try
             mkSMS = mkSMS.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
             Dim obj As Object = mkSMS.GetValue("TypeUnicode")
+            mkSMS.Close()
             If Not obj Is Nothing Then
                 Dim b As Boolean = obj
                 Return (b)
@@ -526,6 +546,7 @@ Public Class clsSMS
         Dim mkSMS As RegistryKey
         mkSMS = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
         mkSMS.SetValue("TypeUnicode", TypeUnicode)
+        mkSMS.Close()
     End Sub
 
 #End Region
