@@ -482,6 +482,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ComPort As Object = MyReg.GetValue("COM port")
+            MyReg.Close()
             ' In late-bound VB a missing value (Nothing) compares equal to "", so an absent or
             ' empty value gives "COM1".
             If ComPort <> "" Then
@@ -501,6 +502,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("COM port", ComPort)
+        MyReg.Close()
     End Sub
     Private Function fReadConnectionMode() As SMSConnectionMode
         Dim MyReg As RegistryKey
@@ -508,6 +510,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ConnectionMode As Object = MyReg.GetValue("Connection")
+            MyReg.Close()
             ' A negative number, or a stored value that cannot be compared with 0, falls back to
             ' SMSC.
             If ConnectionMode >= 0 Then
@@ -527,6 +530,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Connection", ConnectionMode)
+        MyReg.Close()
     End Sub
 
     Private Function fReadConnectionWorkAs() As SMSConnWorkAs
@@ -535,6 +539,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ConnectionWorkAs As Object = MyReg.GetValue("Connection2WorkAs")
+            MyReg.Close()
             ' A negative number, an unreadable key or a value that cannot be compared with 0 falls
             ' back to SenderEmail.
             If ConnectionWorkAs >= 0 Then
@@ -553,6 +558,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Connection2WorkAs", ConnectionWorkAs)
+        MyReg.Close()
     End Sub
     Private Function fReadAutoConnect() As Boolean
         Dim MyReg As RegistryKey
@@ -563,6 +569,7 @@ Public Class clsConnection2
             ' CBool(Nothing) is False, so a missing value and a missing key both give False.
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim AutoConnect As Object = MyReg.GetValue("Auto connect Conn2")
+            MyReg.Close()
             Return CBool(AutoConnect)
         Catch
             Return False
@@ -576,6 +583,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
         MyReg.SetValue("Auto connect Conn2", connect)
+        MyReg.Close()
     End Sub
     '===================================================================
     Private Function fReadMailForwarding() As Boolean
@@ -586,6 +594,7 @@ Public Class clsConnection2
             ' Mail settings are kept under the MailInfo key.
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailForward As Object = MyReg.GetValue("Mail forwarding")
+            MyReg.Close()
             Return CBool(MailForward)
         Catch
             Return False
@@ -595,6 +604,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         MyReg.SetValue("Mail forwarding", MailForward)
+        MyReg.Close()
     End Sub
     Private Function fReadMailForwardAddress() As String
         Dim MyReg As RegistryKey
@@ -602,6 +612,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailForwardAddress As Object = MyReg.GetValue("MailForwardAddress")
+            MyReg.Close()
             ' Only a missing value gives ""; a stored empty string is returned as it is.
             If Not MailForwardAddress Is Nothing Then
                 Return CStr(MailForwardAddress)
@@ -616,6 +627,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         MyReg.SetValue("MailForwardAddress", address)
+        MyReg.Close()
     End Sub
     '=======================================================================
     Private Sub WritteSmscApiID(ByVal ApiID As String)
@@ -625,6 +637,7 @@ Public Class clsConnection2
         ' apart.
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScInfo")
         MyReg.SetValue("APIid", ApiID)
+        MyReg.Close()
     End Sub
     Private Function fReadSmscApiID() As String
         Dim MyReg As RegistryKey
@@ -632,6 +645,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScInfo")
             Dim ApiId As Object = MyReg.GetValue("APIid")
+            MyReg.Close()
             ' Missing and empty both give "".
             If ApiId <> "" Then
                 Return CStr(ApiId)
@@ -646,6 +660,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScInfo")
         MyReg.SetValue("UserName", Account)
+        MyReg.Close()
     End Sub
     Private Function fReadSmscAccount() As String
         Dim MyReg As RegistryKey
@@ -653,6 +668,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScInfo")
             Dim Username As Object = MyReg.GetValue("UserName")
+            MyReg.Close()
             If Username <> "" Then
                 Return CStr(Username)
             Else
@@ -668,6 +684,7 @@ Public Class clsConnection2
         ' Only the encrypted text is saved; fReadSmscPassword decrypts it with the same
         ' PrivateKey.
         MyReg.SetValue("Password", PrivateKey.Encrypt(Password))
+        MyReg.Close()
     End Sub
     Private Function fReadSmscPassword() As String
         Dim MyReg As RegistryKey
@@ -675,6 +692,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScInfo")
             Dim Password As Object = MyReg.GetValue("Password")
+            MyReg.Close()
             ' An empty or missing value returns "" without calling Decrypt. If Decrypt throws, the
             ' Catch also returns "", so a stored value that cannot be decrypted looks like no
             ' password.
@@ -692,6 +710,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScInfo")
         MyReg.SetValue("From", From)
+        MyReg.Close()
     End Sub
     Private Function fReadSmscFrom() As String
         Dim MyReg As RegistryKey
@@ -699,6 +718,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScInfo")
             Dim From As Object = MyReg.GetValue("From")
+            MyReg.Close()
             If From <> "" Then
                 Return CStr(From)
             Else
@@ -713,6 +733,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         MyReg.SetValue("From", From)
+        MyReg.Close()
     End Sub
     Private Function fReadMailFrom() As String
         Dim MyReg As RegistryKey
@@ -720,6 +741,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailFrom As Object = MyReg.GetValue("From")
+            MyReg.Close()
             If MailFrom <> "" Then
                 Return CStr(MailFrom)
             Else
@@ -733,6 +755,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         MyReg.SetValue("Subject", Subject)
+        MyReg.Close()
     End Sub
     Private Function fReadMailSubject() As String
         Dim MyReg As RegistryKey
@@ -740,6 +763,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailSubject As Object = MyReg.GetValue("Subject")
+            MyReg.Close()
             ' A stored empty subject reads back as "MarketSMS", the same as a missing one.
             If MailSubject <> "" Then
                 Return CStr(MailSubject)
@@ -754,6 +778,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         MyReg.SetValue("SmtpServer", SmtpServer)
+        MyReg.Close()
     End Sub
     Private Function fReadMailSmtpServer() As String
         Dim MyReg As RegistryKey
@@ -761,6 +786,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailSmtpServer As Object = MyReg.GetValue("SmtpServer")
+            MyReg.Close()
             If MailSmtpServer <> "" Then
                 Return CStr(MailSmtpServer)
             Else
@@ -774,6 +800,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         MyReg.SetValue("SmtpPort", smtpPort)
+        MyReg.Close()
     End Sub
     Private Function fReadMailSmtpPort() As Integer
         Dim MyReg As RegistryKey
@@ -781,6 +808,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailSmtpPort As Object = MyReg.GetValue("SmtpPort")
+            MyReg.Close()
             ' Only a negative value or an unreadable key gives 25. A stored 0 is returned as 0.
             If MailSmtpPort >= 0 Then
                 Return CInt(MailSmtpPort)
@@ -795,6 +823,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         MyReg.SetValue("SmtpUserName", SmtpUserName)
+        MyReg.Close()
     End Sub
     Private Function fReadMailSmtpUserName() As String
         Dim MyReg As RegistryKey
@@ -802,6 +831,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailSmtpUserName As Object = MyReg.GetValue("SmtpUserName")
+            MyReg.Close()
             If MailSmtpUserName <> "" Then
                 Return CStr(MailSmtpUserName)
             Else
@@ -816,6 +846,7 @@ Public Class clsConnection2
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         ' Saved encrypted, as with the gateway password.
         MyReg.SetValue("SmtpPassword", PrivateKey.Encrypt(SmtpPassword))
+        MyReg.Close()
     End Sub
     Private Function fReadMailSmtpPassword() As String
         Dim MyReg As RegistryKey
@@ -823,6 +854,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailSmtpPassword As Object = MyReg.GetValue("SmtpPassword")
+            MyReg.Close()
             ' Empty, missing or undecryptable all give "".
             If MailSmtpPassword <> "" Then
                 Return PrivateKey.Decrypt(CStr(MailSmtpPassword))
@@ -837,6 +869,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         MyReg.SetValue("ConnName", ConnName)
+        MyReg.Close()
     End Sub
     Private Function fReadMailConnName() As String
         Dim MyReg As RegistryKey
@@ -844,6 +877,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim MailConnName As Object = MyReg.GetValue("ConnName")
+            MyReg.Close()
             If MailConnName <> "" Then
                 Return CStr(MailConnName)
             Else
@@ -858,6 +892,7 @@ Public Class clsConnection2
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
         ' The value name is "useSSL2"; the reader has to use the same name.
         MyReg.SetValue("useSSL2", useSSL)
+        MyReg.Close()
     End Sub
     Private Function fReadMailUseSSL() As Boolean
         Dim MyReg As RegistryKey
@@ -865,6 +900,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\MailInfo")
             Dim useSSL As Object = MyReg.GetValue("useSSL2")
+            MyReg.Close()
             ' A missing value gives False; a stored "True" or "False" string is parsed by CBool.
             If Not useSSL Is Nothing Then
                 Return CBool(useSSL)
@@ -882,6 +918,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim PhoneAutoDelete As Object = MyReg.GetValue("PhoneAutoDelete")
+            MyReg.Close()
             Return CBool(PhoneAutoDelete)
         Catch
             Return True
@@ -891,6 +928,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("PhoneAutoDelete", delete)
+        MyReg.Close()
     End Sub
 
     Private Function fReadConn2PhoneWaitTime() As Int16
@@ -899,6 +937,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim PhoneWaitTime As Object = MyReg.GetValue("Phone connection wait time")
+            MyReg.Close()
             If Not PhoneWaitTime Is Nothing Then
                 Return CShort(PhoneWaitTime)
             Else
@@ -912,6 +951,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Phone connection wait time", time)
+        MyReg.Close()
     End Sub
     Private Function fReadConn2PhoneTimerCheck() As Integer
         Dim MyReg As RegistryKey
@@ -919,6 +959,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim PhoneTimerCheck As Object = MyReg.GetValue("Phone connection timer check")
+            MyReg.Close()
             If Not PhoneTimerCheck Is Nothing Then
                 Return CInt(PhoneTimerCheck / 1000)
             Else
@@ -932,6 +973,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Phone connection timer check", timer)
+        MyReg.Close()
     End Sub
 
     '==================================================================
@@ -941,6 +983,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemBaudRate As Object = MyReg.GetValue("Modem Baud Rate")
+            MyReg.Close()
             ' Baud rate and data bits are kept as strings and are not checked. Any stored text,
             ' including an empty string, is returned as it is; only a missing value gives "9600".
             If Not ModemBaudRate Is Nothing Then
@@ -956,6 +999,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Baud Rate", rate)
+        MyReg.Close()
     End Sub
     '=======================================================
     Private Function fReadModemDataBits() As String
@@ -964,6 +1008,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemDataBits As Object = MyReg.GetValue("Modem Data Bits")
+            MyReg.Close()
             If Not ModemDataBits Is Nothing Then
                 ' Only a missing value gives "8"; a stored empty string is returned unchanged.
                 Return CStr(ModemDataBits)
@@ -978,6 +1023,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Data Bits", bits)
+        MyReg.Close()
     End Sub
     '=============================================================
     Private Function fReadModemParity() As Int16
@@ -986,6 +1032,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemParity As Object = MyReg.GetValue("Modem Parity")
+            MyReg.Close()
             If Not ModemParity Is Nothing Then
                 ' CType parses the string the writer stored. A value outside the Int16 range
                 ' throws and reads back as 0.
@@ -1001,6 +1048,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Parity", parity)
+        MyReg.Close()
     End Sub
     '======================================================
     Private Function fReadModemStopBits() As Int16
@@ -1009,6 +1057,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemStopBits As Object = MyReg.GetValue("Modem Stop Bits")
+            MyReg.Close()
             If Not ModemStopBits Is Nothing Then
                 ' Same conversion as parity; a missing or unconvertible value gives 0.
                 Return CType(ModemStopBits, Int16)
@@ -1023,6 +1072,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Stop Bits", bits)
+        MyReg.Close()
     End Sub
     '========================================================
     Private Function fReadModemFlowControl() As Int16
@@ -1031,6 +1081,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemFlowControl As Object = MyReg.GetValue("Modem Flow Control")
+            MyReg.Close()
             If Not ModemFlowControl Is Nothing Then
                 ' A missing or unconvertible value gives 1.
                 Return CType(ModemFlowControl, Int16)
@@ -1045,6 +1096,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Flow Control", flow)
+        MyReg.Close()
     End Sub
     '=====================================================
     Private Function fReadModemPIN() As String
@@ -1053,6 +1105,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemPin As Object = MyReg.GetValue("Modem PIN")
+            MyReg.Close()
             If Not ModemPin Is Nothing Then
                 ' The PIN is saved as plain text, unlike the passwords. A missing value gives "".
                 Return CStr(ModemPin)
@@ -1067,6 +1120,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem PIN", pin)
+        MyReg.Close()
     End Sub
     '==============================================================
     Private Function fReadModemSendDelay() As Integer
@@ -1075,6 +1129,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemSendDelay As Object = MyReg.GetValue("Modem Send Delay")
+            MyReg.Close()
             If Not ModemSendDelay Is Nothing Then
                 ' A stored value is returned unchanged; a missing one gives 1000.
                 Return CInt(ModemSendDelay)
@@ -1089,6 +1144,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Send Delay", delay)
+        MyReg.Close()
     End Sub
     '==================================================================
     Private Function fReadModemTimeout() As Integer
@@ -1097,6 +1153,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemTimeout As Object = MyReg.GetValue("Modem Timeout")
+            MyReg.Close()
             If Not ModemTimeout Is Nothing Then
                 ' A stored value is returned unchanged; a missing one gives 30000.
                 Return CInt(ModemTimeout)
@@ -1111,6 +1168,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Timeout", timeout)
+        MyReg.Close()
     End Sub
     '============================================================
     Private Function fReadModemPreseted() As Int16
@@ -1119,6 +1177,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemPreseted As Object = MyReg.GetValue("Modem Preseted")
+            MyReg.Close()
             If Not ModemPreseted Is Nothing Then
                 Return CType(ModemPreseted, Int16)
             Else
@@ -1132,6 +1191,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Preseted", preseted)
+        MyReg.Close()
     End Sub
     '================================================================
     Private Function fReadModemTimerCheck() As Integer
@@ -1140,6 +1200,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemTimerCheck As Object = MyReg.GetValue("Modem connection timer check")
+            MyReg.Close()
             If Not ModemTimerCheck Is Nothing Then
                 ' The value is returned as stored, with no unit conversion.
                 Return CInt(ModemTimerCheck)
@@ -1154,6 +1215,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem connection timer check", check)
+        MyReg.Close()
     End Sub
     '==================================================================
     Private Function fReadModemReadIntervalTimeout() As Integer
@@ -1162,6 +1224,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemReadIntervalTimeout As Object = MyReg.GetValue("Modem Read Interval Timeout")
+            MyReg.Close()
             If Not ModemReadIntervalTimeout Is Nothing Then
                 ' A missing value gives 100.
                 Return CInt(ModemReadIntervalTimeout)
@@ -1176,6 +1239,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Read Interval Timeout", timeout)
+        MyReg.Close()
     End Sub
 
     '=====================================================================
@@ -1185,6 +1249,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\Connection2")
             Dim ModemInitString As Object = MyReg.GetValue("Modem Init String")
+            MyReg.Close()
             ' Missing and empty both give "".
             If ModemInitString <> "" Then
                 Return CStr(ModemInitString)
@@ -1199,6 +1264,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Connection2")
         MyReg.SetValue("Modem Init String", init)
+        MyReg.Close()
     End Sub
     '=============================================================================
     Private Sub WritteSmscRouteAccount(ByVal Account As String)
@@ -1207,6 +1273,7 @@ Public Class clsConnection2
         ' the one under SMScInfo.
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScRouteInfo")
         MyReg.SetValue("UserName", Account)
+        MyReg.Close()
     End Sub
     Private Function fReadSmscRouteAccount() As String
         Dim MyReg As RegistryKey
@@ -1214,6 +1281,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScRouteInfo")
             Dim Username As Object = MyReg.GetValue("UserName")
+            MyReg.Close()
             If Username <> "" Then
                 Return CStr(Username)
             Else
@@ -1229,6 +1297,7 @@ Public Class clsConnection2
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScRouteInfo")
         ' Saved encrypted, as with the other passwords.
         MyReg.SetValue("Password", PrivateKey.Encrypt(Password))
+        MyReg.Close()
     End Sub
     Private Function fReadSmscRoutePassword() As String
         Dim MyReg As RegistryKey
@@ -1236,6 +1305,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScRouteInfo")
             Dim Password As Object = MyReg.GetValue("Password")
+            MyReg.Close()
             ' Empty, missing or undecryptable all give "".
             If Password <> "" Then
                 Return PrivateKey.Decrypt(CStr(Password))
@@ -1251,6 +1321,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScRouteInfo")
         MyReg.SetValue("From", From)
+        MyReg.Close()
     End Sub
     Private Function fReadSmscRouteFrom() As String
         Dim MyReg As RegistryKey
@@ -1258,6 +1329,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScRouteInfo")
             Dim From As Object = MyReg.GetValue("From")
+            MyReg.Close()
             If From <> "" Then
                 Return CStr(From)
             Else
@@ -1272,6 +1344,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScRouteInfo")
         MyReg.SetValue("Type", type)
+        MyReg.Close()
     End Sub
     Private Function fReadSmscRouteType() As Byte
         Dim MyReg As RegistryKey
@@ -1279,6 +1352,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScRouteInfo")
             Dim type As Object = MyReg.GetValue("Type")
+            MyReg.Close()
             ' Only a missing value gives 5; an unconvertible value reaches the Catch and gives 5
             ' too.
             If Not type Is Nothing Then
@@ -1296,6 +1370,7 @@ Public Class clsConnection2
         ' The Net2Sms account uses its own key, SMScNet2SmsInfo.
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScNet2SmsInfo")
         MyReg.SetValue("UserName", UserName)
+        MyReg.Close()
     End Sub
     Private Function fReadSmscNet2SmsUser() As String
         Dim MyReg As RegistryKey
@@ -1303,6 +1378,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScNet2SmsInfo")
             Dim Username As Object = MyReg.GetValue("UserName")
+            MyReg.Close()
             If Username <> "" Then
                 Return CStr(Username)
             Else
@@ -1317,6 +1393,7 @@ Public Class clsConnection2
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScNet2SmsInfo")
         ' Saved encrypted, as with the other passwords.
         MyReg.SetValue("Password", PrivateKey.Encrypt(Password))
+        MyReg.Close()
     End Sub
     Private Function fReadSmscNet2SmsPassword() As String
         Dim MyReg As RegistryKey
@@ -1324,6 +1401,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScNet2SmsInfo")
             Dim Password As Object = MyReg.GetValue("Password")
+            MyReg.Close()
             ' Empty, missing or undecryptable all give "".
             If Password <> "" Then
                 Return PrivateKey.Decrypt(CStr(Password))
@@ -1338,6 +1416,7 @@ Public Class clsConnection2
         Dim MyReg As RegistryKey
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\SMScNet2SmsInfo")
         MyReg.SetValue("From", From)
+        MyReg.Close()
     End Sub
     Private Function fReadSmscNet2SmsFrom() As String
         Dim MyReg As RegistryKey
@@ -1345,6 +1424,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\SMScNet2SmsInfo")
             Dim From As Object = MyReg.GetValue("From")
+            MyReg.Close()
             If From <> "" Then
                 Return CStr(From)
             Else
@@ -1359,6 +1439,7 @@ Public Class clsConnection2
         ' The post address is kept under HttpPostInfo.
         MyReg = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\HttpPostInfo")
         MyReg.SetValue("Address", address)
+        MyReg.Close()
     End Sub
     Private Function fReadHttpPostAddress() As String
         Dim MyReg As RegistryKey
@@ -1366,6 +1447,7 @@ Public Class clsConnection2
         Try
             MyReg = MyReg.OpenSubKey("Software\LansaVik Co\MarketSMS\HttpPostInfo")
             Dim address As Object = MyReg.GetValue("Address")
+            MyReg.Close()
             ' Missing and empty both give the template, so an empty address cannot be kept across
             ' a restart.
             If address <> "" Then
