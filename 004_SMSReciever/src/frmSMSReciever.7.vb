@@ -38,6 +38,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             ' moves to the second account root in the Catch.
             RegKey = RegKey.OpenSubKey("Software\Microsoft\Internet Account Manager\Accounts")
             SubKeyNames = RegKey.GetSubKeyNames
+            RegKey.Close()
             For x = 0 To SubKeyNames.Length - 1
                 Dim RegName As Microsoft.Win32.RegistryKey = Registry.CurrentUser
                 Dim RegEmailAd As Microsoft.Win32.RegistryKey = Registry.CurrentUser
@@ -51,6 +52,8 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                     ' index-aligned.
                     Me.cboMailSmtpServer.Items.Add(RegName.GetValue("SMTP Server"))
                     Me.smtpEmailAdrs.Add(RegEmailAd.GetValue("SMTP Email Address"))
+                    RegName.Close()
+                    RegEmailAd.Close()
                 Catch ex As Exception
                     ' A failure on one account only fills the text boxes from the saved settings;
                     ' the loop carries on with the next account.
@@ -63,6 +66,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             Try
                 RegKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\IAM\Accounts")
                 SubKeyNames = RegKey.GetSubKeyNames
+                RegKey.Close()
                 For x = 0 To SubKeyNames.Length - 1
                     Dim RegName As Microsoft.Win32.RegistryKey = Registry.CurrentUser
                     Dim RegEmailAd As Microsoft.Win32.RegistryKey = Registry.CurrentUser
@@ -73,6 +77,8 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                     Try
                         Me.cboMailSmtpServer.Items.Add(RegName.GetValue("SMTP Server"))
                         Me.smtpEmailAdrs.Add(RegEmailAd.GetValue("SMTP Email Address"))
+                        RegName.Close()
+                        RegEmailAd.Close()
                     Catch ex1 As Exception
                         Me.cboMailSmtpServer.Text = Me.Connection2.MailSmtpServer
                         Me.txtPop3ServerUserName.Text = Me.Connection2.MailFrom
@@ -92,6 +98,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
         Try
             RegKey = RegKey.OpenSubKey("Software\Microsoft\Internet Account Manager\Accounts")
             SubKeyNames = RegKey.GetSubKeyNames
+            RegKey.Close()
             For x = 0 To SubKeyNames.Length - 1
                 Dim RegName As Microsoft.Win32.RegistryKey = Registry.CurrentUser
                 Dim RegUName As Microsoft.Win32.RegistryKey = Registry.CurrentUser
@@ -104,12 +111,15 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
                 ' stay in the lists.
                 Me.cboPop3ServerName.Items.Add(RegName.GetValue("POP3 Server"))
                 Me.pop3ServerUNs.Add(RegUName.GetValue("POP3 User Name"))
+                RegName.Close()
+                RegUName.Close()
 
             Next
         Catch ex As Exception
             Try
                 RegKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\IAM\Accounts")
                 SubKeyNames = RegKey.GetSubKeyNames
+                RegKey.Close()
                 For x = 0 To SubKeyNames.Length - 1
                     Dim RegName As Microsoft.Win32.RegistryKey = Registry.CurrentUser
                     Dim RegUName As Microsoft.Win32.RegistryKey = Registry.CurrentUser
@@ -119,6 +129,8 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
 
                     Me.cboPop3ServerName.Items.Add(RegName.GetValue("POP3 Server"))
                     Me.pop3ServerUNs.Add(RegUName.GetValue("POP3 User Name"))
+                    RegName.Close()
+                    RegUName.Close()
                 Next
             Catch ex2 As Exception
                 Me.cboPop3ServerName.Text = Me.Connection1.MailPop3Server
@@ -136,6 +148,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             ' between Connection1 and Connection2.
             Me.cboServerName.Items.AddRange(RegKey.GetSubKeyNames)
             Me.cboServerName2.Items.AddRange(RegKey.GetSubKeyNames)
+            RegKey.Close()
         Catch ex As Exception
             Me.cboServerName.Text = Me.Connection1.MailConnName
             Me.cboServerName2.Text = Me.Connection2.MailConnName
@@ -149,6 +162,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             ' Any failure (missing key or value, decrypt error, text not convertible to Boolean)
             ' leaves the feature off.
             boolTimerEnabled = CType(PrivateKey.Decrypt(RegKey.GetValue("Enabled")), Boolean)
+            RegKey.Close()
         Catch ex As Exception
             boolTimerEnabled = False
         End Try
@@ -159,6 +173,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
         Try
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\UsersCtrl")
             boolUserEnabled = CType(PrivateKey.Decrypt(RegKey.GetValue("Enabled")), Boolean)
+            RegKey.Close()
         Catch ex As Exception
             boolUserEnabled = False
         End Try
@@ -201,6 +216,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
         Try
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl")
             boolAdminEnabled = CType(PrivateKey.Decrypt(RegKey.GetValue("Enabled")), Boolean)
+            RegKey.Close()
         Catch ex As Exception
             boolAdminEnabled = False
         End Try
@@ -216,6 +232,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             RegKey = RegKey.OpenSubKey("Software\Microsoft\.NETFramework\PP")
 
             Dim RegValue As Object = RegKey.GetValue("Mu")
+            RegKey.Close()
             ' A missing value is Nothing, which compares equal to "" here, so it takes the Else
             ' branch rather than the Catch.
             If RegValue <> "" Then
@@ -233,6 +250,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             RegKey2 = RegKey2.OpenSubKey("Software\Microsoft\.NETFramework\PP")
 
             Dim RegValue2 As Object = RegKey2.GetValue("Mp")
+            RegKey2.Close()
             If RegValue2 <> "" Then
                 strPassPassword = CType(RegValue2, String)
                 ' Protection is turned on only when both "Mu" and "Mp" are non-empty.
@@ -253,6 +271,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             RegKey = RegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 
             Dim RegValue As Object = RegKey.GetValue("Auto move to tray")
+            RegKey.Close()
             ' A missing value converts to False; any value that does not convert to Boolean is
             ' caught below and also gives False.
             boolMoveToTray = CType(RegValue, Boolean)
@@ -272,6 +291,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             ' Each of the four texts falls back to its own default on its own, so an empty or
             ' missing entry affects only that text.
             Dim RegValue As Object = RegKey.GetValue("Data Not found")
+            RegKey.Close()
             If RegValue <> "" Then
                 Me.sMsgInfoText.DataNotFound = CType(RegValue, String)
             Else
@@ -285,6 +305,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             RegKey2 = RegKey2.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 
             Dim RegValue2 As Object = RegKey2.GetValue("Authorization failure")
+            RegKey2.Close()
             If RegValue2 <> "" Then
                 Me.sMsgInfoText.AuthorizationFailure = CType(RegValue2, String)
             Else
@@ -298,6 +319,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             RegKey3 = RegKey3.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 
             Dim RegValue3 As Object = RegKey3.GetValue("No credits left")
+            RegKey3.Close()
             If RegValue3 <> "" Then
                 Me.sMsgInfoText.CreditsFailure = CType(RegValue3, String)
             Else
@@ -311,6 +333,7 @@ Partial Public Class frmSMSReciever : Inherits System.Windows.Forms.Form
             RegKey4 = RegKey4.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 
             Dim RegValue4 As Object = RegKey4.GetValue("User not registered")
+            RegKey4.Close()
             If RegValue4 <> "" Then
                 Me.sMsgInfoText.UserNotRegistered = CType(RegValue4, String)
             Else
