@@ -161,6 +161,7 @@ Partial Public Class frmDataOptions
 		Dim regAutoStart As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
 		
 		regAutoStart.SetValue("MarketSMS", strAppPath & "\Market SMS.exe")
+		regAutoStart.Close()
 	End Sub
 	
 	Private Sub DeleteRegAutoStart()
@@ -168,6 +169,7 @@ Partial Public Class frmDataOptions
 			Dim regAutoStart As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
 			
 			regAutoStart.DeleteValue("MarketSMS")
+			regAutoStart.Close()
 		Catch
 		End Try
 	End Sub
@@ -179,6 +181,7 @@ Partial Public Class frmDataOptions
 		Try
 			regAutoStart = regAutoStart.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
 			valAutoStart = regAutoStart.GetValue("MarketSMS")
+			regAutoStart.Close()
 			If valAutoStart <> "" Then
 				chkAutoStart.Checked = True
 			Else
@@ -196,6 +199,7 @@ Partial Public Class frmDataOptions
 		Dim regMoveToTray As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		regMoveToTray.SetValue("Auto move to tray", chkMoveToTray.Checked)
+		regMoveToTray.Close()
 	End Sub
 	
 	Private Sub ReadRegMoveToTray()
@@ -205,6 +209,7 @@ Partial Public Class frmDataOptions
 		Try
 			regMoveToTray = regMoveToTray.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			valMoveToTray = regMoveToTray.GetValue("Auto move to tray")
+			regMoveToTray.Close()
 			chkMoveToTray.Checked = CBool(valMoveToTray)
 		Catch
 			chkMoveToTray.Checked = False
@@ -219,18 +224,21 @@ Partial Public Class frmDataOptions
 		
 		regPassProtection.SetValue("Mu", txtUserName.Text)
 		regPassProtection.SetValue("Mp", txtPassword.Text)
+		regPassProtection.Close()
 	End Sub
 	
 	Private Sub DeleteRegPassProtection()
 		Try
 			Dim regPassProtection As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\.NETFramework\PP", True)
 			regPassProtection.DeleteValue("Mu")
+			regPassProtection.Close()
 		Catch
 		End Try
 		
 		Try
 			Dim regPassProtection As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\.NETFramework\PP", True)
 			regPassProtection.DeleteValue("Mp")
+			regPassProtection.Close()
 		Catch
 		End Try
 	End Sub
@@ -243,6 +251,7 @@ Partial Public Class frmDataOptions
 		Try
 			regPassProtection = regPassProtection.OpenSubKey("Software\Microsoft\.NETFramework\PP")
 			valPassProtection = regPassProtection.GetValue("Mu")
+			regPassProtection.Close()
 			If valPassProtection <> "" Then
 				txtUserName.Text = CStr(valPassProtection)
 			Else
@@ -259,6 +268,7 @@ Partial Public Class frmDataOptions
 		Try
 			regPPReadValue = regPPReadValue.OpenSubKey("Software\Microsoft\.NETFramework\PP")
 			valPPReadValue = regPPReadValue.GetValue("Mp")
+			regPPReadValue.Close()
 			If valPPReadValue <> "" Then
 				txtPassword.Text = CStr(valPPReadValue)
 				chkPassProtection.Checked = True
@@ -284,6 +294,7 @@ Partial Public Class frmDataOptions
 		Try
 			keyRead = keyRead.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			value = keyRead.GetValue("ReadSmsPhoneMemory")
+			keyRead.Close()
 			If Not value Is Nothing Then
 				chkReadPhoneSms.Checked = CBool(value)
 			Else
@@ -298,6 +309,7 @@ Partial Public Class frmDataOptions
 		Dim keyRead As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		keyRead.SetValue("ReadSmsPhoneMemory", chkReadPhoneSms.Checked)
+		keyRead.Close()
 	End Sub
 	
 	
@@ -311,6 +323,7 @@ Partial Public Class frmDataOptions
 		Try
 			keyRead = keyRead.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			value = keyRead.GetValue("InternationalPhoneCode")
+			keyRead.Close()
 			If Not value Is Nothing Then
 				txtIntPhoneCode.Text = CStr(value)
 			Else
@@ -325,6 +338,7 @@ Partial Public Class frmDataOptions
 		Dim keyRead As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		keyRead.SetValue("InternationalPhoneCode", txtIntPhoneCode.Text)
+		keyRead.Close()
 	End Sub
 	
 	'//////////////////////////////////////////////////////////////////////////////////////////////
@@ -337,6 +351,7 @@ Partial Public Class frmDataOptions
 		Try
 			keyRead = keyRead.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			value = keyRead.GetValue("Currency symbol")
+			keyRead.Close()
 			If Not value Is Nothing Then
 				txtCurrency.Text = CStr(value)
 			Else
@@ -351,6 +366,7 @@ Partial Public Class frmDataOptions
 		Dim keyRead As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		keyRead.SetValue("Currency symbol", txtCurrency.Text)
+		keyRead.Close()
 	End Sub
 	
 	'//////////////////////////////////////////////////////////////////////////////////////////////
@@ -363,6 +379,7 @@ Partial Public Class frmDataOptions
 		Try
 			keyRead = keyRead.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			value = keyRead.GetValue("Credit cost")
+			keyRead.Close()
 			
 			If Not value Is Nothing Then
 				nudCreditCost.Value = CDec(value)
@@ -378,6 +395,7 @@ Partial Public Class frmDataOptions
 		Dim keyRead As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		keyRead.SetValue("Credit cost", nudCreditCost.Value)
+		keyRead.Close()
 	End Sub
 	
 	'////////////////////////////////////////////////////////////////////////////////////////
@@ -391,6 +409,7 @@ Partial Public Class frmDataOptions
 		regReportTitle.SetValue("Phone book title", txtTitlePN.Text)
 		regReportTitle.SetValue("SMS log title", txtTitleLog.Text)
 		regReportTitle.SetValue("SMS log chart title", txtTitleCharts.Text)
+		regReportTitle.Close()
 	End Sub
 	
 	Private Sub ReadRegReportsTitles()
@@ -407,6 +426,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitleMain = regReportTitleMain.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitleMain = regReportTitleMain.GetValue("Main title")
+			regReportTitleMain.Close()
 			If valReportTitleMain <> "" Then
 				txtTitleMain.Text = CStr(valReportTitleMain)
 			Else
@@ -419,6 +439,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitleRS = regReportTitleRS.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitleRS = regReportTitleRS.GetValue("Receive Send title")
+			regReportTitleRS.Close()
 			If valReportTitleRS <> "" Then
 				txtTitleRS.Text = CStr(valReportTitleRS)
 			Else
@@ -431,6 +452,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitlePN = regReportTitlePN.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitlePN = regReportTitlePN.GetValue("Phone book title")
+			regReportTitlePN.Close()
 			If valReportTitlePN <> "" Then
 				txtTitlePN.Text = CStr(valReportTitlePN)
 			Else
@@ -443,6 +465,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitleLog = regReportTitleLog.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitleLog = regReportTitleLog.GetValue("SMS log title")
+			regReportTitleLog.Close()
 			If valReportTitleLog <> "" Then
 				txtTitleLog.Text = CStr(valReportTitleLog)
 			Else
@@ -455,6 +478,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitleCharts = regReportTitleCharts.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitleCharts = regReportTitleCharts.GetValue("SMS log chart title")
+			regReportTitleCharts.Close()
 			If valReportTitleCharts <> "" Then
 				txtTitleCharts.Text = CStr(valReportTitleCharts)
 			Else
