@@ -37,6 +37,7 @@ Public Class frmDataRS
             'Reading registry "Main Title" - subkey of registry "Reports" - 
             RegLocMacKey = RegLocMacKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             Dim sMainTitle As Object = RegLocMacKey.GetValue("Main title")
+            RegLocMacKey.Close()
             ' A missing value compares equal to "" in this late-bound comparison, so a missing or
             ' empty title falls back to the default.
             If sMainTitle <> "" Then
@@ -53,6 +54,7 @@ Public Class frmDataRS
             'Reading registry "Receive Send Title" - subkey of registry "Reports" - 
             RegLocMacKey2 = RegLocMacKey2.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             Dim sReceiveSendTitle As Object = RegLocMacKey2.GetValue("Receive Send title")
+            RegLocMacKey2.Close()
             If sReceiveSendTitle <> "" Then
                 'Takes string
                 strTitleReceiveSend = sReceiveSendTitle
@@ -71,6 +73,7 @@ Public Class frmDataRS
             'Reading registry "TypeUnicode" - subkey of registry "Options" - 
             RegLocMacKey = RegLocMacKey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
             Dim bTypeUnicode As Object = RegLocMacKey.GetValue("TypeUnicode")
+            RegLocMacKey.Close()
             ' The value is written by WritteTypeUnicode. A missing key or value, or text CBool
             ' cannot read, leaves Unicode on.
             If bTypeUnicode IsNot Nothing Then
@@ -91,6 +94,7 @@ Public Class frmDataRS
         Dim RegLocMacKey As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
         'Makes subkey "Options" if not exists
         RegLocMacKey.SetValue("TypeUnicode", TypeUnicode)
+        RegLocMacKey.Close()
     End Sub
 
     Private Sub txtRecieve_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRecieve.KeyUp
@@ -237,6 +241,7 @@ Public Class frmDataRS
             'Reading registry "SendTextCorrection" - subkey of registry "Options" - and show it in numCorrection
             RegLocMacKey = RegLocMacKey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
             Dim sAPIDID As Object = RegLocMacKey.GetValue("SendTextCorrection")
+            RegLocMacKey.Close()
             ' The designer range is -10 to 10. A value outside it, a non-number or a missing key
             ' falls into the Catch and becomes 0. A missing value gives CInt(Nothing) = 0. Setting
             ' Value raises ValueChanged, which writes the value straight back.
