@@ -262,10 +262,10 @@ Public Class frmDataPN
     End Sub
 
     Private Sub lvwSMSPN_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwSMSPN.SelectedIndexChanged
-        ' This event also fires when the selection is cleared; with no selected item the lookup
-        ' fails, and errors are skipped rather than raised. CBool turns the True or False text of
-        ' the flag columns back into check states.
+        ' This event also fires when the selection is cleared, and then there is no row to show.
+        ' CBool turns the True or False text of the flag columns back into check states.
         On Error Resume Next
+        If lvwSMSPN.SelectedItems.Count = 0 Then Exit Sub
         Dim i As Integer = lvwSMSPN.SelectedItems.Item(0).Index
 
         txtPhoneNo.Text = lvwSMSPN.Items.Item(i).SubItems.Item(2).Text

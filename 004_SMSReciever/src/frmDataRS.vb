@@ -259,11 +259,11 @@ Public Class frmDataRS
 
     Private Sub lvwSMSRS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwSMSRS.SelectedIndexChanged
         ' Auto format is switched off first; otherwise loading the stored send text would reformat
-        ' it. When the selection is cleared, SelectedItems(0) raises an error that is skipped, and
-        ' the text boxes keep their values.
+        ' it. When the selection is cleared, the text boxes keep their values.
         On Error Resume Next
         'Changes values of txtRecieve and txtSend if ListViews is selected
         chkAutoFormat.Checked = False
+        If lvwSMSRS.SelectedItems.Count = 0 Then Exit Sub
         Dim intItem As Integer = lvwSMSRS.SelectedItems(0).Index
         txtRecieve.Text = lvwSMSRS.Items(intItem).SubItems(2).Text
         txtSend.Text = lvwSMSRS.Items(intItem).SubItems(3).Text

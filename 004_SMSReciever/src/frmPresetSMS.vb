@@ -53,8 +53,8 @@ Public Class frmPresetSMS
 
     Private Sub lvwPresetSMS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwPresetSMS.SelectedIndexChanged
         On Error Resume Next
-        ' This event also fires when the selection empties. Item(0) then throws, and the error is
-        ' skipped.
+        ' This event also fires when the selection empties, and then there is no row to show.
+        If lvwPresetSMS.SelectedItems.Count = 0 Then Exit Sub
         Dim selectedIndex As Integer = lvwPresetSMS.SelectedItems.Item(0).Index()
         txtMsg.Text = lvwPresetSMS.Items.Item(selectedIndex).SubItems.Item(2).Text
     End Sub

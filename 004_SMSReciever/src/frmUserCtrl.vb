@@ -131,8 +131,9 @@ Public Class frmUserCtrl
 
     Private Sub lvwUserCtrl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwUserCtrl.SelectedIndexChanged
         On Error Resume Next
-        ' SelectedIndexChanged also fires when the selection is cleared, and then SelectedItems(0)
-        ' has no item. Errors are skipped here.
+        ' SelectedIndexChanged also fires when the selection is cleared, and then there is no row to
+        ' show.
+        If lvwUserCtrl.SelectedItems.Count = 0 Then Exit Sub
         Dim index As Integer = lvwUserCtrl.SelectedItems(0).Index
         txtSmsStartText.Text = lvwUserCtrl.Items(index).SubItems(0).Text
         cboAction.SelectedIndex = cboAction.Items.IndexOf(lvwUserCtrl.Items(index).SubItems(1).Text)
