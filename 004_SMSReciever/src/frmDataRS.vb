@@ -703,18 +703,18 @@ Public Class frmDataRS
                 ' Crystal record selection uses * as its LIKE wildcard, whereas FilterData uses %
                 ' for OLE DB. Both filters are taken from the same text boxes. An empty sFilter
                 ' selects every record.
-                sFilter = "{tblSMSRS.SMSRecieve} LIKE '*" & txtFilterReceive.Text & "*'"
+                sFilter = "{tblSMSRS.SMSRecieve} LIKE '*" & txtFilterReceive.Text.Replace("'", "''") & "*'"
             End If
             If txtFilterSend.Text <> "" Then
                 If txtFilterReceive.Text <> "" Then
-                    sFilter &= " AND {tblSMSRS.SMSSend} LIKE '*" & txtFilterSend.Text & "*'"
+                    sFilter &= " AND {tblSMSRS.SMSSend} LIKE '*" & txtFilterSend.Text.Replace("'", "''") & "*'"
                 Else
-                    sFilter &= "{tblSMSRS.SMSSend} LIKE '*" & txtFilterSend.Text & "*'"
+                    sFilter &= "{tblSMSRS.SMSSend} LIKE '*" & txtFilterSend.Text.Replace("'", "''") & "*'"
                 End If
             End If
         Else
             If txtFilterReceive.Text <> "" Then
-                sFilter = sFilter & DatabaseConnection.ReceiveString & " LIKE '*" & txtFilterReceive.Text & "*'"
+                sFilter = sFilter & DatabaseConnection.ReceiveString & " LIKE '*" & txtFilterReceive.Text.Replace("'", "''") & "*'"
             End If
         End If
 
