@@ -91,6 +91,7 @@ Partial Public Class frmDataOptions
 		regInfoSms.SetValue("Authorization failure", txtAuthorizationFailure.Text)
 		regInfoSms.SetValue("No credits left", txtNoCreditsLeft.Text)
 		regInfoSms.SetValue("User not registered", txtUserNotRegistered.Text)
+		regInfoSms.Close()
 	End Sub
 	
 	Private Sub ReadRegStandardInfoSMS()
@@ -103,6 +104,7 @@ Partial Public Class frmDataOptions
 		Try
 			regInfoSms = regInfoSms.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 			valInfoSms = regInfoSms.GetValue("Data Not found")
+			regInfoSms.Close()
 			If valInfoSms <> "" Then
 				txtDataNotFound.Text = CStr(valInfoSms)
 			Else
@@ -115,6 +117,7 @@ Partial Public Class frmDataOptions
 		Try
 			regAuthFailure = regAuthFailure.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 			valAuthFailure = regAuthFailure.GetValue("Authorization failure")
+			regAuthFailure.Close()
 			If valAuthFailure <> "" Then
 				txtAuthorizationFailure.Text = CStr(valAuthFailure)
 			Else
@@ -127,6 +130,7 @@ Partial Public Class frmDataOptions
 		Try
 			regNoCreditsLeft = regNoCreditsLeft.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 			valNoCreditsLeft = regNoCreditsLeft.GetValue("No credits left")
+			regNoCreditsLeft.Close()
 			If valNoCreditsLeft <> "" Then
 				txtNoCreditsLeft.Text = CStr(valNoCreditsLeft)
 			Else
@@ -139,6 +143,7 @@ Partial Public Class frmDataOptions
 		Try
 			regUserNotRegistered = regUserNotRegistered.OpenSubKey("Software\LansaVik Co\MarketSMS\Options\InfoSMS")
 			valUserNotRegistered = regUserNotRegistered.GetValue("User not registered")
+			regUserNotRegistered.Close()
 			If valUserNotRegistered <> "" Then
 				txtUserNotRegistered.Text = CStr(valUserNotRegistered)
 			Else
@@ -156,6 +161,7 @@ Partial Public Class frmDataOptions
 		Dim regAutoStart As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
 		
 		regAutoStart.SetValue("MarketSMS", strAppPath & "\Market SMS.exe")
+		regAutoStart.Close()
 	End Sub
 	
 	Private Sub DeleteRegAutoStart()
@@ -163,6 +169,7 @@ Partial Public Class frmDataOptions
 			Dim regAutoStart As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
 			
 			regAutoStart.DeleteValue("MarketSMS")
+			regAutoStart.Close()
 		Catch
 		End Try
 	End Sub
@@ -174,6 +181,7 @@ Partial Public Class frmDataOptions
 		Try
 			regAutoStart = regAutoStart.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
 			valAutoStart = regAutoStart.GetValue("MarketSMS")
+			regAutoStart.Close()
 			If valAutoStart <> "" Then
 				chkAutoStart.Checked = True
 			Else
@@ -191,6 +199,7 @@ Partial Public Class frmDataOptions
 		Dim regMoveToTray As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		regMoveToTray.SetValue("Auto move to tray", chkMoveToTray.Checked)
+		regMoveToTray.Close()
 	End Sub
 	
 	Private Sub ReadRegMoveToTray()
@@ -200,6 +209,7 @@ Partial Public Class frmDataOptions
 		Try
 			regMoveToTray = regMoveToTray.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			valMoveToTray = regMoveToTray.GetValue("Auto move to tray")
+			regMoveToTray.Close()
 			chkMoveToTray.Checked = CBool(valMoveToTray)
 		Catch
 			chkMoveToTray.Checked = False
@@ -214,18 +224,21 @@ Partial Public Class frmDataOptions
 		
 		regPassProtection.SetValue("Mu", txtUserName.Text)
 		regPassProtection.SetValue("Mp", txtPassword.Text)
+		regPassProtection.Close()
 	End Sub
 	
 	Private Sub DeleteRegPassProtection()
 		Try
 			Dim regPassProtection As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\.NETFramework\PP", True)
 			regPassProtection.DeleteValue("Mu")
+			regPassProtection.Close()
 		Catch
 		End Try
 		
 		Try
 			Dim regPassProtection As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\.NETFramework\PP", True)
 			regPassProtection.DeleteValue("Mp")
+			regPassProtection.Close()
 		Catch
 		End Try
 	End Sub
@@ -238,6 +251,7 @@ Partial Public Class frmDataOptions
 		Try
 			regPassProtection = regPassProtection.OpenSubKey("Software\Microsoft\.NETFramework\PP")
 			valPassProtection = regPassProtection.GetValue("Mu")
+			regPassProtection.Close()
 			If valPassProtection <> "" Then
 				txtUserName.Text = CStr(valPassProtection)
 			Else
@@ -254,6 +268,7 @@ Partial Public Class frmDataOptions
 		Try
 			regPPReadValue = regPPReadValue.OpenSubKey("Software\Microsoft\.NETFramework\PP")
 			valPPReadValue = regPPReadValue.GetValue("Mp")
+			regPPReadValue.Close()
 			If valPPReadValue <> "" Then
 				txtPassword.Text = CStr(valPPReadValue)
 				chkPassProtection.Checked = True
@@ -279,6 +294,7 @@ Partial Public Class frmDataOptions
 		Try
 			keyRead = keyRead.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			value = keyRead.GetValue("ReadSmsPhoneMemory")
+			keyRead.Close()
 			If Not value Is Nothing Then
 				chkReadPhoneSms.Checked = CBool(value)
 			Else
@@ -293,6 +309,7 @@ Partial Public Class frmDataOptions
 		Dim keyRead As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		keyRead.SetValue("ReadSmsPhoneMemory", chkReadPhoneSms.Checked)
+		keyRead.Close()
 	End Sub
 	
 	
@@ -306,6 +323,7 @@ Partial Public Class frmDataOptions
 		Try
 			keyRead = keyRead.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			value = keyRead.GetValue("InternationalPhoneCode")
+			keyRead.Close()
 			If Not value Is Nothing Then
 				txtIntPhoneCode.Text = CStr(value)
 			Else
@@ -320,6 +338,7 @@ Partial Public Class frmDataOptions
 		Dim keyRead As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		keyRead.SetValue("InternationalPhoneCode", txtIntPhoneCode.Text)
+		keyRead.Close()
 	End Sub
 	
 	'//////////////////////////////////////////////////////////////////////////////////////////////
@@ -332,6 +351,7 @@ Partial Public Class frmDataOptions
 		Try
 			keyRead = keyRead.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			value = keyRead.GetValue("Currency symbol")
+			keyRead.Close()
 			If Not value Is Nothing Then
 				txtCurrency.Text = CStr(value)
 			Else
@@ -346,6 +366,7 @@ Partial Public Class frmDataOptions
 		Dim keyRead As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		keyRead.SetValue("Currency symbol", txtCurrency.Text)
+		keyRead.Close()
 	End Sub
 	
 	'//////////////////////////////////////////////////////////////////////////////////////////////
@@ -358,6 +379,7 @@ Partial Public Class frmDataOptions
 		Try
 			keyRead = keyRead.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
 			value = keyRead.GetValue("Credit cost")
+			keyRead.Close()
 			
 			If Not value Is Nothing Then
 				nudCreditCost.Value = CDec(value)
@@ -373,6 +395,7 @@ Partial Public Class frmDataOptions
 		Dim keyRead As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\Options")
 		
 		keyRead.SetValue("Credit cost", nudCreditCost.Value)
+		keyRead.Close()
 	End Sub
 	
 	'////////////////////////////////////////////////////////////////////////////////////////
@@ -386,6 +409,7 @@ Partial Public Class frmDataOptions
 		regReportTitle.SetValue("Phone book title", txtTitlePN.Text)
 		regReportTitle.SetValue("SMS log title", txtTitleLog.Text)
 		regReportTitle.SetValue("SMS log chart title", txtTitleCharts.Text)
+		regReportTitle.Close()
 	End Sub
 	
 	Private Sub ReadRegReportsTitles()
@@ -402,6 +426,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitleMain = regReportTitleMain.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitleMain = regReportTitleMain.GetValue("Main title")
+			regReportTitleMain.Close()
 			If valReportTitleMain <> "" Then
 				txtTitleMain.Text = CStr(valReportTitleMain)
 			Else
@@ -414,6 +439,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitleRS = regReportTitleRS.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitleRS = regReportTitleRS.GetValue("Receive Send title")
+			regReportTitleRS.Close()
 			If valReportTitleRS <> "" Then
 				txtTitleRS.Text = CStr(valReportTitleRS)
 			Else
@@ -426,6 +452,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitlePN = regReportTitlePN.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitlePN = regReportTitlePN.GetValue("Phone book title")
+			regReportTitlePN.Close()
 			If valReportTitlePN <> "" Then
 				txtTitlePN.Text = CStr(valReportTitlePN)
 			Else
@@ -438,6 +465,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitleLog = regReportTitleLog.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitleLog = regReportTitleLog.GetValue("SMS log title")
+			regReportTitleLog.Close()
 			If valReportTitleLog <> "" Then
 				txtTitleLog.Text = CStr(valReportTitleLog)
 			Else
@@ -450,6 +478,7 @@ Partial Public Class frmDataOptions
 		Try
 			regReportTitleCharts = regReportTitleCharts.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
 			valReportTitleCharts = regReportTitleCharts.GetValue("SMS log chart title")
+			regReportTitleCharts.Close()
 			If valReportTitleCharts <> "" Then
 				txtTitleCharts.Text = CStr(valReportTitleCharts)
 			Else
@@ -601,6 +630,10 @@ Partial Public Class frmDataOptions
 		On Error Resume Next
 
 		WritteAllRegValues()
+		If Err.Number <> 0 Then
+			MsgBox("Options could not be saved to the registry!" & vbNewLine & Err.Description, MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, "Save options failure")
+			Err.Clear()
+		End If
 
 		Connection1.AutoConnect = chkConnectConn1.Checked
 		Connection2.AutoConnect = chkConnectConn2.Checked

@@ -37,6 +37,7 @@ Public Class frmDataRS
             'Reading registry "Main Title" - subkey of registry "Reports" - 
             RegLocMacKey = RegLocMacKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             Dim sMainTitle As Object = RegLocMacKey.GetValue("Main title")
+            RegLocMacKey.Close()
             ' A missing value compares equal to "" in this late-bound comparison, so a missing or
             ' empty title falls back to the default.
             If sMainTitle <> "" Then
@@ -53,6 +54,7 @@ Public Class frmDataRS
             'Reading registry "Receive Send Title" - subkey of registry "Reports" - 
             RegLocMacKey2 = RegLocMacKey2.OpenSubKey("Software\LansaVik Co\MarketSMS\Reports")
             Dim sReceiveSendTitle As Object = RegLocMacKey2.GetValue("Receive Send title")
+            RegLocMacKey2.Close()
             If sReceiveSendTitle <> "" Then
                 'Takes string
                 strTitleReceiveSend = sReceiveSendTitle
@@ -71,6 +73,7 @@ Public Class frmDataRS
             'Reading registry "TypeUnicode" - subkey of registry "Options" - 
             RegLocMacKey = RegLocMacKey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
             Dim bTypeUnicode As Object = RegLocMacKey.GetValue("TypeUnicode")
+            RegLocMacKey.Close()
             ' The value is written by WritteTypeUnicode. A missing key or value, or text CBool
             ' cannot read, leaves Unicode on.
             If bTypeUnicode IsNot Nothing Then
@@ -91,6 +94,7 @@ Public Class frmDataRS
         Dim RegLocMacKey As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
         'Makes subkey "Options" if not exists
         RegLocMacKey.SetValue("TypeUnicode", TypeUnicode)
+        RegLocMacKey.Close()
     End Sub
 
     Private Sub txtRecieve_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRecieve.KeyUp
@@ -106,17 +110,17 @@ Public Class frmDataRS
         Select Case e.KeyValue
             ' KeyPreview is on, so these keys reach the form even while a text box has focus.
             Case Keys.F2
-                AddData()
+                If DatabaseConnection.Type <> 1 Then AddData()
             Case Keys.F3
-                DeleteData()
+                If DatabaseConnection.Type <> 1 Then DeleteData()
             Case Keys.F4
-                ChangeData()
+                If DatabaseConnection.Type <> 1 Then ChangeData()
             Case Keys.F5
                 RefreshData()
             Case Keys.F6
                 FormatSendText()
             Case Keys.F7
-                ReportData()
+                btnReport_Click(Me, EventArgs.Empty)
             Case Keys.F8
                 Close()
         End Select
@@ -237,6 +241,7 @@ Public Class frmDataRS
             'Reading registry "SendTextCorrection" - subkey of registry "Options" - and show it in numCorrection
             RegLocMacKey = RegLocMacKey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
             Dim sAPIDID As Object = RegLocMacKey.GetValue("SendTextCorrection")
+            RegLocMacKey.Close()
             ' The designer range is -10 to 10. A value outside it, a non-number or a missing key
             ' falls into the Catch and becomes 0. A missing value gives CInt(Nothing) = 0. Setting
             ' Value raises ValueChanged, which writes the value straight back.
@@ -249,15 +254,16 @@ Public Class frmDataRS
     Private Sub WritteRegSendTextCorrection()
         Dim RegLocMacKey As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
         RegLocMacKey.SetValue("SendTextCorrection", numCorrection.Value)
+        RegLocMacKey.Close()
     End Sub
 
     Private Sub lvwSMSRS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwSMSRS.SelectedIndexChanged
         ' Auto format is switched off first; otherwise loading the stored send text would reformat
-        ' it. When the selection is cleared, SelectedItems(0) raises an error that is skipped, and
-        ' the text boxes keep their values.
+        ' it. When the selection is cleared, the text boxes keep their values.
         On Error Resume Next
         'Changes values of txtRecieve and txtSend if ListViews is selected
         chkAutoFormat.Checked = False
+        If lvwSMSRS.SelectedItems.Count = 0 Then Exit Sub
         Dim intItem As Integer = lvwSMSRS.SelectedItems(0).Index
         txtRecieve.Text = lvwSMSRS.Items(intItem).SubItems(2).Text
         txtSend.Text = lvwSMSRS.Items(intItem).SubItems(3).Text
@@ -617,6 +623,7 @@ Public Class frmDataRS
 
         ' Tests strTemp, which already holds the first padding, so the second boundary is measured
         ' after the first shift.
+        strTemp = txtSend.Text
         If strTemp.Length > iMsgLength2 + intCorrection Then
             If strTemp.Substring(iMsgLength2 + intCorrection, 1) <> " " Then
                 Dim iPosition1 As Integer = InStrRev(strTemp, " ", iMsgLength2 + intCorrection, CompareMethod.Text)
@@ -696,18 +703,18 @@ Public Class frmDataRS
                 ' Crystal record selection uses * as its LIKE wildcard, whereas FilterData uses %
                 ' for OLE DB. Both filters are taken from the same text boxes. An empty sFilter
                 ' selects every record.
-                sFilter = "{tblSMSRS.SMSRecieve} LIKE '*" & txtFilterReceive.Text & "*'"
+                sFilter = "{tblSMSRS.SMSRecieve} LIKE '*" & txtFilterReceive.Text.Replace("'", "''") & "*'"
             End If
             If txtFilterSend.Text <> "" Then
                 If txtFilterReceive.Text <> "" Then
-                    sFilter &= " AND {tblSMSRS.SMSSend} LIKE '*" & txtFilterSend.Text & "*'"
+                    sFilter &= " AND {tblSMSRS.SMSSend} LIKE '*" & txtFilterSend.Text.Replace("'", "''") & "*'"
                 Else
-                    sFilter &= "{tblSMSRS.SMSSend} LIKE '*" & txtFilterSend.Text & "*'"
+                    sFilter &= "{tblSMSRS.SMSSend} LIKE '*" & txtFilterSend.Text.Replace("'", "''") & "*'"
                 End If
             End If
         Else
             If txtFilterReceive.Text <> "" Then
-                sFilter = sFilter & DatabaseConnection.ReceiveString & " LIKE '*" & txtFilterReceive.Text & "*'"
+                sFilter = sFilter & DatabaseConnection.ReceiveString & " LIKE '*" & txtFilterReceive.Text.Replace("'", "''") & "*'"
             End If
         End If
 
