@@ -71,7 +71,7 @@ Public Class frmDataImportExport
         '///////////////////////////       INIT       //////////////////////////////////////
         '#################################################################################
         If txtExportFileName.Text = "" Then
-            MsgBox("Type file name!", 64)
+            MsgBox("Type file name!", MsgBoxStyle.Information)
             txtExportFileName.Focus()
             Exit Sub
         End If
@@ -85,7 +85,7 @@ Public Class frmDataImportExport
         chkIPresetMsg.Checked = False And _
         chkICreditsTrans.Checked = False And _
         chkIMisc.Checked = False Then
-            MsgBox("Choose at least one data!", 64)
+            MsgBox("Choose at least one data!", MsgBoxStyle.Information)
             Exit Sub
         End If
 
@@ -100,7 +100,7 @@ Public Class frmDataImportExport
         File.Exists(strAppDataDir & "\" & txtExportFileName.Text & "_PSET.txt") = True Or _
         File.Exists(strAppDataDir & "\" & txtExportFileName.Text & "_CRDT.txt") = True Or _
         File.Exists(strAppDataDir & "\" & txtExportFileName.Text & "_MISC.txt") = True Then
-            MsgBox("File with this name already exists! Choose another name.", 64)
+            MsgBox("File with this name already exists! Choose another name.", MsgBoxStyle.Information)
             txtExportFileName.Focus()
             Exit Sub
         End If
@@ -788,7 +788,7 @@ Public Class frmDataImportExport
     ''' </summary>
     Private Sub ExportAsXml() 'export to xml
         If txtExportFileName.Text = "" Then
-            MsgBox("Type file name!", 64)
+            MsgBox("Type file name!", MsgBoxStyle.Information)
             txtExportFileName.Focus()
             Exit Sub
         End If
@@ -802,7 +802,7 @@ Public Class frmDataImportExport
         chkIPresetMsg.Checked = False And _
         chkICreditsTrans.Checked = False And _
         chkIMisc.Checked = False Then
-            MsgBox("Choose at least one data!", 64)
+            MsgBox("Choose at least one data!", MsgBoxStyle.Information)
             Exit Sub
         End If
 
@@ -815,7 +815,7 @@ Public Class frmDataImportExport
         File.Exists(strAppDataDir & "\" & txtExportFileName.Text & "_PSET.xml") = True Or _
         File.Exists(strAppDataDir & "\" & txtExportFileName.Text & "_CRDT.xml") = True Or _
         File.Exists(strAppDataDir & "\" & txtExportFileName.Text & "_MISC.xml") = True Then
-            MsgBox("File with this name already exists! Choose another name.", 64)
+            MsgBox("File with this name already exists! Choose another name.", MsgBoxStyle.Information)
             txtExportFileName.Focus()
             Exit Sub
         End If
@@ -1642,7 +1642,7 @@ Public Class frmDataImportExport
     Private Sub ImportData()
         Cursor.Current = Cursors.WaitCursor
         If ListBoxImport.SelectedItems.Count = 0 Then
-            MsgBox("Select file to Import!", 64)
+            MsgBox("Select file to Import!", MsgBoxStyle.Information)
             Exit Sub
         End If
 
@@ -1668,7 +1668,7 @@ Public Class frmDataImportExport
 
     Private Sub DeleteImportData()
         If ListBoxImport.SelectedItems.Count = 0 Then
-            MsgBox("Select file to Delete!", 64)
+            MsgBox("Select file to Delete!", MsgBoxStyle.Information)
             Exit Sub
         End If
 
@@ -1727,7 +1727,7 @@ Public Class frmDataImportExport
             EmptyData(True, True, True, True, True, True, True, True, True)
             Restore()
         Else
-            MsgBox("No backup files!", 64)
+            MsgBox("No backup files!", MsgBoxStyle.Information)
         End If
         Cursor.Current = Cursors.Default
     End Sub
@@ -1754,7 +1754,7 @@ Public Class frmDataImportExport
         chkDPresetMsg.Checked = False And _
         chkDCreditsTrans.Checked = False And _
         chkDMisc.Checked = False Then
-            MsgBox("No data selected!", 64, "Delete data")
+            MsgBox("No data selected!", MsgBoxStyle.Information, "Delete data")
             Exit Sub
         Else
             Dim Reply As MsgBoxResult

@@ -144,7 +144,7 @@ Public Class frmDataRS
         Select Case DatabaseConnection.Type
             ' Type 1 hides all editing and reporting. Any other value leaves the designer
             ' defaults, with everything visible.
-            Case 0 'Access
+            Case DatabaseType.MsAccess 'Access
                 'Enabled and visible buttons add, delete, change and setting text options
                 btnAdd.Visible = True
                 btnDelete.Visible = True
@@ -153,7 +153,7 @@ Public Class frmDataRS
                 GroupBoxSendTextOptions.Visible = True
                 btnReport.Visible = True
                 txtFilterSend.Enabled = True
-            Case 1
+            Case DatabaseType.Oracle
                 'Disabled and invisible buttons add, delete, change and setting text options
                 btnAdd.Visible = False
                 btnDelete.Visible = False
@@ -187,7 +187,7 @@ Public Class frmDataRS
         cmdTable = New OleDb.OleDbCommand(DatabaseConnection.ConnectionString, sqlConn)
         ' ORDER BY is added only for the Access type and only on cmdTable. FilterData builds its
         ' own text without it.
-        If DatabaseConnection.Type = 0 Then
+        If DatabaseConnection.Type = DatabaseType.MsAccess Then
             cmdTable.CommandText &= " ORDER BY index"
         End If
         cmdTable.CommandType = CommandType.Text
@@ -324,7 +324,7 @@ Public Class frmDataRS
 
         ' The send filter applies only to the Access type. For the other type, txtFilterSend is
         ' disabled in Load.
-        If DatabaseConnection.Type = 0 Then 'Access
+        If DatabaseConnection.Type = DatabaseType.MsAccess Then 'Access
             If txtFilterSend.Text <> "" Then
                 If txtFilterReceive.Text <> "" Then
                     sCommandText &= " AND SMSSend LIKE ?"
@@ -379,7 +379,7 @@ Public Class frmDataRS
         iYesNoDialogResult = MsgBox(strMessageShow, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Msg Add")
 
         Select Case iYesNoDialogResult
-            Case 6 'Yes returns 6
+            Case MsgBoxResult.Yes
                 'Add text to database
                 Dim sqlCmd As New OleDb.OleDbCommand
                 Try
@@ -419,7 +419,7 @@ Public Class frmDataRS
         iYesNoDialogResult = MsgBox(strMessageShow, MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Msg Delete")
 
         Select Case iYesNoDialogResult
-            Case 6 'Yes returns 6
+            Case MsgBoxResult.Yes
                 'Delete selected row from database
                 Dim sqlCmd As New OleDb.OleDbCommand
                 sqlCmd.Connection = sqlConn
@@ -459,7 +459,7 @@ Public Class frmDataRS
         iYesNoDialogResult = MsgBox(strMessageShow, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Msg Change")
 
         Select Case iYesNoDialogResult
-            Case 6 'Yes returns 6
+            Case MsgBoxResult.Yes
                 'Changes row of database
                 Dim sqlCmd As New OleDb.OleDbCommand
                 sqlCmd.Connection = sqlConn
@@ -698,7 +698,7 @@ Public Class frmDataRS
         Next
 
         'Filter using Recieve add Send
-        If DatabaseConnection.Type = 0 Then 'Access
+        If DatabaseConnection.Type = DatabaseType.MsAccess Then 'Access
             If txtFilterReceive.Text <> "" Then
                 ' Crystal record selection uses * as its LIKE wildcard, whereas FilterData uses %
                 ' for OLE DB. Both filters are taken from the same text boxes. An empty sFilter

@@ -28,7 +28,7 @@ Partial Public Class frmSMSReciever
         Try
 
 
-            If Me.WindowState = 1 Then
+            If Me.WindowState = FormWindowState.Minimized Then
                 Me.NotifyIcon1.Visible = True
                 Me.ShowInTaskbar = False
             End If
