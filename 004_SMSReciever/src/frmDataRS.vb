@@ -240,12 +240,12 @@ Public Class frmDataRS
         Try
             'Reading registry "SendTextCorrection" - subkey of registry "Options" - and show it in numCorrection
             RegLocMacKey = RegLocMacKey.OpenSubKey("Software\DORLALIA Software Co\MarketSMS\Options")
-            Dim sAPIDID As Object = RegLocMacKey.GetValue("SendTextCorrection")
+            Dim objCorrection As Object = RegLocMacKey.GetValue("SendTextCorrection")
             RegLocMacKey.Close()
             ' The designer range is -10 to 10. A value outside it, a non-number or a missing key
             ' falls into the Catch and becomes 0. A missing value gives CInt(Nothing) = 0. Setting
             ' Value raises ValueChanged, which writes the value straight back.
-            numCorrection.Value = CInt(sAPIDID)
+            numCorrection.Value = CInt(objCorrection)
         Catch
             numCorrection.Value = 0
         End Try
