@@ -62,7 +62,7 @@ Public Class WizardTests
     End Function
 
     <Fact>
-    Public Sub Job1_FromWelcomeTheExternalTablesAreListed()
+    Public Sub FromWelcomeTheExternalTablesAreListed()
         Dim tables As String() = Nothing
         OnShown(Of Welcome)(Sub(f) f.btnNext.PerformClick())
         OnShown(Of OpenDatabase)(Sub(f)
@@ -83,7 +83,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub Job2_PhoneBookDropsAndJoinBuildTheQueryThatTestShows()
+    Public Sub PhoneBookDropsAndJoinBuildTheQueryThatTestShows()
         DataConn.ExtDatatableList.AddRange({"Contacts", "[Phone Numbers]"})
         Dim f As New SelectDataColumns
         f.Show()
@@ -107,7 +107,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ReceiveSendDropsBuildTheQueryThatTestShows()
+    Public Sub ReceiveSendDropsBuildTheQueryThatTestShows()
         DataConn.ExtDatatableList.Add("Replies")
         Dim f As New SelectDataColumns2
         f.Show()
@@ -125,7 +125,7 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub Job4_FinishImportsRowsAndWritesTheQueriesToTheRegistry()
+    Public Sub FinishImportsRowsAndWritesTheQueriesToTheRegistry()
         DataConn.ExtDatabasePassword = "pw"
         DataConn.PNConnectionString = "SELECT [Phone Numbers].Number,Contacts.First,'','',0,True,False,3 FROM (Contacts INNER JOIN [Phone Numbers] ON Contacts.ID = [Phone Numbers].CID)"
         DataConn.RSConnectionString = "SELECT Keyword,Answer FROM Replies"
