@@ -138,7 +138,7 @@ namespace Oxygen
             // component exposes these events, or no connection point is found.
             Guid g_IID = new Guid("2a69b932-5cd8-4c88-8c52-7e154989a269");
             this.m_ConnectionPointContainer.FindConnectionPoint(ref g_IID, out pCP);
-            this.m_ConnectionPoint = ((IConnectionPoint)(pCP));
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
         
