@@ -110,11 +110,11 @@ Public Class frmDataRS
         Select Case e.KeyValue
             ' KeyPreview is on, so these keys reach the form even while a text box has focus.
             Case Keys.F2
-                If DatabaseConnection.Type <> 1 Then AddData()
+                If DatabaseConnection.Type <> DatabaseType.Oracle Then AddData()
             Case Keys.F3
-                If DatabaseConnection.Type <> 1 Then DeleteData()
+                If DatabaseConnection.Type <> DatabaseType.Oracle Then DeleteData()
             Case Keys.F4
-                If DatabaseConnection.Type <> 1 Then ChangeData()
+                If DatabaseConnection.Type <> DatabaseType.Oracle Then ChangeData()
             Case Keys.F5
                 RefreshData()
             Case Keys.F6
