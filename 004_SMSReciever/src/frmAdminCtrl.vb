@@ -32,11 +32,10 @@ Public Class frmAdminCtrl
             Keys = Keys.OpenSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl")
             'PhoneNo is a string
             cboAdminName.Text = PrivateKey.Decrypt(CStr(Keys.GetValue("PhoneNo")))
+            Keys.Close()
         Catch
             'if we get error, it means that value doen't exist or access is denied
             cboAdminName.Text = ""
-        Finally
-            If Keys IsNot Nothing AndAlso Keys IsNot Registry.LocalMachine Then Keys.Close()
         End Try
     End Sub
     Private Sub WritteRegAdminPhoneNo()
@@ -44,11 +43,8 @@ Public Class frmAdminCtrl
         ' can be written.
         Dim Keys As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl")
 
-        Try
-            Keys.SetValue("PhoneNo", PrivateKey.Encrypt(cboAdminName.Text))
-        Finally
-            Keys.Close()
-        End Try
+        Keys.SetValue("PhoneNo", PrivateKey.Encrypt(cboAdminName.Text))
+        Keys.Close()
     End Sub
     Private Sub ReadRegEnableAdmin()
         Dim Keys As RegistryKey = Registry.LocalMachine
@@ -58,22 +54,18 @@ Public Class frmAdminCtrl
             ' The value was stored as CStr of a Boolean ("True"/"False"), which CBool reads back.
             ' Any read, decrypt or conversion error gives False.
             chkEnabled.Checked = CBool(PrivateKey.Decrypt(CStr(Keys.GetValue("Enabled"))))
+            Keys.Close()
         Catch
             'if we get error, it means that value doen't exist or access is denied
             chkEnabled.Checked = False
-        Finally
-            If Keys IsNot Nothing AndAlso Keys IsNot Registry.LocalMachine Then Keys.Close()
         End Try
     End Sub
     Private Sub WritteRegEnableAdmin()
         Dim Keys As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\LansaVik Co\MarketSMS\AdminCtrl")
 
         'chkEnabled.Checked is boolean, so we need to convert it to String for SetValue function
-        Try
-            Keys.SetValue("Enabled", PrivateKey.Encrypt(CStr(chkEnabled.Checked)))
-        Finally
-            Keys.Close()
-        End Try
+        Keys.SetValue("Enabled", PrivateKey.Encrypt(CStr(chkEnabled.Checked)))
+        Keys.Close()
     End Sub
     Private Sub txtSmsStartText_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSmsStartText.KeyUp
         ' Enter moves focus from the start text to the action, then to Add, and then back to the

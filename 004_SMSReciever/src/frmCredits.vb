@@ -45,6 +45,7 @@ Public Class frmCredits
             ' falls back to EUR.
             objRegKey = objRegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim objVal As Object = objRegKey.GetValue("Currency symbol")
+            objRegKey.Close()
             If objVal IsNot Nothing Then
                 lblCurrency1.Text = objVal
                 lblCurrency2.Text = objVal
@@ -55,8 +56,6 @@ Public Class frmCredits
         Catch
             lblCurrency1.Text = "EUR"
             lblCurrency2.Text = "EUR"
-        Finally
-            If objRegKey IsNot Nothing Then objRegKey.Close()
         End Try
     End Sub
 
@@ -65,6 +64,7 @@ Public Class frmCredits
         Try
             objRegKey = objRegKey.OpenSubKey("Software\LansaVik Co\MarketSMS\Options")
             Dim objVal As Object = objRegKey.GetValue("Credit cost")
+            objRegKey.Close()
             If objVal IsNot Nothing Then
                 ' This label text is the price used both for the total and for the stored purchase
                 ' row.
@@ -74,8 +74,6 @@ Public Class frmCredits
             End If
         Catch
             lblCreditCost.Text = 0
-        Finally
-            If objRegKey IsNot Nothing Then objRegKey.Close()
         End Try
     End Sub
 

@@ -21,15 +21,14 @@ Public Class frmTimer
             ' A missing key makes OpenSubKey return Nothing. That failure, or any decrypt or parse
             ' failure, leaves the scheduler off.
             chkEnabled.Checked = CBool(PrivateKey.Decrypt(CStr(objRegistryKey.GetValue("Enabled"))))
+            objRegistryKey.Close()
         Catch
             chkEnabled.Checked = False
-        Finally
-            If objRegistryKey IsNot Nothing Then objRegistryKey.Close()
         End Try
     End Sub
 
     Private Sub WritteRegEnableTimer()
-        Dim objRegistryKey As Microsoft.Win32.RegistryKey = Nothing
+        Dim objRegistryKey As Microsoft.Win32.RegistryKey
         Try
             ' CreateSubKey opens the key if it already exists. Writing under LocalMachine normally
             ' needs administrative rights.
@@ -37,10 +36,9 @@ Public Class frmTimer
 
             ' CStr of a Boolean gives "True" or "False", which CBool reads back on load.
             objRegistryKey.SetValue("Enabled", PrivateKey.Encrypt(CStr(chkEnabled.Checked)))
+            objRegistryKey.Close()
         Catch
             modErrorCatcher.ErrorLogger("frmTimer_WritteRegEnableTimer", Err)
-        Finally
-            If objRegistryKey IsNot Nothing Then objRegistryKey.Close()
         End Try
     End Sub
 

@@ -22,10 +22,9 @@ Public Class frmUserCtrl
             subkey = skey.OpenSubKey("Software\LansaVik Co\MarketSMS\UsersCtrl")
             ' A missing key or value throws, and the switch then shows as off.
             chkEnabled.Checked = PrivateKey.Decrypt(subkey.GetValue("Enabled"))
+            subkey.Close()
         Catch
             chkEnabled.Checked = False
-        Finally
-            If subkey IsNot Nothing Then subkey.Close()
         End Try
     End Sub
 
@@ -39,11 +38,8 @@ Public Class frmUserCtrl
 
         skey = Microsoft.Win32.Registry.LocalMachine
         subkey = skey.CreateSubKey("Software\LansaVik Co\MarketSMS\UsersCtrl")
-        Try
-            subkey.SetValue("Enabled", PrivateKey.Encrypt(chkEnabled.Checked))
-        Finally
-            subkey.Close()
-        End Try
+        subkey.SetValue("Enabled", PrivateKey.Encrypt(chkEnabled.Checked))
+        subkey.Close()
     End Sub
 
     ''' <summary>
