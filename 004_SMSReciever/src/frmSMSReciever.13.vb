@@ -126,12 +126,10 @@ Partial Public Class frmSMSReciever
         End If
 
 
-        ' Never discards every message still parked, not only this one.
         Select Case SMS.SendType
             Case clsSMS.SMSSendType.Allways
                 SendSMS(iCurrent, iAll)
             Case clsSMS.SMSSendType.Never
-                NotSentSmsArray.Clear()
             Case clsSMS.SMSSendType.WhenDataFound
                 If Not boolInfoReceived Then
                     SendSMS(iCurrent, iAll)

@@ -114,6 +114,16 @@ Public Class ReceivingTests
         Assert.True(WaitFor(Function() Sent(Port).Count = 2))
         Assert.Equal("111: " & Prefix & "Ten euro|112: " & Prefix & "9 to 5", String.Join("|", Sent(Port)))
         Assert.Equal("0", main.sbpParked.Text)
+        ' With send type Never every parked message is still looked up, and none is answered.
+        main.cboSendType.SelectedIndex = clsSMS.SMSSendType.Never
+        main.tNotSentSms.Interval = 60000
+        Receive(Port, "113", "no such thing")
+        Receive(Port, "114", "nothing here")
+        Assert.True(WaitFor(Function() main.sbpParked.Text = "2"))
+        main.tNotSentSms.Interval = 100
+        Assert.True(WaitFor(Function() main.lvwInfoMonitor.Items.Count = 2))
+        Assert.Equal("0", main.sbpParked.Text)
+        Assert.Equal(2, Sent(Port).Count)
 
         main.mnuResetCounterReceived.PerformClick()
         Assert.Equal("0|2", main.sbpReceived.Text & "|" & main.sbpSent.Text)
