@@ -370,7 +370,7 @@ Partial Public Class frmSMSReciever
                         If InStr(SMS.SmsOtherEndAddress, "+", CompareMethod.Text) > 0 Then
                             SMS.SmsOtherEndAddress = SMS.SmsOtherEndAddress.Replace("+", "")
                         End If
-                        If SMS.SmsOtherEndAddress.StartsWith("00") Or SMS.SmsOtherEndAddress.StartsWith("99") Then
+                        If SMS.SmsOtherEndAddress.StartsWith("00") Then
                             SMS.SmsOtherEndAddress = SMS.SmsOtherEndAddress.Remove(0, 2)
                         End If
 
@@ -449,7 +449,7 @@ Partial Public Class frmSMSReciever
                             End With
                         End Try
                     ' The number is normalised the same way as on the route path above: "@"
-                    ' translation, "+" removal and one leading "00" or "99" cut.
+                    ' translation, "+" removal and one leading "00" cut.
                     Case clsConnection2.SMSConnWorkAs.SenderSMSCnet2sms
                         ' translate eMail address to phone no
                         If InStr(SMS.SmsOtherEndAddress, "@", CompareMethod.Text) > 0 Then
@@ -459,7 +459,7 @@ Partial Public Class frmSMSReciever
                         If InStr(SMS.SmsOtherEndAddress, "+", CompareMethod.Text) > 0 Then
                             SMS.SmsOtherEndAddress = SMS.SmsOtherEndAddress.Replace("+", "")
                         End If
-                        If SMS.SmsOtherEndAddress.StartsWith("00") Or SMS.SmsOtherEndAddress.StartsWith("99") Then
+                        If SMS.SmsOtherEndAddress.StartsWith("00") Then
                             SMS.SmsOtherEndAddress = SMS.SmsOtherEndAddress.Remove(0, 2)
                         End If
 

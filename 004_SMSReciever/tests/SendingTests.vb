@@ -160,6 +160,32 @@ Public Class SendingTests
     End Sub
 
     <Fact>
+    Public Sub Connection2RoutoSendsTheNumberInInternationalFormWithoutItsPlus()
+        FreshStart()
+        Dim address As String = Nothing
+        Dim received As Func(Of String) = StartHttp(address, "success")
+        Dim proxy As System.Net.IWebProxy = System.Net.WebRequest.DefaultWebProxy
+        ' The provider's host is reached through a proxy on this machine.
+        System.Net.WebRequest.DefaultWebProxy = New System.Net.WebProxy(address)
+        Try
+            Dim main As frmSMSReciever = Opened()
+            main.cboConn2WorkAs.SelectedIndex = 5
+            main.txtRouteUser.Text = "shop"
+            main.txtRoutePass.Text = "secret"
+            main.txtRouteFrom.Text = "Shop"
+            main.btnConnect2.PerformClick()
+
+            ' A country code that begins with 99 stays whole.
+            SendFromWindow(main, "+99412345678", "Order ready")
+            Assert.StartsWith("?number=99412345678&user=shop&pass=secret&", received())
+            AssertSent(main, "Order ready")
+            main.Close()
+        Finally
+            System.Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AFailedSendIsLoggedAsFailedAndQueuedAsTheTextItTriedToSend()
         FreshStart()
         Dim main As frmSMSReciever = Opened()

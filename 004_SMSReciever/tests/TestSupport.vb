@@ -225,17 +225,17 @@ Public Module TestSupport
     End Function
 
     ''' <summary>An HTTP listener on 127.0.0.1 answering one request with "OK"; hands back the request's URL.</summary>
-    Public Function StartHttp(ByRef address As String) As Func(Of String)
+    Public Function StartHttp(ByRef address As String, Optional ByVal reply As String = "OK") As Func(Of String)
         address = "http://127.0.0.1:" & FreePort() & "/"
         Dim listener As New HttpListener()
-        listener.Prefixes.Add(address)
+        listener.Prefixes.Add(address.Replace("127.0.0.1", "*"))
         listener.Start()
         Dim request As String = Nothing
         Dim done As New Threading.ManualResetEvent(False)
         Dim serve As New Threading.Thread(Sub()
                                               Dim context As HttpListenerContext = listener.GetContext()
                                               request = Uri.UnescapeDataString(context.Request.Url.Query)
-                                              Dim answer As Byte() = Text.Encoding.ASCII.GetBytes("OK")
+                                              Dim answer As Byte() = Text.Encoding.ASCII.GetBytes(reply)
                                               context.Response.OutputStream.Write(answer, 0, answer.Length)
                                               context.Response.Close()
                                               done.Set()
