@@ -39,7 +39,7 @@ Public Class frmSend2Many
         Catch
             ErrorLogger("frmSend2Many_Load", Err)
         End Try
-        Dim cmdGroup As New OleDbCommand("SELECT index,Group FROM tblSMSTelNoGroup", sqlConn)
+        Dim cmdGroup As New OleDbCommand("SELECT [index],[Group] FROM tblSMSTelNoGroup", sqlConn)
         cmdGroup.CommandType = CommandType.Text
         '' get data
         adapterSMSPNgroup.SelectCommand = cmdGroup
@@ -79,7 +79,7 @@ Public Class frmSend2Many
             Dim y As Integer 'used for index
 
             For y = 0 To dsSMSPNgroup.Tables(0).Rows.Count - 1
-                ' Column 1 is Group in the "SELECT index,Group" query.
+                ' Column 1 is Group in the "SELECT [index],[Group]" query.
                 cboGroup.Items.Add(dsSMSPNgroup.Tables(0).Rows(y)(1).ToString)
             Next
 
