@@ -160,7 +160,7 @@ Public Class SendingTests
     End Sub
 
     <Fact>
-    Public Sub Connection2RoutoSendsTheNumberInInternationalFormWithoutItsPlus()
+    Public Sub Connection2RoutoSendsAnInternationalNumberWithItsWholeCountryCode()
         FreshStart()
         Dim address As String = Nothing
         Dim received As Func(Of String) = StartHttp(address, "success")

@@ -224,7 +224,8 @@ Public Module TestSupport
         probe.Stop()
     End Function
 
-    ''' <summary>An HTTP listener on 127.0.0.1 answering one request with "OK"; hands back the request's URL.</summary>
+    ''' <summary>An HTTP listener on a port of this machine, for any host name (so it also serves as a proxy),
+    ''' answering one request with the reply text; hands back the request's query.</summary>
     Public Function StartHttp(ByRef address As String, Optional ByVal reply As String = "OK") As Func(Of String)
         address = "http://127.0.0.1:" & FreePort() & "/"
         Dim listener As New HttpListener()
